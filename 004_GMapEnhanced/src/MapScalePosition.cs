@@ -1,0 +1,9 @@
+namespace GMapEnhanced {
+    /// <summary>
+    /// Chooses which bottom corner of the map draws the scale bar.
+    /// </summary>
+    public enum MapScalePosition {
+        BottomLeft,
+        BottomRight
+    }
+}
