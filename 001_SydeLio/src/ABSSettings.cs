@@ -126,7 +126,8 @@ namespace SydeLio {
         ComboTree = 2,
         DoubleInput = 3,
         CheckBox = 4,
-        Textbox = 5
+        Textbox = 5,
+        SingleTextBox = Textbox
     }
 
 
@@ -188,7 +189,14 @@ namespace SydeLio {
         [XmlEnum(Name = "Freiland und Ortsgebiet")]
         FreilandOrtsgebiet = 2, //40 km/h
         [XmlEnum(Name = "Keine")]
-        Keine = 3
+        Keine = 3,
+        OrtUndFreiland = 4,
+        RechtsIn = 5,
+        Unbekannt = 6,
+        nix = 7,
+        TROTZ = 8,
+        VOR = 9,
+        HINTER = 10
     }
 
     /// <summary>

@@ -192,7 +192,7 @@ namespace SydeLio
         /// width is in plan units, and the pen's own width is put back afterwards so a shared pen
         /// is not changed.
         /// </summary>
-        static void DrawCircleArc(Graphics g, float x, float y, float diameter, float startAngle, float sweepAngle, System.Drawing.Pen linePen, float lineWidth, Brush fillbrush)
+        static void DrawCircleArc(Graphics g, float x, float y, float diameter, float startAngle, float sweepAngle, System.Drawing.Pen linePen, float lineWidth, Brush fillbrush = null)
         {
             float actualX = x / PlanReferenceWidth * fCurrentPlanWidth;
             float actualY = y / PlanReferenceHeight * fCurrentPlanHeight;
@@ -451,9 +451,9 @@ namespace SydeLio
         /// <param name="svg">The SVG document</param>
         /// <param name="x">Left position on page (top-left coordinates)</param>
         /// <param name="y">Top position on page (top-left coordinates)</param>
-        /// <param name="height">Height of the constructed viewbox</param>
+        /// <param name="height">Height of the drawn sign</param>
         /// <param name="rotationAngle">The rotation of the image</param>
-        static void DrawSVGFixedHeight(Graphics g, SvgDocument svg, float x, float y, float height, float rotationAngle)
+        static void DrawSVGFixedHeight(Graphics g, SvgDocument svg, float x, float y, float height, float rotationAngle = 0)
         {
             // The position and height are in plan units. The width is not passed in but taken from
             // the SVG's own aspect ratio.
@@ -466,26 +466,24 @@ namespace SydeLio
             float svgAspect = (float)svg.Width / (float)svg.Height;
             float actualWidth = actualHeight * svgAspect;
 
-            // The ViewBox is set on the passed document itself. The same document drawn again
-            // elsewhere gets its own ViewBox on each call.
-            if (rotationAngle != 0)
-            {
-                svg.ViewBox = new SvgViewBox(actualX, actualY, actualWidth, actualHeight, rotationAngle);
-            }
-            else
-            {
-                svg.ViewBox = new SvgViewBox(actualX, actualY, actualWidth, actualHeight);
-            }
-
+            // The document is placed through the Graphics transform, turned about the centre of
+            // its box and scaled from its own size; the shared document itself is not changed.
+            SizeF svgSize = svg.GetDimensions();
+            GraphicsState state = g.Save();
+            g.TranslateTransform(actualX + actualWidth / 2, actualY + actualHeight / 2);
+            g.RotateTransform(rotationAngle);
+            g.TranslateTransform(-actualWidth / 2, -actualHeight / 2);
+            g.ScaleTransform(actualWidth / svgSize.Width, actualHeight / svgSize.Height);
 
             svg.Draw(g);
+            g.Restore(state);
         }
 
         /// <summary>
         /// x and y are the top-left of the text. The font height is in plan units, scaled by the
         /// height ratio.
         /// </summary>
-        static void DrawString(Graphics g, float x, float y, float fontHeight, string txt, float dpi, bool bold)
+        static void DrawString(Graphics g, float x, float y, float fontHeight, string txt, float dpi, bool bold = false)
         {
             float actualX = x / PlanReferenceWidth * fCurrentPlanWidth;
             float actualY = y / PlanReferenceHeight * fCurrentPlanHeight;
@@ -505,7 +503,7 @@ namespace SydeLio
         /// point is therefore the corner, not the centre. With drawRect, the box is filled white
         /// and outlined before the text is drawn.
         /// </summary>
-        static void DrawStringCentered(Graphics g, float x, float y, float fontHeight, string txt, float dpi, bool bold, bool drawRect)
+        static void DrawStringCentered(Graphics g, float x, float y, float fontHeight, string txt, float dpi, bool bold, bool drawRect = false)
         {
             float actualX = x / PlanReferenceWidth * fCurrentPlanWidth;
             float actualY = y / PlanReferenceHeight * fCurrentPlanHeight;
@@ -639,7 +637,7 @@ namespace SydeLio
         /// the text relative to that pivot. ResetTransform then clears all transforms, including
         /// any set by the caller.
         /// </summary>
-        static void DrawStringRot270(Graphics g, float x, float y, float fontHeight, string txt, float dpi, bool bold, bool drawRect)
+        static void DrawStringRot270(Graphics g, float x, float y, float fontHeight, string txt, float dpi, bool bold = false, bool drawRect = false)
         {
             float actualX = x / PlanReferenceWidth * fCurrentPlanWidth;
             float actualY = y / PlanReferenceHeight * fCurrentPlanHeight;
@@ -714,7 +712,7 @@ namespace SydeLio
         /// The text is drawn a full measured width further along the rotated x axis than the box,
         /// so it starts where the box ends.
         /// </summary>
-        static void DrawStringRot270BottomLeftPos(Graphics g, float x, float y, float fontHeight, string txt, float dpi, bool bold, bool drawRect)
+        static void DrawStringRot270BottomLeftPos(Graphics g, float x, float y, float fontHeight, string txt, float dpi, bool bold = false, bool drawRect = false)
         {
             float actualX = x / PlanReferenceWidth * fCurrentPlanWidth;
             float actualY = y / PlanReferenceHeight * fCurrentPlanHeight;
@@ -744,7 +742,7 @@ namespace SydeLio
         /// The box is centred on the pivot, so the text turned by 180 degrees covers the same area
         /// as unrotated text at x, y, only upside down.
         /// </summary>
-        static void DrawStringRot180(Graphics g, float x, float y, float fontHeight, string txt, float dpi, bool bold, bool drawRect)
+        static void DrawStringRot180(Graphics g, float x, float y, float fontHeight, string txt, float dpi, bool bold, bool drawRect = false)
         {
             float actualX = x / PlanReferenceWidth * fCurrentPlanWidth;
             float actualY = y / PlanReferenceHeight * fCurrentPlanHeight;
@@ -776,7 +774,7 @@ namespace SydeLio
         /// Far alignment applies in the rotated frame. After turning by 180 degrees, each line is
         /// aligned to the box's left side as seen on the page.
         /// </summary>
-        static void DrawStringRot180RightAligned(Graphics g, float x, float y, float fontHeight, string txt, float dpi, bool bold, bool drawRect)
+        static void DrawStringRot180RightAligned(Graphics g, float x, float y, float fontHeight, string txt, float dpi, bool bold, bool drawRect = false)
         {
             float actualX = x / PlanReferenceWidth * fCurrentPlanWidth;
             float actualY = y / PlanReferenceHeight * fCurrentPlanHeight;

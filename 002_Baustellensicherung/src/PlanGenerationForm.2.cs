@@ -2,7 +2,6 @@ using Baustellensicherung.Properties;
 using System;
 using System.Collections.Generic;
 using System.Data;
-using System.Deployment.Application;
 using System.Diagnostics;
 using System.Drawing;
 using System.IO;
@@ -11,9 +10,7 @@ using System.Runtime.Serialization.Formatters.Binary;
 using System.Windows.Forms;
 using DevComponents.DotNetBar;
 using DevComponents.DotNetBar.Rendering;
-using FSVLicense;
 using SydeLio;
-using TalviNo.Toast;
 using Baustellensicherung.Utilities;
 
 namespace Baustellensicherung

@@ -461,7 +461,7 @@ public partial class PlanGenerationForm : Office2007RibbonForm
         comboRoadType.Visible = false;
     }
 
-    private void ResetRegelplanSelection(bool redraw)
+    private void ResetRegelplanSelection(bool redraw = true)
     {
         pnlRegelplanHeader.Text = "Es ist noch kein Regelplan ausgewählt";
         lstCurrentRegelplans.Clear();

@@ -12,7 +12,6 @@ using System.Collections.Generic;
 using System.Drawing;
 using System.Drawing.Drawing2D;
 using System.Drawing.Imaging;
-using static Baustellensicherung.Constants;
 
 namespace Baustellensicherung
 {

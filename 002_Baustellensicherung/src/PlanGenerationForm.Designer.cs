@@ -955,7 +955,6 @@ namespace Baustellensicherung
             InitializeComponentPart6();
             InitializeComponentPart7();
         }
-        public StyleManager styleManager;
 
 
         #endregion

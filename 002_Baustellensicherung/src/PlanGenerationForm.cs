@@ -18,7 +18,6 @@ using DevComponents.DotNetBar.SuperGrid;
 using DevComponents.DotNetBar.SuperGrid.Style;
 using DevComponents.Editors;
 using DevComponents.Editors.DateTimeAdv;
-using System.Deployment.Application;
 using System.Reflection;
 using DevComponents.DotNetBar.Controls;
 using GMap.NET;
@@ -483,16 +482,7 @@ namespace Baustellensicherung
 		{
 			InitializeComponent();
 
-			// The version shown in the title depends on how the program was started.
-			string version;
-			if (ApplicationDeployment.IsNetworkDeployed)
-			{
-				version = ApplicationDeployment.CurrentDeployment.CurrentVersion.ToString(4);
-			}
-			else
-			{
-				version = Assembly.GetExecutingAssembly().GetName().Version.ToString(3);
-			}
+			string version = Assembly.GetExecutingAssembly().GetName().Version.ToString(3);
 			// The title always starts with the same default file name, whatever file is passed to
 			// the constructor.
 			this.Text = "Baustelle1.abs - Nordal-ABS - Absicherung von Baustellen und Straßen - Version: " + version;

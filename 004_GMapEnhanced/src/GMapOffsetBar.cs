@@ -825,7 +825,7 @@ namespace GMapEnhanced
         /// </summary>
         PointF GetCenterPoint(GPoint p1, GPoint p2, double offset)
         {
-            PointDouble l;
+            PointDouble l = new();
             double dx = p2.X - p1.X;
             double dy = p2.Y - p1.Y;
             double t = System.Math.Sqrt(dx * dx + dy * dy);

@@ -65,7 +65,7 @@ public class GMapToolTipImageOffsetBar : GMapToolTipOffsetBar
 
             rect = Rectangle.Empty;
 
-            if (PositionOfTooltip == PositionOfTooltip.BottomTop)
+            if (PositionOfTooltip == TooltipPositionMode.CenterPath)
             {
                 // The padding is added again to the box size, so it acts as a margin around the
                 // content. The leader line runs from the anchor point to the middle of the box's

@@ -4,6 +4,7 @@ namespace GMapEnhanced {
     /// </summary>
     public enum MapScalePosition {
         BottomLeft,
-        BottomRight
+        BottomRight,
+        Lower_right = BottomRight
     }
 }

@@ -29,6 +29,7 @@ namespace GMapEnhanced {
         InventarQuerschnitt,
         InventarOberbau,
         Treppelwegtafel,
+        CirclePin,
         None
 
     }

@@ -3,6 +3,6 @@ namespace GMapEnhanced {
     /// Swaps the page width and height of the chosen format.
     /// </summary>
     public enum SelectionPageOrientation {
-        Landscape, Portrait
+        Landscape, Portrait, Hochformat = Portrait
     }
 }

@@ -597,7 +597,7 @@ namespace TalviNo.Forms
             this.labelX5 = new DevComponents.DotNetBar.LabelX();
             this.pnlOutline = new DevComponents.DotNetBar.PanelEx();
             this.dashStyleComboBox = new TalviNo.Forms.DashStyleComboBox();
-            this.pnlPreview = new TalviNo.Forms.PanelFlickerFree();
+            this.pnlPreview = new TalviNo.PanelFlickerFree();
             this.flpHatchStyles.SuspendLayout();
             this.pnlOutline.SuspendLayout();
             this.SuspendLayout();
