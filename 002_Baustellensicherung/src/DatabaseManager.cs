@@ -22,7 +22,8 @@ public static class DatabaseManager
 
 		/// <summary>
 		/// Returns false and puts the exception message in errorMsg on any failure, including when
-		/// the folder was created but its rights could not be set.
+		/// the folder was created but its rights could not be set. Where the platform has no access
+		/// control lists (Mono), the folder keeps the rights it was created with.
 		/// </summary>
 		internal static bool CreateDatabaseDirectory(ref string errorMsg)
 		{
@@ -44,6 +45,9 @@ public static class DatabaseManager
 					PropagationFlags.None,
 					AccessControlType.Allow));
 				dInfo.SetAccessControl(dSecurity); 
+			}
+			catch (PlatformNotSupportedException)
+			{
 			}
 			catch (Exception ex)
 			{

@@ -1,9 +1,7 @@
-// The PDF libraries that these namespaces belong to are not part of the build yet; the empty
-// declarations let the using lines of the forms resolve until the application document is written.
+// Several forms import MigraDoc namespaces but use nothing from them; the application document is
+// written with PDFsharp (BescheidPdf.cs), and no package of a usable licence serves these names.
+// The empty declarations let those using lines resolve.
 namespace MigraDoc.DocumentObjectModel { }
 namespace MigraDoc.DocumentObjectModel.Tables { }
 namespace MigraDoc.DocumentObjectModel.Shapes { }
 namespace MigraDoc.Rendering { }
-namespace PdfSharp.Pdf { }
-namespace PdfSharp.Pdf.IO { }
-namespace PdfSharp.Drawing { }

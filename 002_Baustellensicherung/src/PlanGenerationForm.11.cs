@@ -81,6 +81,22 @@ namespace Baustellensicherung
                 if (frm.ShowDialog(this) == DialogResult.OK)
                 {
                     bChangesMade = true;
+
+                    saveFileDialog.Title = "Bescheidantrag speichern unter:";
+                    saveFileDialog.Filter = "PDF-Datei (*.pdf)|*.pdf";
+                    saveFileDialog.FileName = "Bescheidantrag.pdf";
+                    if (saveFileDialog.ShowDialog() == DialogResult.OK)
+                    {
+                        try
+                        {
+                            BescheidPdf.Write(saveFileDialog.FileName, baustellenSettings, lstCurrentRegelplans, GetABSSetings(), ds, map);
+                            System.Diagnostics.Process.Start(saveFileDialog.FileName);
+                        }
+                        catch (Exception ex)
+                        {
+                            MessageBoxEx.Show(string.Format("Der Bescheidantrag \"{0}\" konnte nicht erstellt bzw. geöffnet werden!\r\n{1}", saveFileDialog.FileName, ex.Message), "FSV-ABS", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                        }
+                    }
                 }
             }
         }

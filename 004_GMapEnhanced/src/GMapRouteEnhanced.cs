@@ -596,7 +596,7 @@ namespace GMapEnhanced
                             bool bvaild = true;
                             // The first check catches a part that surrounds the new span. The
                             // second catches a part that starts inside it. The third catches a
-                            // part that starts before it and ends after its start. Spans that only
+                            // part that starts before or with it and ends after its start. Spans that only
                             // touch at an end are allowed.
                             if (berS < startOff && berE >= endOff)
                             {
@@ -606,7 +606,7 @@ namespace GMapEnhanced
                             {
                                 bvaild = false;
                             }
-                            else if ((berS < startOff) && (startOff < berE))
+                            else if ((berS <= startOff) && (startOff < berE))
                             {
                                 bvaild = false;
                             }

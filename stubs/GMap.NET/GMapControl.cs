@@ -5,7 +5,6 @@
 using System;
 using System.Collections.ObjectModel;
 using System.Collections.Specialized;
-using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 using GMap.NET.MapProviders;
@@ -38,10 +37,8 @@ namespace GMap.NET.WindowsForms
             Overlays.CollectionChanged += OverlaysChanged;
         }
 
-        [Browsable(false)]
         public ObservableCollection<GMapOverlay> Overlays { get; } = new ObservableCollection<GMapOverlay>();
 
-        [Browsable(false)]
         public GMapProvider MapProvider
         {
             get { return mapProvider; }
@@ -74,21 +71,22 @@ namespace GMap.NET.WindowsForms
         }
 
         /// <summary>The position at the centre of the control.</summary>
-        [Browsable(false)]
         public PointLatLng Position
         {
             get { return position; }
             set
             {
-                position = value;
-                ForceUpdateOverlays();
-                OnPositionChanged?.Invoke(value);
-                CoreInvalidate();
+                if (value != position)
+                {
+                    position = value;
+                    ForceUpdateOverlays();
+                    OnPositionChanged?.Invoke(value);
+                    CoreInvalidate();
+                }
             }
         }
 
         /// <summary>While set, item changes do not repaint; Refresh clears it and repaints.</summary>
-        [Browsable(false)]
         public bool HoldInvalidation { get; set; }
 
         public bool MarkersEnabled { get; set; } = true;
@@ -100,9 +98,7 @@ namespace GMap.NET.WindowsForms
         public bool OneMarkerInteraction { get; set; }
         public MouseWheelZoomType MouseWheelZoomType { get; set; } = MouseWheelZoomType.MousePositionAndCenter;
 
-        [Browsable(false)]
         public bool IsDragging { get; private set; }
-        [Browsable(false)]
         public bool IsMouseOverMarker { get; private set; }
 
         /// <summary>Blank tiles are filled with this colour and labelled with EmptyTileText.</summary>
@@ -123,10 +119,8 @@ namespace GMap.NET.WindowsForms
         public bool MapScaleInfoEnabled { get; set; }
         public bool AllowSelection { get; set; }
 
-        [Browsable(false)]
         public Pen SelectionPen { get; set; } = new Pen(Color.Blue, 2);
 
-        [Browsable(false)]
         public Brush SelectedAreaFill { get { return selectedAreaFill; } }
 
         public Color SelectedAreaFillColor
