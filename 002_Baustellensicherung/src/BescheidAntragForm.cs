@@ -1,6 +1,7 @@
 using SydeLio;
 using Baustellensicherung.AdressenDataSetTableAdapters;
 using Baustellensicherung.BaustellensicherungDataSetTableAdapters;
+using TableAdapterManager = Baustellensicherung.BaustellensicherungDataSetTableAdapters.TableAdapterManager;
 using Baustellensicherung.Controls;
 using Baustellensicherung.Utilities;
 using DevComponents.DotNetBar;

@@ -208,12 +208,15 @@ namespace Baustellensicherung
         /// </summary>
         private void contextMenuMapBaufeld_Closed(object sender, ToolStripDropDownClosedEventArgs e)
         {
-            bMapAddPoint = false;
+            if (e.CloseReason == ToolStripDropDownCloseReason.AppClicked)
+            {
+                bMapAddPoint = false;
+            }
         }
 
-        private GMapMarkerCircle GetPolygonMarker(PointLatLng latlng)
+        private GMapEnhanced.GMapMarkerCircle GetPolygonMarker(PointLatLng latlng)
         {
-            GMapMarkerCircle marker = new GMapMarkerCircle(latlng);
+            GMapEnhanced.GMapMarkerCircle marker = new GMapEnhanced.GMapMarkerCircle(latlng);
             marker.TypeOfProjection = GMap.NET.ProjectionType.Mercator;
             marker.TypeMarker = BaustellenMarkerType.BaufeldPolygonMarker;
             marker.CircleDiameter = 10;

@@ -660,7 +660,6 @@ namespace Baustellensicherung
             // 
             regelplanBindingSource.DataMember = "Regelplan";
             regelplanBindingSource.DataSource = ds;
-            regelplanBindingSource.Sort = "Nummer";
             // 
             // ds
             // 

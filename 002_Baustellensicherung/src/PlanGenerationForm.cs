@@ -481,6 +481,8 @@ namespace Baustellensicherung
 		private void SetupForm()
 		{
 			InitializeComponent();
+			// Under Mono a BindingSource takes a sort only after its initialization has ended.
+			this.regelplanBindingSource.Sort = "Nummer";
 
 			string version = Assembly.GetExecutingAssembly().GetName().Version.ToString(3);
 			// The title always starts with the same default file name, whatever file is passed to

@@ -82,6 +82,7 @@ namespace Baustellensicherung
             // 
             // mapScaleIntegerInput
             // 
+            this.mapScaleIntegerInput.AllowEmptyState = true;
             // 
             // 
             // 

@@ -109,14 +109,12 @@ namespace Baustellensicherung
             // 
             this.textbausteinBindingSource.DataMember = "Textbaustein";
             this.textbausteinBindingSource.DataSource = this.ds;
-            this.textbausteinBindingSource.Sort = "Reihenfolge";
             this.textbausteinBindingSource.CurrentChanged += new System.EventHandler(this.textbausteinBindingSource_CurrentChanged);
             // 
             // textbausteinEingabeBindingSource
             // 
             this.textbausteinEingabeBindingSource.DataMember = "FK_Textbaustein_TextbausteinEingabe";
             this.textbausteinEingabeBindingSource.DataSource = this.textbausteinBindingSource;
-            this.textbausteinEingabeBindingSource.Sort = "Reigenfolge_gesamt, Reihenfolge";
             // 
             // regelplanTableAdapter
             // 

@@ -42,6 +42,9 @@ namespace Baustellensicherung
             this.Icon = Utils.StandardFormIcon;
             this.Text = "RENBEDOR-ABS - Textbausteine verwalten";
 
+            // Sorted here, as Mono's BindingSource takes no sort while it is being initialised.
+            this.textbausteinBindingSource.Sort = "Reihenfolge";
+
             this.typColumn.DataSource = new[]
             {
                 new { Typ = (int)InputTyp.ComboBox, Bezeichnung = "Auswahlliste" },

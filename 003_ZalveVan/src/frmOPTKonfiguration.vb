@@ -37,7 +37,7 @@ Public Class frmOPTKonfiguration
            ' match check.
            txtSYSProxyPassword2.Text = txtSYSProxyPassword.Text
            txtSYSProxyDomain.Text = strSYSProxyDomain
-           cmbAuthentifizierungstyp.SelectedValue = strSYSProxyAuthType
+           cmbAuthentifizierungstyp.SelectedValue = CInt(strSYSProxyAuthType)
 
        Catch exc As System.ArgumentException
 
@@ -64,7 +64,7 @@ Public Class frmOPTKonfiguration
        Dim dvDataView As DataView
 
        dsLoaded.Tables.Add("tabAuthType")
-       dsLoaded.Tables("tabAuthType").Columns.Add("intAuthType", System.Type.GetType("System.Int64"))
+       dsLoaded.Tables("tabAuthType").Columns.Add("intAuthType", System.Type.GetType("System.Int32"))
        dsLoaded.Tables("tabAuthType").Columns.Add("strAuthType", System.Type.GetType("System.String"))
        dr = dsLoaded.Tables("tabAuthType").NewRow
        dsLoaded.Tables("tabAuthType").Rows.Add(dr)

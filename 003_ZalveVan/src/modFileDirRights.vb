@@ -44,6 +44,8 @@ Module modFileDirRights
       acl.AddAccessRule(accessRule)
       File.SetAccessControl(strPath, acl)
       SetAccountRights = True   ' Kontrollvariable entsprechend verändern (nur bei Erfolg setzen!!!)
+    Catch ex As PlatformNotSupportedException
+      SetAccountRights = SetUnixAccountRights(strPath)
     Catch ex As System.Exception
       MessageBox.Show(ex.Message, "Berechtigungen setzen", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
@@ -229,6 +231,8 @@ Module modFileDirRights
 
       CheckAccountRights.bolInOrdnung = True
 
+    Catch ex As PlatformNotSupportedException
+      CheckAccountRights = CheckUnixAccountRights(strPath)
     Catch ex As System.Exception
       CheckAccountRights.strMeldung = ex.Message
     End Try

@@ -142,12 +142,6 @@ namespace DevComponents.DotNetBar
 
     public class ExpandedChangeEventArgs : EventArgs
     {
-        public ExpandedChangeEventArgs(bool expanded)
-        {
-            NewExpandedValue = expanded;
-        }
-
-        public bool NewExpandedValue { get; }
     }
 
     /// <summary>A panel with a title bar; a click on the title collapses it to the bar or expands it again.</summary>
@@ -182,7 +176,7 @@ namespace DevComponents.DotNetBar
                     foreach (Control c in Controls) c.Visible = value;
                 Height = value ? (ExpandedBounds.Height > TitleHeight ? ExpandedBounds.Height : Height) : TitleHeight;
                 Invalidate();
-                ExpandedChanged?.Invoke(this, new ExpandedChangeEventArgs(value));
+                ExpandedChanged?.Invoke(this, new ExpandedChangeEventArgs());
             }
         }
 
@@ -229,6 +223,16 @@ namespace DevComponents.DotNetBar.Controls
         {
             if (checkBoxStyle == eCheckBoxStyle.RadioButton) Checked = true;
             base.OnClick(e);
+        }
+
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            base.OnPaint(e);
+            if (checkBoxStyle != eCheckBoxStyle.RadioButton) return;
+            // a round mark over the square one
+            var glyph = new Rectangle(0, (Height - 13) / 2, 13, 13);
+            using (var b = new SolidBrush(BackColor)) e.Graphics.FillRectangle(b, glyph);
+            ControlPaint.DrawRadioButton(e.Graphics, glyph, Checked ? ButtonState.Checked : ButtonState.Normal);
         }
 
         protected override void OnCheckedChanged(EventArgs e)
@@ -371,6 +375,7 @@ namespace DevComponents.DotNetBar.Controls
 
         public Slider()
         {
+            SetStyle(ControlStyles.SupportsTransparentBackColor, true);
             Controls.Add(trackBar);
             Controls.Add(label);
             trackBar.ValueChanged += (s, e) => ValueChanged?.Invoke(this, e);

@@ -78,7 +78,7 @@ namespace DevComponents.DotNetBar
                     layout.Controls.Add(new PictureBox { Image = systemIcon.ToBitmap(), Size = new Size(32, 32), Margin = new Padding(0, 0, 10, 0) }, 0, 0);
                 layout.Controls.Add(MessageLabel(text), 1, 0);
 
-                var buttonRow = new FlowLayoutPanel { AutoSize = true, FlowDirection = FlowDirection.RightToLeft, Dock = DockStyle.Fill, Margin = new Padding(0, 10, 0, 0) };
+                var buttonRow = new FlowLayoutPanel { AutoSize = true, WrapContents = false, FlowDirection = FlowDirection.RightToLeft, Dock = DockStyle.Fill, Margin = new Padding(0, 10, 0, 0) };
                 var results = ResultsOf(buttons);
                 for (int i = results.Count - 1; i >= 0; i--)
                 {
@@ -103,7 +103,7 @@ namespace DevComponents.DotNetBar
             foreach (Markup.Link link in links)
                 label.Links.Add(link.Start, link.Length, link.HRef);
             label.LinkClicked += (s, e) =>
-                MarkupLinkClick?.Invoke(label, new MarkupLinkClickEventArgs(e.Link.LinkData as string, e.Link.LinkData as string));
+                MarkupLinkClick?.Invoke(label, new MarkupLinkClickEventArgs(e.Link.LinkData as string));
             return label;
         }
 

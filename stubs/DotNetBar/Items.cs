@@ -188,6 +188,13 @@ namespace DevComponents.DotNetBar
                 : new Size(t.Width + i.Width + 16 + 2 * padH, Math.Max(t.Height, i.Height) + 8 + 2 * padV);
         }
 
+        protected override void OnCreateControl()
+        {
+            base.OnCreateControl();
+            // the colour tables may have been set up after the view was made
+            item.UpdateView();
+        }
+
         protected override void OnClick(EventArgs e)
         {
             base.OnClick(e);

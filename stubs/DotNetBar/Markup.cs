@@ -10,13 +10,11 @@ namespace DevComponents.DotNetBar
 
     public class MarkupLinkClickEventArgs : System.EventArgs
     {
-        public MarkupLinkClickEventArgs(string name, string href)
+        public MarkupLinkClickEventArgs(string href)
         {
-            Name = name;
             HRef = href;
         }
 
-        public string Name { get; }
         public string HRef { get; }
     }
 

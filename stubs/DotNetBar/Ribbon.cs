@@ -1,5 +1,6 @@
 // Stands in for DevComponents DotNetBar (not to be had here): the ribbon with its tab strip, panels
 // and bars, and the other controls that host items (item panel, bar).
+using System;
 using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
@@ -90,6 +91,8 @@ namespace DevComponents.DotNetBar
             Controls.Add(host);
             Controls.Add(title);
             ResizeRedraw = true;
+            // the bar widens to show all of its items
+            host.Layout += (s, e) => Width = Math.Max(Width, host.GetPreferredSize(Size.Empty).Width + 2);
         }
 
         public SubItemsCollection Items { get; }

@@ -17,12 +17,20 @@ namespace DevComponents.DotNetBar.SuperGrid
     {
         public SuperGridControl()
         {
+            AllowUserToAddRows = false;
+            AllowUserToDeleteRows = false;
             PrimaryGrid = new GridPanel(this);
         }
 
         public GridPanel PrimaryGrid { get; }
         public FilterColors FilterExprColors { get; } = new FilterColors();
         public string LicenseKey { get; set; }
+
+        protected override void OnBackColorChanged(System.EventArgs e)
+        {
+            base.OnBackColorChanged(e);
+            BackgroundColor = BackColor;
+        }
 
         /// <summary>Lays the grid out again, so its rows match the data source.</summary>
         public void ArrangeGrid(bool async)
@@ -117,7 +125,8 @@ namespace DevComponents.DotNetBar.SuperGrid
             grid.Columns.Add(column);
         }
 
-        internal GridColumn FirstVisibleColumn => grid.Columns.GetFirstColumn(DataGridViewElementStates.Visible) as GridColumn;
+        internal GridColumn FirstVisibleColumn =>
+            grid.Columns.Cast<DataGridViewColumn>().Where(c => c.Visible).OrderBy(c => c.DisplayIndex).FirstOrDefault() as GridColumn;
 
         void ApplySortMode(DataGridViewColumn column)
         {

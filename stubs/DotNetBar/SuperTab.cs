@@ -10,13 +10,11 @@ namespace DevComponents.DotNetBar
 {
     public class SuperTabStripSelectedTabChangedEventArgs : EventArgs
     {
-        public SuperTabStripSelectedTabChangedEventArgs(BaseItem oldValue, BaseItem newValue)
+        public SuperTabStripSelectedTabChangedEventArgs(BaseItem newValue)
         {
-            OldValue = oldValue;
             NewValue = newValue;
         }
 
-        public BaseItem OldValue { get; }
         public BaseItem NewValue { get; }
     }
 
@@ -39,7 +37,14 @@ namespace DevComponents.DotNetBar
     /// <summary>A tab; clicking it selects it and shows its AttachedControl.</summary>
     public class SuperTabItem : BaseItem
     {
-        public Control AttachedControl { get; set; }
+        Control attachedControl;
+
+        public Control AttachedControl
+        {
+            get { return attachedControl; }
+            set { attachedControl = value; (Owner as SuperTabControl)?.ShowSelectedTab(); }
+        }
+
         public bool GlobalItem { get; set; }
 
         internal override Control CreateView()
@@ -69,7 +74,14 @@ namespace DevComponents.DotNetBar
 
     public class SuperTabControlPanel : Panel
     {
-        public SuperTabItem TabItem { get; set; }
+        SuperTabItem tabItem;
+
+        public SuperTabItem TabItem
+        {
+            get { return tabItem; }
+            set { tabItem = value; (Parent as SuperTabControl)?.ShowSelectedTab(); }
+        }
+
         public eDotNetBarStyle ColorSchemeStyle { get; set; }
         public eStyleBackgroundImage BackgroundImagePosition { get; set; }
         public SuperTabPanelColorTable PanelColor { get; set; }
@@ -134,10 +146,9 @@ namespace DevComponents.DotNetBar
             set
             {
                 if (value == selectedTab) return;
-                SuperTabItem old = selectedTab;
                 selectedTab = value;
                 ShowSelectedTab();
-                SelectedTabChanged?.Invoke(this, new SuperTabStripSelectedTabChangedEventArgs(old, value));
+                SelectedTabChanged?.Invoke(this, new SuperTabStripSelectedTabChangedEventArgs(value));
             }
         }
 
@@ -178,15 +189,19 @@ namespace DevComponents.DotNetBar
             ShowSelectedTab();
         }
 
-        void ShowSelectedTab()
+        /// <summary>Shows the panel of the selected tab only and marks its tab.</summary>
+        internal void ShowSelectedTab()
         {
             foreach (BaseItem item in Tabs)
-                if (item is SuperTabItem tab)
-                {
-                    tab.UpdateView();
-                    if (tab.AttachedControl != null) tab.AttachedControl.Visible = tab == selectedTab;
-                }
+                item.UpdateView();
+            foreach (Control c in Controls)
+                if (c != strip) c.Visible = IsSelectedPanel(c);
             selectedTab?.AttachedControl?.BringToFront();
+        }
+
+        bool IsSelectedPanel(Control c)
+        {
+            return selectedTab != null && (c == selectedTab.AttachedControl || (c as SuperTabControlPanel)?.TabItem == selectedTab);
         }
 
         protected override void OnControlAdded(ControlEventArgs e)
@@ -195,7 +210,7 @@ namespace DevComponents.DotNetBar
             if (e.Control != strip)
             {
                 strip.SendToBack();
-                e.Control.Visible = selectedTab != null && e.Control == selectedTab.AttachedControl;
+                e.Control.Visible = IsSelectedPanel(e.Control);
             }
         }
 

@@ -56,13 +56,16 @@ Friend Module Dialoge
                         Dim frm As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible)
                         If frm Is Nothing OrElse frm.GetType().Name <> aktSchritt.FormTyp Then Return
                         If aktSchritt.Bereit IsNot Nothing AndAlso Not aktSchritt.Bereit(frm) Then Return
-                        ' Counted first: the action may open a dialog that later ticks handle.
+                        ' Posted, not run in the tick: Mono fires no tick while one runs, and the
+                        ' action may open a dialog that the next steps handle.
                         intErledigt += 1
-                        Try
-                            aktSchritt.Aktion(frm)
-                        Catch ex As Exception
-                            fehler = ex
-                        End Try
+                        frm.BeginInvoke(Sub()
+                                            Try
+                                                aktSchritt.Aktion(frm)
+                                            Catch ex As Exception
+                                                fehler = ex
+                                            End Try
+                                        End Sub)
                     End Sub
                 timer.Start()
                 Try

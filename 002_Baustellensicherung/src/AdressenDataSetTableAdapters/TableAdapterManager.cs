@@ -2,129 +2,35 @@ namespace Baustellensicherung.AdressenDataSetTableAdapters {
     
     
     /// <summary>
-    /// Saves the changes of an AdressenDataSet through the table adapters set here, all on the
-    /// connection of the first one and in one transaction: either every change reaches the
-    /// database or none does.
+    /// Saves the changes of an AdressenDataSet through the table adapters set here, in one
+    /// transaction (TableAdapterManagerBase).
     /// </summary>
     [global::System.ComponentModel.DesignerCategoryAttribute("code")]
     [global::System.ComponentModel.ToolboxItem(true)]
-    [global::System.ComponentModel.DesignerAttribute("Microsoft.VSDesigner.DataSource.Design.TableAdapterManagerDesigner, Microsoft.VSDesigner" +
-        ", Version=10.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
     [global::System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapterManager")]
-    public partial class TableAdapterManager : global::System.ComponentModel.Component {
+    public partial class TableAdapterManager : global::Baustellensicherung.TableAdapterManagerBase {
         
         public AdresseTableAdapter AdresseTableAdapter { get; set; }
         
         public AntragstellerTableAdapter AntragstellerTableAdapter { get; set; }
         
-        /// <summary>
-        /// When set, a failed UpdateAll puts the DataSet back as it was before the call.
-        /// </summary>
-        public bool BackupDataSetBeforeUpdate { get; set; }
-        
-        public UpdateOrderOption UpdateOrder { get; set; }
-        
-        /// <summary>
-        /// Writes the added, changed and deleted rows of both tables in the order UpdateOrder names
-        /// (deletes always last) and returns the number of rows written. The rows are accepted only
-        /// after the commit; on an error the transaction is rolled back and the exception rethrown.
-        /// </summary>
         [global::System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapterManager")]
         public virtual int UpdateAll(AdressenDataSet dataSet) {
             if ((dataSet == null)) {
                 throw new global::System.ArgumentNullException("dataSet");
             }
-            if ((dataSet.HasChanges() == false)) {
-                return 0;
+            global::System.Collections.Generic.List<TableWriter> writers = new global::System.Collections.Generic.List<TableWriter>();
+            AdresseTableAdapter adresse = this.AdresseTableAdapter;
+            if ((adresse != null)) {
+                writers.Add(new TableWriter { Table = dataSet.Adresse, Adapter = adresse.Adapter, Update = adresse.Update, Connection = adresse.Connection,
+                    SetConnection = (connection, transaction) => { adresse.Connection = connection; adresse.Transaction = transaction; } });
             }
-            global::Devart.Data.SQLite.SQLiteConnection workConnection = (this.AdresseTableAdapter != null) ? this.AdresseTableAdapter.Connection : this.AntragstellerTableAdapter?.Connection;
-            if ((workConnection == null)) {
-                throw new global::System.ApplicationException("TableAdapterManager contains no connection information. Set each TableAdapterManager TableAdapter property to a valid TableAdapter instance.");
+            AntragstellerTableAdapter antragsteller = this.AntragstellerTableAdapter;
+            if ((antragsteller != null)) {
+                writers.Add(new TableWriter { Table = dataSet.Antragsteller, Adapter = antragsteller.Adapter, Update = antragsteller.Update, Connection = antragsteller.Connection,
+                    SetConnection = (connection, transaction) => { antragsteller.Connection = connection; antragsteller.Transaction = transaction; } });
             }
-            global::System.Data.DataSet backupDataSet = this.BackupDataSetBeforeUpdate ? dataSet.Copy() : null;
-            bool workConnOpened = (workConnection.State == global::System.Data.ConnectionState.Closed);
-            if (workConnOpened) {
-                workConnection.Open();
-            }
-            global::System.Data.Common.DbTransaction workTransaction = workConnection.BeginTransaction();
-            global::Devart.Data.SQLite.SQLiteConnection adresseConnection = this.AdresseTableAdapter?.Connection;
-            global::Devart.Data.SQLite.SQLiteConnection antragstellerConnection = this.AntragstellerTableAdapter?.Connection;
-            global::System.Collections.Generic.List<global::System.Data.DataRow> writtenRows = new global::System.Collections.Generic.List<global::System.Data.DataRow>();
-            int result = 0;
-            try {
-                if ((this.AdresseTableAdapter != null)) {
-                    this.AdresseTableAdapter.Connection = workConnection;
-                    this.AdresseTableAdapter.Transaction = workTransaction;
-                    this.AdresseTableAdapter.Adapter.AcceptChangesDuringUpdate = false;
-                }
-                if ((this.AntragstellerTableAdapter != null)) {
-                    this.AntragstellerTableAdapter.Connection = workConnection;
-                    this.AntragstellerTableAdapter.Transaction = workTransaction;
-                    this.AntragstellerTableAdapter.Adapter.AcceptChangesDuringUpdate = false;
-                }
-                global::System.Data.DataViewRowState[] states = (this.UpdateOrder == UpdateOrderOption.InsertUpdateDelete)
-                    ? new[] { global::System.Data.DataViewRowState.Added, global::System.Data.DataViewRowState.ModifiedCurrent, global::System.Data.DataViewRowState.Deleted }
-                    : new[] { global::System.Data.DataViewRowState.ModifiedCurrent, global::System.Data.DataViewRowState.Added, global::System.Data.DataViewRowState.Deleted };
-                foreach (global::System.Data.DataViewRowState state in states) {
-                    if ((this.AdresseTableAdapter != null)) {
-                        result = (result + UpdateRows(dataSet.Adresse, state, this.AdresseTableAdapter.Update, writtenRows));
-                    }
-                    if ((this.AntragstellerTableAdapter != null)) {
-                        result = (result + UpdateRows(dataSet.Antragsteller, state, this.AntragstellerTableAdapter.Update, writtenRows));
-                    }
-                }
-                workTransaction.Commit();
-                foreach (global::System.Data.DataRow row in writtenRows) {
-                    row.AcceptChanges();
-                }
-            }
-            catch {
-                workTransaction.Rollback();
-                if ((backupDataSet != null)) {
-                    dataSet.Clear();
-                    dataSet.Merge(backupDataSet);
-                }
-                throw;
-            }
-            finally {
-                if ((this.AdresseTableAdapter != null)) {
-                    this.AdresseTableAdapter.Transaction = null;
-                    this.AdresseTableAdapter.Connection = adresseConnection;
-                    this.AdresseTableAdapter.Adapter.AcceptChangesDuringUpdate = true;
-                }
-                if ((this.AntragstellerTableAdapter != null)) {
-                    this.AntragstellerTableAdapter.Transaction = null;
-                    this.AntragstellerTableAdapter.Connection = antragstellerConnection;
-                    this.AntragstellerTableAdapter.Adapter.AcceptChangesDuringUpdate = true;
-                }
-                if (workConnOpened) {
-                    workConnection.Close();
-                }
-            }
-            return result;
-        }
-        
-        /// <summary>
-        /// Writes the rows of the table that are in the given state and remembers them for
-        /// AcceptChanges after the commit.
-        /// </summary>
-        private static int UpdateRows(global::System.Data.DataTable table, global::System.Data.DataViewRowState state, global::System.Func<global::System.Data.DataRow[], int> update, global::System.Collections.Generic.List<global::System.Data.DataRow> writtenRows) {
-            global::System.Data.DataRow[] rows = table.Select(null, null, state);
-            if ((rows.Length == 0)) {
-                return 0;
-            }
-            writtenRows.AddRange(rows);
-            return update(rows);
-        }
-        
-        /// <summary>
-        /// Update Order Option
-        /// </summary>
-        public enum UpdateOrderOption {
-            
-            InsertUpdateDelete = 0,
-            
-            UpdateInsertDelete = 1,
+            return this.UpdateAll(dataSet, writers);
         }
     }
 }

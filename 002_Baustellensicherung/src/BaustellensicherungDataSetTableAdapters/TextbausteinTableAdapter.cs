@@ -2,7 +2,7 @@ namespace Baustellensicherung.BaustellensicherungDataSetTableAdapters {
     
     
     /// <summary>
-    ///Represents the connection and command used to retrieve data.
+    ///Represents the connection and commands used to retrieve and save data.
     ///</summary>
     [global::System.ComponentModel.DesignerCategoryAttribute("code")]
     [global::System.ComponentModel.ToolboxItem(true)]
@@ -15,6 +15,8 @@ namespace Baustellensicherung.BaustellensicherungDataSetTableAdapters {
         private global::Devart.Data.SQLite.SQLiteDataAdapter _adapter;
         
         private global::Devart.Data.SQLite.SQLiteConnection _connection;
+        
+        private global::System.Data.Common.DbTransaction _transaction;
         
         private global::Devart.Data.SQLite.SQLiteCommand[] _commandCollection;
         
@@ -31,16 +33,12 @@ namespace Baustellensicherung.BaustellensicherungDataSetTableAdapters {
         protected internal global::Devart.Data.SQLite.SQLiteDataAdapter Adapter {
             get {
                 if ((this._adapter == null)) {
-                    this._adapter = new global::Devart.Data.SQLite.SQLiteDataAdapter();
+                    this.InitAdapter();
                 }
                 return this._adapter;
             }
         }
         
-        /// <summary>
-        /// The first read creates a connection from the settings. Assigning a connection rewires
-        /// the select command to it.
-        /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [global::System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")]
         internal global::Devart.Data.SQLite.SQLiteConnection Connection {
@@ -52,10 +50,42 @@ namespace Baustellensicherung.BaustellensicherungDataSetTableAdapters {
             }
             set {
                 this._connection = value;
+                if ((this.Adapter.InsertCommand != null)) {
+                    this.Adapter.InsertCommand.Connection = value;
+                }
+                if ((this.Adapter.DeleteCommand != null)) {
+                    this.Adapter.DeleteCommand.Connection = value;
+                }
+                if ((this.Adapter.UpdateCommand != null)) {
+                    this.Adapter.UpdateCommand.Connection = value;
+                }
                 for (int i = 0; (i < this.CommandCollection.Length); i = (i + 1)) {
                     if ((this.CommandCollection[i] != null)) {
                         this.CommandCollection[i].Connection = value;
                     }
+                }
+            }
+        }
+        
+        [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
+        [global::System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")]
+        internal global::System.Data.Common.DbTransaction Transaction {
+            get {
+                return this._transaction;
+            }
+            set {
+                this._transaction = value;
+                for (int i = 0; (i < this.CommandCollection.Length); i = (i + 1)) {
+                    this.CommandCollection[i].Transaction = this._transaction;
+                }
+                if ((this.Adapter.DeleteCommand != null)) {
+                    this.Adapter.DeleteCommand.Transaction = this._transaction;
+                }
+                if ((this.Adapter.InsertCommand != null)) {
+                    this.Adapter.InsertCommand.Transaction = this._transaction;
+                }
+                if ((this.Adapter.UpdateCommand != null)) {
+                    this.Adapter.UpdateCommand.Transaction = this._transaction;
                 }
             }
         }
@@ -80,6 +110,114 @@ namespace Baustellensicherung.BaustellensicherungDataSetTableAdapters {
             set {
                 this._clearBeforeFill = value;
             }
+        }
+        
+        [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
+        [global::System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")]
+        private void InitAdapter() {
+            this._adapter = new global::Devart.Data.SQLite.SQLiteDataAdapter();
+            global::Devart.Data.SQLite.SQLiteParameter parameter;
+            this._adapter.DeleteCommand = new global::Devart.Data.SQLite.SQLiteCommand();
+            this._adapter.DeleteCommand.Connection = this.Connection;
+            // Rows are found by their key alone; the inputs and plan links of a block go first
+            // (TableAdapterManager), since the foreign keys refuse orphans.
+            this._adapter.DeleteCommand.CommandText = @"DELETE FROM ""main"".""Textbaustein"" WHERE (""ID_textbescheid"" = :Original_ID_textbescheid)";
+            this._adapter.DeleteCommand.CommandType = global::System.Data.CommandType.Text;
+            parameter = new global::Devart.Data.SQLite.SQLiteParameter();
+            parameter.ParameterName = "Original_ID_textbescheid";
+            parameter.DbType = global::System.Data.DbType.Int64;
+            parameter.SQLiteType = global::Devart.Data.SQLite.SQLiteType.Integer;
+            parameter.SourceColumn = "ID_textbescheid";
+            parameter.SourceVersion = global::System.Data.DataRowVersion.Original;
+            this._adapter.DeleteCommand.Parameters.Add(parameter);
+            this._adapter.InsertCommand = new global::Devart.Data.SQLite.SQLiteCommand();
+            this._adapter.InsertCommand.Connection = this.Connection;
+            // The key is written as given: the database takes the IDs the caller chose.
+            this._adapter.InsertCommand.CommandText = @"INSERT INTO ""main"".""Textbaustein"" (""ID_textbescheid"", ""Reihenfolge"", ""Titel"", ""Text"", ""Editierbar"", ""SpecialProperty"") VALUES (:ID_textbescheid, :Reihenfolge, :Titel, :Text, :Editierbar, :SpecialProperty)";
+            this._adapter.InsertCommand.CommandType = global::System.Data.CommandType.Text;
+            parameter = new global::Devart.Data.SQLite.SQLiteParameter();
+            parameter.ParameterName = "ID_textbescheid";
+            parameter.DbType = global::System.Data.DbType.Int64;
+            parameter.SQLiteType = global::Devart.Data.SQLite.SQLiteType.Integer;
+            parameter.SourceColumn = "ID_textbescheid";
+            this._adapter.InsertCommand.Parameters.Add(parameter);
+            parameter = new global::Devart.Data.SQLite.SQLiteParameter();
+            parameter.ParameterName = "Reihenfolge";
+            parameter.DbType = global::System.Data.DbType.Int32;
+            parameter.SQLiteType = global::Devart.Data.SQLite.SQLiteType.Integer;
+            parameter.SourceColumn = "Reihenfolge";
+            this._adapter.InsertCommand.Parameters.Add(parameter);
+            parameter = new global::Devart.Data.SQLite.SQLiteParameter();
+            parameter.ParameterName = "Titel";
+            parameter.DbType = global::System.Data.DbType.String;
+            parameter.SQLiteType = global::Devart.Data.SQLite.SQLiteType.Text;
+            parameter.SourceColumn = "Titel";
+            this._adapter.InsertCommand.Parameters.Add(parameter);
+            parameter = new global::Devart.Data.SQLite.SQLiteParameter();
+            parameter.ParameterName = "Text";
+            parameter.DbType = global::System.Data.DbType.String;
+            parameter.SQLiteType = global::Devart.Data.SQLite.SQLiteType.Text;
+            parameter.SourceColumn = "Text";
+            this._adapter.InsertCommand.Parameters.Add(parameter);
+            parameter = new global::Devart.Data.SQLite.SQLiteParameter();
+            parameter.ParameterName = "Editierbar";
+            parameter.DbType = global::System.Data.DbType.Boolean;
+            parameter.SQLiteType = global::Devart.Data.SQLite.SQLiteType.Integer;
+            parameter.SourceColumn = "Editierbar";
+            this._adapter.InsertCommand.Parameters.Add(parameter);
+            parameter = new global::Devart.Data.SQLite.SQLiteParameter();
+            parameter.ParameterName = "SpecialProperty";
+            parameter.DbType = global::System.Data.DbType.Int32;
+            parameter.SQLiteType = global::Devart.Data.SQLite.SQLiteType.Integer;
+            parameter.SourceColumn = "SpecialProperty";
+            this._adapter.InsertCommand.Parameters.Add(parameter);
+            this._adapter.UpdateCommand = new global::Devart.Data.SQLite.SQLiteCommand();
+            this._adapter.UpdateCommand.Connection = this.Connection;
+            this._adapter.UpdateCommand.CommandText = @"UPDATE ""main"".""Textbaustein"" SET ""ID_textbescheid"" = :ID_textbescheid, ""Reihenfolge"" = :Reihenfolge, ""Titel"" = :Titel, ""Text"" = :Text, ""Editierbar"" = :Editierbar, ""SpecialProperty"" = :SpecialProperty WHERE (""ID_textbescheid"" = :Original_ID_textbescheid)";
+            this._adapter.UpdateCommand.CommandType = global::System.Data.CommandType.Text;
+            parameter = new global::Devart.Data.SQLite.SQLiteParameter();
+            parameter.ParameterName = "ID_textbescheid";
+            parameter.DbType = global::System.Data.DbType.Int64;
+            parameter.SQLiteType = global::Devart.Data.SQLite.SQLiteType.Integer;
+            parameter.SourceColumn = "ID_textbescheid";
+            this._adapter.UpdateCommand.Parameters.Add(parameter);
+            parameter = new global::Devart.Data.SQLite.SQLiteParameter();
+            parameter.ParameterName = "Reihenfolge";
+            parameter.DbType = global::System.Data.DbType.Int32;
+            parameter.SQLiteType = global::Devart.Data.SQLite.SQLiteType.Integer;
+            parameter.SourceColumn = "Reihenfolge";
+            this._adapter.UpdateCommand.Parameters.Add(parameter);
+            parameter = new global::Devart.Data.SQLite.SQLiteParameter();
+            parameter.ParameterName = "Titel";
+            parameter.DbType = global::System.Data.DbType.String;
+            parameter.SQLiteType = global::Devart.Data.SQLite.SQLiteType.Text;
+            parameter.SourceColumn = "Titel";
+            this._adapter.UpdateCommand.Parameters.Add(parameter);
+            parameter = new global::Devart.Data.SQLite.SQLiteParameter();
+            parameter.ParameterName = "Text";
+            parameter.DbType = global::System.Data.DbType.String;
+            parameter.SQLiteType = global::Devart.Data.SQLite.SQLiteType.Text;
+            parameter.SourceColumn = "Text";
+            this._adapter.UpdateCommand.Parameters.Add(parameter);
+            parameter = new global::Devart.Data.SQLite.SQLiteParameter();
+            parameter.ParameterName = "Editierbar";
+            parameter.DbType = global::System.Data.DbType.Boolean;
+            parameter.SQLiteType = global::Devart.Data.SQLite.SQLiteType.Integer;
+            parameter.SourceColumn = "Editierbar";
+            this._adapter.UpdateCommand.Parameters.Add(parameter);
+            parameter = new global::Devart.Data.SQLite.SQLiteParameter();
+            parameter.ParameterName = "SpecialProperty";
+            parameter.DbType = global::System.Data.DbType.Int32;
+            parameter.SQLiteType = global::Devart.Data.SQLite.SQLiteType.Integer;
+            parameter.SourceColumn = "SpecialProperty";
+            this._adapter.UpdateCommand.Parameters.Add(parameter);
+            parameter = new global::Devart.Data.SQLite.SQLiteParameter();
+            parameter.ParameterName = "Original_ID_textbescheid";
+            parameter.DbType = global::System.Data.DbType.Int64;
+            parameter.SQLiteType = global::Devart.Data.SQLite.SQLiteType.Integer;
+            parameter.SourceColumn = "ID_textbescheid";
+            parameter.SourceVersion = global::System.Data.DataRowVersion.Original;
+            this._adapter.UpdateCommand.Parameters.Add(parameter);
         }
         
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
@@ -110,6 +248,13 @@ namespace Baustellensicherung.BaustellensicherungDataSetTableAdapters {
             }
             int returnValue = this.Adapter.Fill(dataTable);
             return returnValue;
+        }
+        
+        [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
+        [global::System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")]
+        [global::System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter")]
+        public virtual int Update(global::System.Data.DataRow[] dataRows) {
+            return this.Adapter.Update(dataRows);
         }
     }
 }

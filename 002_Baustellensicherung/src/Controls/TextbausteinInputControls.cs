@@ -1,11 +1,12 @@
 using DevComponents.DotNetBar.Controls;
+using TalviNo;
 
 namespace Baustellensicherung.Controls
 {
     // Input controls of a text block in BescheidAntragForm. Reihenfolge is the index of the
     // placeholder the input fills; IDTextbausteinEingabe the TextbausteinEingabe row it stands for.
 
-    public class TextbausteinInputComboBoxEx : ComboBoxEx
+    public class TextbausteinInputComboBoxEx : ToolTipComboBoxEx
     {
         public int Reihenfolge { get; set; }
 

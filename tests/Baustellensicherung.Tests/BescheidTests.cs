@@ -1,0 +1,178 @@
+using System;
+using System.Collections.Generic;
+using System.Drawing;
+using System.Drawing.Imaging;
+using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Runtime.ExceptionServices;
+using System.Windows.Forms;
+using Baustellensicherung.AdressenDataSetTableAdapters;
+using DevComponents.DotNetBar;
+using PdfSharp.Pdf;
+using PdfSharp.Pdf.Content;
+using PdfSharp.Pdf.Content.Objects;
+using PdfSharp.Pdf.IO;
+using Xunit;
+
+namespace Baustellensicherung.Tests
+{
+    public class BescheidTests : DataFolder
+    {
+        private static T Field<T>(object owner, string name)
+        {
+            return (T)owner.GetType().GetField(name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(owner);
+        }
+
+        private static IEnumerable<string> Strings(CObject content)
+        {
+            if (content is CString text)
+                return new[] { text.Value };
+            if (content is COperator op)
+                return op.Operands.SelectMany(Strings);
+            return content is CSequence sequence ? sequence.SelectMany(Strings) : Enumerable.Empty<string>();
+        }
+
+        /// <summary>
+        /// The main window with a plan chosen: "4. Bescheidantrag generieren" opens BescheidAntragForm,
+        /// which refuses OK while a chosen text block lacks its input; filled in, OK leads through the
+        /// save dialog to a PDF with the applicant (and logo), the authority, the filled texts and the plan.
+        /// </summary>
+        [Fact]
+        public void BescheidantragBecomesAPdf()
+        {
+            Copy();
+            byte[] logo;
+            using (Bitmap bitmap = new Bitmap(60, 20))
+            using (MemoryStream stream = new MemoryStream())
+            {
+                Graphics.FromImage(bitmap).Clear(Color.Red);
+                bitmap.Save(stream, ImageFormat.Png);
+                logo = stream.ToArray();
+            }
+            var antragsteller = new AntragstellerTableAdapter { Connection = Connect(DatabaseType.Adressen) };
+            antragsteller.Insert("Eva", "Prüfer", "Prüfbau GmbH", "Teststraße", "1", 4020, "Linz", logo, 1.5m);
+            long antragstellerID = antragsteller.GetData().Single(x => (string)x["Firma"] == "Prüfbau GmbH").ID_antragsteller;
+            var behoerde = new AdresseTableAdapter { Connection = Connect(DatabaseType.Adressen) };
+            behoerde.Insert("Stadtamt Teststadt", "Karl", "Amtmann", "Hauptplatz", 4600, "Teststadt", "7", "Herr");
+            long behoerdeID = behoerde.GetData().Single(x => (string)x["Bezeichnung"] == "Stadtamt Teststadt").ID_adresse;
+
+            string pdf = System.IO.Path.Combine(Path, "Antrag.pdf");
+            var messages = new List<string>();
+            var answered = new List<Form>();
+            Exception failure = null;
+            bool started = false, refused = false;
+            using (PlanGenerationForm form = new PlanGenerationForm(""))
+            using (Timer timer = new Timer { Interval = 200 })
+            {
+                timer.Tick += (s, e) =>
+                {
+                    foreach (Form dialog in Application.OpenForms.Cast<Form>().Where(f => f.Modal && f.Visible && !answered.Contains(f)).ToList())
+                    {
+                        answered.Add(dialog);
+                        var controls = Modal(dialog).ToList();
+                        if (dialog is BescheidAntragForm bescheid)
+                        {
+                            try
+                            {
+                                BindingSource a = Field<BindingSource>(bescheid, "antragstellerBindingSource");
+                                a.Position = a.Find("ID_antragsteller", antragstellerID);
+                                BindingSource b = Field<BindingSource>(bescheid, "adresseBindingSource");
+                                b.Position = b.Find("ID_adresse", behoerdeID);
+                                var blocks = Field<List<Textbaustein>>(bescheid, "lstTextbaustein");
+                                Textbaustein regelung = blocks.Single(x => x.TextbausteinDataRow.Titel == "Verkehrsregelung");
+                                Textbaustein haltestelle = blocks.Single(x => x.TextbausteinDataRow.Titel == "Öffentlicher Verkehr");
+                                regelung.CheckBox.Checked = true;
+                                haltestelle.CheckBox.Checked = true;
+                                haltestelle.LstTextBoxes[0].Text = "Prüfplatz";
+                                haltestelle.LstTextBoxes[1].Text = "12";
+
+                                Field<ButtonX>(bescheid, "btnOK").PerformClick();
+                                refused = bescheid.Visible && messages.Any(m => m.Contains("nicht bei allen Textbausteinen vollständig"));
+
+                                regelung.LstCombos[0].SelectedIndex = 1;
+                                Field<ButtonX>(bescheid, "btnOK").PerformClick();
+                            }
+                            catch (Exception ex)
+                            {
+                                failure = ex;
+                                bescheid.Close();
+                            }
+                        }
+                        else if (controls.OfType<ComboBox>().Any(c => c.GetType() == typeof(ComboBox)) && controls.OfType<Button>().Any(x => x.Text.Replace("&", "") == "Save"))
+                        {
+                            // The save dialog takes the file name and is accepted.
+                            controls.OfType<ComboBox>().First(c => c.GetType() == typeof(ComboBox)).Text = pdf;
+                            controls.OfType<Button>().First(x => x.Text.Replace("&", "") == "Save").PerformClick();
+                        }
+                        else
+                        {
+                            // Messages (the refusal, no PDF viewer here, save changes?) are answered with No.
+                            messages.Add(string.Join(" ", controls.Select(c => c.Text)));
+                            dialog.DialogResult = DialogResult.No;
+                        }
+                    }
+                    if (form.Visible && !started)
+                    {
+                        started = true;
+                        form.BeginInvoke((Action)(() =>
+                        {
+                            Field<Control>(form, "tbBeschreibung").Text = "Kanalsanierung Prüfgasse";
+                            Field<NumericUpDown>(form, "iiPLZ").Value = 4020;
+                            Field<Control>(form, "tbOrt").Text = "Linz";
+                            Field<Control>(form, "tbRoadname").Text = "Prüfgasse";
+                            Field<Control>(form, "tbKreuzungFrom").Text = "Kirchplatz";
+                            Field<Control>(form, "tbKreuzungTo").Text = "Bahnhof";
+                            Field<NumericUpDown>(form, "diLengthBaufeld").Value = 40;
+                            Field<NumericUpDown>(form, "diWidthBaufeld").Value = 3;
+                            Field<NumericUpDown>(form, "diBreiteStrasse").Value = 7;
+                            Field<NumericUpDown>(form, "diBreiteRestfahrbahn").Value = 4;
+                            Field<Control>(form, "tbBaufuehrerName").Text = "Max Muster";
+                            Field<Control>(form, "tbBaufuehrerTelefon").Text = "0664 1234";
+                            Field<Control>(form, "tbBaufuehrerTelefonArbeitsfrei").Text = "0664 5678";
+                            // The plan: a short stationary site in the open country, RP_K1 and RP_K7.
+                            Field<ComboBox>(form, "comboDauer").SelectedItem = Field<object>(form, "ciShortDuration");
+                            Field<ComboBox>(form, "comboWanderbaustelle").SelectedItem = Field<object>(form, "ciStationaer");
+                            Field<ComboBox>(form, "comboLage").SelectedItem = Field<object>(form, "ciFreiland");
+                            try
+                            {
+                                typeof(BaseItem).GetMethod("OnViewClick", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(Field<ButtonItem>(form, "btnCreateBescheid"), null);
+                            }
+                            catch (Exception ex)
+                            {
+                                failure = failure ?? ex;
+                            }
+                            form.Close();
+                        }));
+                    }
+                };
+                timer.Start();
+                Application.Run(form);
+            }
+            if (failure != null)
+            {
+                ExceptionDispatchInfo.Capture(failure is TargetInvocationException ? failure.InnerException : failure).Throw();
+            }
+            Assert.True(refused);
+
+            PdfDocument document = PdfReader.Open(pdf, PdfDocumentOpenMode.Import);
+            string text = string.Join(" ", document.Pages.Cast<PdfPage>().SelectMany(p => Strings(ContentReader.ReadContent(p))));
+            Assert.Contains("Prüfbau GmbH Eva Prüfer Teststraße 1 4020 Linz", text);
+            Assert.Contains("Stadtamt Teststadt z. H. Herr Karl Amtmann Hauptplatz 7 4600 Teststadt", text);
+            Assert.Contains("Der Verkehr wird im Bereich der Arbeitsstelle durch Verkehrszeichen geregelt.", text);
+            Assert.Contains("Die Haltestelle Prüfplatz der Linie 12 wird für die Dauer der Arbeiten verlegt.", text);
+
+            // The logo on the first page, the plan K1 drawn on a page of its own.
+            Assert.NotNull(document.Pages[0].Resources.Elements.GetDictionary("/XObject"));
+            PdfPage plan = document.Pages.Cast<PdfPage>().Single(p => Strings(ContentReader.ReadContent(p)).Any(x => x.StartsWith("Regelplan K1 ")));
+            PdfDictionary images = plan.Resources.Elements.GetDictionary("/XObject");
+            byte[] pixels = images.Elements.Keys.Select(k => images.Elements.GetDictionary(k)).Single(x => x.Elements.GetName("/SMask") != null || x.Elements.GetDictionary("/SMask") != null).Stream.UnfilteredValue;
+            Assert.Contains(pixels, x => x < 200);
+        }
+
+        private static IEnumerable<Control> Modal(Control parent)
+        {
+            return parent.Controls.Cast<Control>().SelectMany(c => new[] { c }.Concat(Modal(c)));
+        }
+    }
+}

@@ -1,0 +1,230 @@
+using System;
+using System.Diagnostics;
+using System.Linq;
+using System.Net;
+using System.Reflection;
+using System.Runtime.ExceptionServices;
+using System.Windows.Forms;
+using Baustellensicherung.AdressenDataSetTableAdapters;
+using Baustellensicherung.BaustellensicherungDataSetTableAdapters;
+using Baustellensicherung.Utilities;
+using GMap.NET.MapProviders;
+using Xunit;
+
+namespace Baustellensicherung.Tests
+{
+    /// <summary>
+    /// Each dialog opened from its caller in the running main window and driven as a user would,
+    /// from a timer, since the caller waits in ShowDialog.
+    /// </summary>
+    public class DialogTests : DataFolder
+    {
+        private static T Field<T>(object owner, string name)
+        {
+            return (T)owner.GetType().GetField(name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(owner);
+        }
+
+        private static T Find<T>(Control parent, string name) where T : Control
+        {
+            return (T)parent.Controls.Find(name, true).Single();
+        }
+
+        /// <summary>
+        /// Clicks OK and checks the dialog stayed open with an error at the empty field.
+        /// </summary>
+        private static void AssertRefused(Form dialog, string emptyField)
+        {
+            Find<Button>(dialog, "btnOK").PerformClick();
+            Assert.True(dialog.Visible);
+            Assert.NotEqual("", Field<ErrorProvider>(dialog, "errorProvider").GetError(Find<Control>(dialog, emptyField)));
+        }
+
+        /// <summary>
+        /// Starts the main window as Program.Main does after the licence check, calls the button
+        /// handler of the caller once the window is up, and hands the dialog of type T to drive.
+        /// After the handler returned, afterwards sees the window. Other dialogs (the licence
+        /// expiry warning) are answered with No.
+        /// </summary>
+        private void Run<T>(string handler, Action<T> drive, Action<PlanGenerationForm> afterwards = null, Action<PlanGenerationForm> before = null) where T : Form
+        {
+            Copy();
+            Exception failure = null;
+            bool shown = false, started = false, driven = false;
+            Stopwatch watch = Stopwatch.StartNew();
+            using (PlanGenerationForm form = new PlanGenerationForm(""))
+            using (Timer timer = new Timer { Interval = 200 })
+            {
+                timer.Tick += (s, e) =>
+                {
+                    var dialogs = Application.OpenForms.Cast<Form>().Where(f => f != form && f.Modal).ToList();
+                    foreach (Form dialog in dialogs)
+                    {
+                        if (dialog is T own && !driven)
+                        {
+                            driven = true;
+                            try
+                            {
+                                drive(own);
+                            }
+                            catch (Exception ex)
+                            {
+                                failure = ex;
+                            }
+                            dialog.Close();
+                        }
+                        else if (!(dialog is T) || watch.Elapsed.TotalSeconds > 30)
+                        {
+                            dialog.DialogResult = DialogResult.No;
+                        }
+                    }
+                    if (shown && !started && dialogs.Count == 0)
+                    {
+                        started = true;
+                        form.BeginInvoke((Action)(() =>
+                        {
+                            try
+                            {
+                                before?.Invoke(form);
+                                typeof(PlanGenerationForm).GetMethod(handler, BindingFlags.NonPublic | BindingFlags.Instance)
+                                                          .Invoke(form, new object[] { form, EventArgs.Empty });
+                                afterwards?.Invoke(form);
+                            }
+                            catch (Exception ex)
+                            {
+                                failure = failure ?? ex;
+                            }
+                            form.Close();
+                        }));
+                    }
+                };
+                form.Shown += (s, e) => shown = true;
+                timer.Start();
+                Application.Run(form);
+            }
+            if (failure != null)
+            {
+                ExceptionDispatchInfo.Capture(failure is TargetInvocationException ? failure.InnerException : failure).Throw();
+            }
+            Assert.True(driven);
+        }
+
+        [Fact]
+        public void StammdatenFormSavesANewAuthority()
+        {
+            Run<StammdatenForm>("btnStammdaten_Click", dialog =>
+            {
+                Find<Button>(dialog, "btnNewAdresse").PerformClick();
+                AssertRefused(dialog, "bezeichnungTextBoxX");
+
+                Find<Control>(dialog, "bezeichnungTextBoxX").Text = "Stadtamt Teststadt";
+                Find<Control>(dialog, "strasseTextBoxX").Text = "Hauptplatz";
+                Find<Control>(dialog, "hausnummerTextBoxX").Text = "7";
+                Find<Control>(dialog, "ortTextBoxX").Text = "Teststadt";
+                Find<Button>(dialog, "btnOK").PerformClick();
+                Assert.Equal(DialogResult.OK, dialog.DialogResult);
+            });
+
+            var row = new AdresseTableAdapter { Connection = Connect(DatabaseType.Adressen) }.GetData()
+                .Single(x => (string)x["Bezeichnung"] == "Stadtamt Teststadt");
+            Assert.Equal(new object[] { "Hauptplatz", "7", "Teststadt" }, new[] { row["Strasse"], row["Hausnummer"], row["Ort"] });
+        }
+
+        [Fact]
+        public void TextbausteinFormSavesANewTextBlockWithInputAndPlan()
+        {
+            long regelplan = 0;
+            Run<TextbausteinForm>("btnTextbausteineVerwaltung_Click", dialog =>
+            {
+                Find<Button>(dialog, "btnNew").PerformClick();
+                AssertRefused(dialog, "titelTextBoxX");
+
+                Find<Control>(dialog, "titelTextBoxX").Text = "Prüfbaustein";
+                Find<Control>(dialog, "textTextBoxX").Text = "Die Zufahrt {0} bleibt frei.";
+                Find<Button>(dialog, "btnNewEingabe").PerformClick();
+                Find<CheckedListBox>(dialog, "lstRegelplaene").SetItemChecked(0, true);
+                regelplan = Field<System.Collections.Generic.List<long>>(dialog, "lstRegelplanIDs")[0];
+                Find<Button>(dialog, "btnOK").PerformClick();
+                Assert.Equal(DialogResult.OK, dialog.DialogResult);
+            });
+
+            var ds = new BaustellensicherungDataSet();
+            new TextbausteinTableAdapter { Connection = Connect(DatabaseType.ABS) }.Fill(ds.Textbaustein);
+            new TextbausteinEingabeTableAdapter { Connection = Connect(DatabaseType.ABS) }.Fill(ds.TextbausteinEingabe);
+            new Regelplan_TextbausteinTableAdapter { Connection = Connect(DatabaseType.ABS) }.Fill(ds.Regelplan_Textbaustein);
+            var row = ds.Textbaustein.Single(x => x.Titel == "Prüfbaustein");
+            Assert.Equal("Die Zufahrt {0} bleibt frei.", row.Text);
+            Assert.Single(row.GetTextbausteinEingabeRows());
+            Assert.Equal(regelplan, row.GetRegelplan_TextbausteinRows().Single().FID_regelplan);
+        }
+
+        [Fact]
+        public void OptionFormSetsTheMapProxy()
+        {
+            try
+            {
+                Run<OptionForm>("btnOptions_Click", dialog =>
+                {
+                    Find<CheckBox>(dialog, "rbProxyServerManualSettings").Checked = true;
+                    Find<Control>(dialog, "serverNameTextBoxX").Text = "";
+                    AssertRefused(dialog, "serverNameTextBoxX");
+
+                    Find<Control>(dialog, "serverNameTextBoxX").Text = "127.0.0.1";
+                    Find<NumericUpDown>(dialog, "serverPortIntegerInput").Value = 3128;
+                    Find<Button>(dialog, "btnOK").PerformClick();
+                },
+                form => Assert.Equal(new Uri("http://127.0.0.1:3128/"), ((WebProxy)GMapProvider.WebProxy).Address));
+                Assert.Equal(ProxyOption.ProxyServerManualSettings, Properties.Settings.Default.OptionsMapProxy);
+            }
+            finally
+            {
+                Properties.Settings.Default.OptionsMapProxy = ProxyOption.NoProxyServer;
+                Properties.Settings.Default.Save();
+                GMapProvider.WebProxy = null;
+            }
+        }
+
+        [Fact]
+        public void InfoFormShowsTheVersion()
+        {
+            Run<InfoForm>("btnInfoInfo_Click", dialog =>
+            {
+                Assert.Equal("Version " + Utils.GetVersion(3), Find<Control>(dialog, "lblVersion").Text);
+                Find<Button>(dialog, "btnOK").PerformClick();
+            });
+        }
+
+        [Fact]
+        public void PLZSelectionFormSetsTheChosenTown()
+        {
+            string ort = null;
+            Run<PLZSelectionForm>("iiPLZ_ButtonCustomClick", dialog =>
+            {
+                AssertRefused(dialog, "selectionComboBoxEx");
+
+                ComboBox towns = Find<ComboBox>(dialog, "selectionComboBoxEx");
+                Assert.Equal(3, towns.Items.Count);
+                towns.SelectedIndex = 1;
+                ort = (string)towns.SelectedItem;
+                Find<Button>(dialog, "btnOK").PerformClick();
+            },
+            form => Assert.Equal(ort, Field<Control>(form, "tbOrt").Text),
+            // 4210 stands for three towns in PLZ.db.
+            form => Field<NumericUpDown>(form, "iiPLZ").Value = 4210);
+        }
+
+        [Fact]
+        public void SetPlanScaleFormSetsTheMapScale()
+        {
+            Run<SetPlanScaleForm>("btnSetScale_Click", dialog =>
+            {
+                NumericUpDown scale = Find<NumericUpDown>(dialog, "mapScaleIntegerInput");
+                scale.Text = "";
+                AssertRefused(dialog, "mapScaleIntegerInput");
+
+                scale.Text = "2500";
+                Find<Button>(dialog, "btnOK").PerformClick();
+            },
+            form => Assert.Equal(2500, Field<GMapEnhanced.Map>(form, "map").ScaleFactor));
+        }
+    }
+}
