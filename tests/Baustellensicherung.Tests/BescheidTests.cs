@@ -71,6 +71,8 @@ namespace Baustellensicherung.Tests
                     {
                         answered.Add(dialog);
                         var controls = Modal(dialog).ToList();
+                        ComboBox fileName = controls.OfType<ComboBox>().FirstOrDefault(c => c.GetType() == typeof(ComboBox) && c.DropDownStyle == ComboBoxStyle.DropDown);
+                        Button save = controls.OfType<Button>().FirstOrDefault(x => x.Text.Replace("&", "") == "Save");
                         if (dialog is BescheidAntragForm bescheid)
                         {
                             try
@@ -99,11 +101,10 @@ namespace Baustellensicherung.Tests
                                 bescheid.Close();
                             }
                         }
-                        else if (controls.OfType<ComboBox>().Any(c => c.GetType() == typeof(ComboBox)) && controls.OfType<Button>().Any(x => x.Text.Replace("&", "") == "Save"))
+                        else if (fileName != null && save != null)
                         {
-                            // The save dialog takes the file name and is accepted.
-                            controls.OfType<ComboBox>().First(c => c.GetType() == typeof(ComboBox)).Text = pdf;
-                            controls.OfType<Button>().First(x => x.Text.Replace("&", "") == "Save").PerformClick();
+                            fileName.Text = pdf;
+                            save.PerformClick();
                         }
                         else
                         {
@@ -112,7 +113,7 @@ namespace Baustellensicherung.Tests
                             dialog.DialogResult = DialogResult.No;
                         }
                     }
-                    if (form.Visible && !started)
+                    if (form.Visible && !started && !Application.OpenForms.Cast<Form>().Any(f => f.Modal))
                     {
                         started = true;
                         form.BeginInvoke((Action)(() =>
@@ -166,7 +167,7 @@ namespace Baustellensicherung.Tests
             Assert.NotNull(document.Pages[0].Resources.Elements.GetDictionary("/XObject"));
             PdfPage plan = document.Pages.Cast<PdfPage>().Single(p => Strings(ContentReader.ReadContent(p)).Any(x => x.StartsWith("Regelplan K1 ")));
             PdfDictionary images = plan.Resources.Elements.GetDictionary("/XObject");
-            byte[] pixels = images.Elements.Keys.Select(k => images.Elements.GetDictionary(k)).Single(x => x.Elements.GetName("/SMask") != null || x.Elements.GetDictionary("/SMask") != null).Stream.UnfilteredValue;
+            byte[] pixels = images.Elements.GetDictionary(images.Elements.Keys.Single()).Stream.UnfilteredValue;
             Assert.Contains(pixels, x => x < 200);
         }
 

@@ -36,6 +36,8 @@ Friend Module Datenbank
 
     ''' <summary>A well-formed key (six blocks of five key letters) that no licence matches.</summary>
     Friend Const Lizenzkey As String = "HXRFA-SUKCL-HXRFA-SUKCL-HXRFA-SUKCL"
+    ''' <summary>Well-formed as well, and its expiry date reads as a date.</summary>
+    Friend Const Freischaltung As String = "XHXHH-SUKCL-HXRFA-SUKCL-HXRFA-HHHHH"
 
     ''' <summary>As at a first start: clsLizenzStart makes the database, its wizard is cancelled.</summary>
     Friend Sub Vorbereiten()
@@ -49,8 +51,8 @@ Friend Module Datenbank
 
     ''' <summary>Stores a licence row whose keys do not belong together, as a revoked licence leaves it.</summary>
     Friend Sub LizenzEintragen()
-        Abfrage("INSERT INTO staLizenzen (IDLizenzen, Lizenznummer, Name, Ort, Lizenzkey, Registrierung, Freischaltung) VALUES (@p0, 1, 'Muster Bau GmbH', 'Graz', @p1, @p1, @p1)",
-                Guid.NewGuid.ToString(), Lizenzkey)
+        Abfrage("INSERT INTO staLizenzen (IDLizenzen, Lizenznummer, Name, Ort, Lizenzkey, Registrierung, Freischaltung) VALUES (@p0, 1, 'Muster Bau GmbH', 'Graz', @p1, @p1, @p2)",
+                Guid.NewGuid.ToString(), Lizenzkey, Freischaltung)
     End Sub
 
     ''' <summary>Runs SQL on the licence database; werte(i) is the parameter @p<i>.</summary>

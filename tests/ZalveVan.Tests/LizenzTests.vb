@@ -93,7 +93,7 @@ Public Class LizenzTests
 
         Assert.Equal(LicenseServer.Server.ReAktivateLicenseRefusal, strZeile)
         Assert.False(renew.CurrentLizenzRenew)
-        Assert.Equal(Lizenzkey, Abfrage("SELECT Freischaltung FROM staLizenzen").Rows.Cast(Of DataRow).Single()(0))
+        Assert.Equal(Freischaltung, Abfrage("SELECT Freischaltung FROM staLizenzen").Rows.Cast(Of DataRow).Single()(0))
     End Sub
 
     <Fact>
