@@ -12,8 +12,17 @@ Public Class LizenzUmgebung
 
     Public ReadOnly Server As LicenseServer.Server = LicenseServer.Server.Start(0)
     Private ReadOnly strGesichert As String = Datenbank.Ordner & ".vor-tests"
+    ' The licence folder is shared with the program's start test in another test process.
+    Private ReadOnly sperre As New FileStream(Path.Combine(Path.GetTempPath(), "FSVABS.lock"), FileMode.OpenOrCreate)
 
     Public Sub New()
+        Do
+            Try
+                sperre.Lock(0, 1) : Exit Do
+            Catch ex As IOException
+                Threading.Thread.Sleep(200)
+            End Try
+        Loop
         Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & Server.Port)
         If Directory.Exists(Datenbank.Ordner) Then Directory.Move(Datenbank.Ordner, strGesichert)
     End Sub
@@ -22,6 +31,7 @@ Public Class LizenzUmgebung
         Server.Dispose()
         If Directory.Exists(Datenbank.Ordner) Then Directory.Delete(Datenbank.Ordner, True)
         If Directory.Exists(strGesichert) Then Directory.Move(strGesichert, Datenbank.Ordner)
+        sperre.Dispose()
     End Sub
 End Class
 
