@@ -194,9 +194,10 @@ namespace SydeLio {
         RechtsIn = 5,
         Unbekannt = 6,
         nix = 7,
-        TROTZ = 8,
-        VOR = 9,
-        HINTER = 10
+        // The decision tree of the main window names the three site positions so.
+        TROTZ = Freiland,
+        VOR = Ortsgebiet,
+        HINTER = OrtUndFreiland
     }
 
     /// <summary>

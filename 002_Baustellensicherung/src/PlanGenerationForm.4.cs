@@ -28,6 +28,8 @@ public partial class PlanGenerationForm : Office2007RibbonForm
             // the checks at the end of the method, such as the footnote check, always see a fresh
             // list.
             ResetRegelplanSelection(false);
+            // The junction radios set below would otherwise run the tree again in the middle.
+            bCallEventHandler = false;
             cbBehelfsfahrbahn.Visible = false;
             object selectedItem = comboRestfahrbahn.SelectedItem;
             // HINTER matches both conditions, so it adds the TROTZ and the VOR plan. Because VOR
@@ -200,6 +202,7 @@ public partial class PlanGenerationForm : Office2007RibbonForm
                     lstCurrentRegelplans.Add(Regelplan.L_2_RECHTS_STRASSENEINMUENDUNG_AMPEL);
                 }
             }
+            bCallEventHandler = true;
             SetRegelplanFilterAndFussnoten();
         }
     }

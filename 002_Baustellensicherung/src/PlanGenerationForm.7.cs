@@ -182,7 +182,7 @@ namespace Baustellensicherung
             }
             else
             {
-                this.rbQuerformat.Checked = false;
+                this.rbHochformat.Checked = true;
             }
             if (this.baustellenSettings.MapShowTooltips)
             {
@@ -569,8 +569,8 @@ namespace Baustellensicherung
         }
 
         /// <summary>
-        /// Only an empty proxy server changes OptionsMapProxy. A non-empty server sets the proxy
-        /// object and credentials used by the map providers.
+        /// Only an empty proxy server changes OptionsMapProxy and reapplies it. A non-empty server
+        /// sets the proxy object and credentials used by the map providers.
         /// </summary>
         private void SetMapProxySettings(ZalveVan.clsLizenzProxy proxyForm)
         {
@@ -579,6 +579,7 @@ namespace Baustellensicherung
                 if (string.IsNullOrEmpty(proxyForm.ProxyServer))
                 {
                     Properties.Settings.Default.OptionsMapProxy = Utilities.ProxyOption.NoProxyServer;
+                    this.SetMapProxy();
                 }
                 else
                 {
@@ -606,10 +607,8 @@ namespace Baustellensicherung
             {
                 MessageBoxEx.Show("Fehler beim Anwenden der Proxyeinstellungen:\r\n" + ex.Message, "FSV-ABS", MessageBoxButtons.OK, MessageBoxIcon.Error);
             }
-            // Settings are saved and the map proxy is reapplied even when building the proxy
-            // threw.
+            // Settings are saved even when building the proxy threw.
             Properties.Settings.Default.Save();
-            this.SetMapProxy();
         }
 
         /// <summary>

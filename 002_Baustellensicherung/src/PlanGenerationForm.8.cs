@@ -29,6 +29,7 @@ namespace Baustellensicherung
 		}
 		private void btnInfoHilfe_Click(object sender, EventArgs e)
 		{
+			btnShowChecklistPDF_Click(sender, e);
 		}
 		private void btnInfoHomepage_Click(object sender, EventArgs e)
 		{

@@ -117,8 +117,8 @@ namespace Baustellensicherung
             newAdresse["Hausnummer"] = "";
             newAdresse["Ort"] = "";
             newAdresse["Postleitzahl"] = 0;
-            this.adresseBindingSource.EndEdit();
-            this.adresseBindingSource.MoveLast();
+            newAdresse.EndEdit();
+            this.adresseBindingSource.Position = this.adresseBindingSource.Find("ID_adresse", newAdresse["ID_adresse"]);
             this.bezeichnungTextBoxX.Focus();
         }
 

@@ -113,8 +113,8 @@ namespace Baustellensicherung
             // 
             // textbausteinEingabeBindingSource
             // 
-            this.textbausteinEingabeBindingSource.DataMember = "FK_Textbaustein_TextbausteinEingabe";
-            this.textbausteinEingabeBindingSource.DataSource = this.textbausteinBindingSource;
+            this.textbausteinEingabeBindingSource.DataMember = "TextbausteinEingabe";
+            this.textbausteinEingabeBindingSource.DataSource = this.ds;
             // 
             // regelplanTableAdapter
             // 

@@ -44,6 +44,7 @@ namespace Baustellensicherung
 
             // Sorted here, as Mono's BindingSource takes no sort while it is being initialised.
             this.textbausteinBindingSource.Sort = "Reihenfolge";
+            this.textbausteinEingabeBindingSource.Sort = "Reigenfolge_gesamt, Reihenfolge";
 
             this.typColumn.DataSource = new[]
             {
@@ -93,8 +94,9 @@ namespace Baustellensicherung
         // ----------------------------------------------------------------------------
         private void textbausteinBindingSource_CurrentChanged(object sender, EventArgs e)
         {
-            // Checks the plans of the text block now shown.
+            // Shows the inputs and checks the plans of the text block now shown.
             long? id = CurrentTextbausteinID;
+            this.textbausteinEingabeBindingSource.Filter = "FID_textbaustein = " + (id ?? -1);
             bCallEventHandler = false;
             for (int i = 0; i < lstRegelplanIDs.Count; i++)
             {
@@ -111,13 +113,24 @@ namespace Baustellensicherung
             long? id = CurrentTextbausteinID;
             if (bCallEventHandler && id != null)
             {
+                string filter = $"FID_textbaustein = {id} AND FID_regelplan = {lstRegelplanIDs[e.Index]}";
                 if (e.NewValue == CheckState.Checked)
                 {
-                    this.ds.Regelplan_Textbaustein.Rows.Add(lstRegelplanIDs[e.Index], id);
+                    // A link removed in this session is still in the database, so it is restored
+                    // rather than added again.
+                    DataRow removed = this.ds.Regelplan_Textbaustein.Select(filter, "", DataViewRowState.Deleted).FirstOrDefault();
+                    if (removed != null)
+                    {
+                        removed.RejectChanges();
+                    }
+                    else
+                    {
+                        this.ds.Regelplan_Textbaustein.Rows.Add(lstRegelplanIDs[e.Index], id);
+                    }
                 }
                 else
                 {
-                    foreach (DataRow row in this.ds.Regelplan_Textbaustein.Select($"FID_textbaustein = {id} AND FID_regelplan = {lstRegelplanIDs[e.Index]}"))
+                    foreach (DataRow row in this.ds.Regelplan_Textbaustein.Select(filter))
                     {
                         row.Delete();
                     }
@@ -138,7 +151,7 @@ namespace Baustellensicherung
             newTextbaustein["Text"] = "";
             newTextbaustein["Editierbar"] = true;
             newTextbaustein["SpecialProperty"] = (int)TextbausteinOption.NoOption;
-            this.textbausteinBindingSource.EndEdit();
+            newTextbaustein.EndEdit();
             this.textbausteinBindingSource.Position = this.textbausteinBindingSource.Find("ID_textbescheid", id);
             this.titelTextBoxX.Focus();
         }
@@ -176,15 +189,8 @@ namespace Baustellensicherung
                 // A new input is a text field in a group of its own after the others.
                 int group = this.ds.TextbausteinEingabe.Where(x => x.RowState != DataRowState.Deleted && (long)x["FID_textbaustein"] == id)
                                                        .Select(x => x.Reigenfolge_gesamt).DefaultIfEmpty(0).Max() + 1;
-                var newEingabe = (DataRowView)this.textbausteinEingabeBindingSource.AddNew();
-                newEingabe["ID_textbaustein_eingabe"] = nextEingabeID++;
-                newEingabe["FID_textbaustein"] = id;
-                newEingabe["Typ"] = (int)InputTyp.SingleTextBox;
-                newEingabe["Text"] = "";
-                newEingabe["Reigenfolge_gesamt"] = group;
-                newEingabe["Reihenfolge"] = 1;
-                newEingabe["Erklaeung"] = "";
-                this.textbausteinEingabeBindingSource.EndEdit();
+                // Columns: ID, text block, type, text, group, order in the group, label.
+                this.ds.TextbausteinEingabe.Rows.Add(nextEingabeID++, id, (int)InputTyp.SingleTextBox, "", group, 1, "");
             }
         }
 

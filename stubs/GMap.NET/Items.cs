@@ -257,7 +257,7 @@ namespace GMap.NET.WindowsForms
         public void UpdateGraphicsPath()
         {
             path.Reset();
-            if (LocalPoints.Count > 1)
+            if (LocalPoints.Count > 2)
             {
                 path.AddPolygon(LocalPoints.ConvertAll(p => new Point((int)p.X, (int)p.Y)).ToArray());
             }

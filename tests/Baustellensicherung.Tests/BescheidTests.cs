@@ -65,11 +65,14 @@ namespace Baustellensicherung.Tests
             using (PlanGenerationForm form = new PlanGenerationForm(""))
             using (Timer timer = new Timer { Interval = 200 })
             {
+                int ticks = 0;
                 timer.Tick += (s, e) =>
                 {
+                    if (++ticks % 10 == 0) File.AppendAllText("/tmp/bt.log", "tick: " + string.Join(", ", Application.OpenForms.Cast<Form>().Select(f => f.GetType().Name + (f.Modal ? "(modal)" : "") + (f.Visible ? "(vis)" : ""))) + "\n");
                     foreach (Form dialog in Application.OpenForms.Cast<Form>().Where(f => f.Modal && f.Visible && !answered.Contains(f)).ToList())
                     {
                         answered.Add(dialog);
+                        File.AppendAllText("/tmp/bt.log", DateTime.Now.ToString("HH:mm:ss ") + dialog.GetType().FullName + " " + dialog.Text + " | " + string.Join(" ", Modal(dialog).Select(c => c.Text)) + "\n");
                         var controls = Modal(dialog).ToList();
                         ComboBox fileName = controls.OfType<ComboBox>().FirstOrDefault(c => c.GetType() == typeof(ComboBox) && c.DropDownStyle == ComboBoxStyle.DropDown);
                         Button save = controls.OfType<Button>().FirstOrDefault(x => x.Text.Replace("&", "") == "Save");
@@ -118,23 +121,40 @@ namespace Baustellensicherung.Tests
                         started = true;
                         form.BeginInvoke((Action)(() =>
                         {
-                            Field<Control>(form, "tbBeschreibung").Text = "Kanalsanierung Prüfgasse";
-                            Field<NumericUpDown>(form, "iiPLZ").Value = 4020;
-                            Field<Control>(form, "tbOrt").Text = "Linz";
-                            Field<Control>(form, "tbRoadname").Text = "Prüfgasse";
-                            Field<Control>(form, "tbKreuzungFrom").Text = "Kirchplatz";
-                            Field<Control>(form, "tbKreuzungTo").Text = "Bahnhof";
-                            Field<NumericUpDown>(form, "diLengthBaufeld").Value = 40;
-                            Field<NumericUpDown>(form, "diWidthBaufeld").Value = 3;
-                            Field<NumericUpDown>(form, "diBreiteStrasse").Value = 7;
-                            Field<NumericUpDown>(form, "diBreiteRestfahrbahn").Value = 4;
-                            Field<Control>(form, "tbBaufuehrerName").Text = "Max Muster";
-                            Field<Control>(form, "tbBaufuehrerTelefon").Text = "0664 1234";
-                            Field<Control>(form, "tbBaufuehrerTelefonArbeitsfrei").Text = "0664 5678";
                             // The plan: a short stationary site in the open country, RP_K1 and RP_K7.
                             Field<ComboBox>(form, "comboDauer").SelectedItem = Field<object>(form, "ciShortDuration");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<ComboBox>(form, \"comboDauer\").SelectedItem = Field<o\n");
                             Field<ComboBox>(form, "comboWanderbaustelle").SelectedItem = Field<object>(form, "ciStationaer");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<ComboBox>(form, \"comboWanderbaustelle\").SelectedItem\n");
                             Field<ComboBox>(form, "comboLage").SelectedItem = Field<object>(form, "ciFreiland");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<ComboBox>(form, \"comboLage\").SelectedItem = Field<ob\n");
+                            Field<Control>(form, "tbBeschreibung").Text = "Kanalsanierung Prüfgasse";
+                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbBeschreibung\").Text = \"Kanalsanie\n");
+                            Field<NumericUpDown>(form, "iiPLZ").Value = 4020;
+                            File.AppendAllText("/tmp/bt.log", "did: Field<NumericUpDown>(form, \"iiPLZ\").Value = 4020;\n");
+                            Field<Control>(form, "tbOrt").Text = "Linz";
+                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbOrt\").Text = \"Linz\";\n");
+                            Field<Control>(form, "tbRoadname").Text = "Prüfgasse";
+                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbRoadname\").Text = \"Prüfgasse\";\n");
+                            Field<Control>(form, "tbKreuzungFrom").Text = "Kirchplatz";
+                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbKreuzungFrom\").Text = \"Kirchplatz\n");
+                            Field<Control>(form, "tbKreuzungTo").Text = "Bahnhof";
+                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbKreuzungTo\").Text = \"Bahnhof\";\n");
+                            Field<NumericUpDown>(form, "diLengthBaufeld").Value = 40;
+                            File.AppendAllText("/tmp/bt.log", "did: Field<NumericUpDown>(form, \"diLengthBaufeld\").Value = 40;\n");
+                            Field<NumericUpDown>(form, "diWidthBaufeld").Value = 3;
+                            File.AppendAllText("/tmp/bt.log", "did: Field<NumericUpDown>(form, \"diWidthBaufeld\").Value = 3;\n");
+                            Field<NumericUpDown>(form, "diBreiteStrasse").Value = 7;
+                            File.AppendAllText("/tmp/bt.log", "did: Field<NumericUpDown>(form, \"diBreiteStrasse\").Value = 7;\n");
+                            Field<NumericUpDown>(form, "diBreiteRestfahrbahn").Value = 4;
+                            File.AppendAllText("/tmp/bt.log", "did: Field<NumericUpDown>(form, \"diBreiteRestfahrbahn\").Value =\n");
+                            Field<Control>(form, "tbBaufuehrerName").Text = "Max Muster";
+                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbBaufuehrerName\").Text = \"Max Must\n");
+                            Field<Control>(form, "tbBaufuehrerTelefon").Text = "0664 1234";
+                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbBaufuehrerTelefon\").Text = \"0664 \n");
+                            Field<Control>(form, "tbBaufuehrerTelefonArbeitsfrei").Text = "0664 5678";
+                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbBaufuehrerTelefonArbeitsfrei\").Tex\n");
+                            File.AppendAllText("/tmp/bt.log", "clicking\n");
                             try
                             {
                                 typeof(BaseItem).GetMethod("OnViewClick", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(Field<ButtonItem>(form, "btnCreateBescheid"), null);
@@ -143,17 +163,22 @@ namespace Baustellensicherung.Tests
                             {
                                 failure = failure ?? ex;
                             }
+                            File.AppendAllText("/tmp/bt.log", "closing\n");
                             form.Close();
+                            File.AppendAllText("/tmp/bt.log", "closed\n");
                         }));
                     }
                 };
                 timer.Start();
-                Application.Run(form);
+                File.AppendAllText("/tmp/bt.log", "run start\n");
+                try { Application.Run(form); } catch (Exception ex) { File.AppendAllText("/tmp/bt.log", "run threw " + ex + "\n"); throw; }
+                File.AppendAllText("/tmp/bt.log", "run returned\n");
             }
             if (failure != null)
             {
                 ExceptionDispatchInfo.Capture(failure is TargetInvocationException ? failure.InnerException : failure).Throw();
             }
+            File.AppendAllText("/tmp/bt.log", "run ended\n");
             Assert.True(refused);
 
             PdfDocument document = PdfReader.Open(pdf, PdfDocumentOpenMode.Import);

@@ -30,11 +30,29 @@ namespace Baustellensicherung.Tests
         }
 
         /// <summary>
+        /// Types into a field as a user does: the field gets the focus, and the binding takes the
+        /// text once the focus moves on.
+        /// </summary>
+        private static void Type(Form dialog, string field, string text)
+        {
+            Control control = Find<Control>(dialog, field);
+            control.Focus();
+            control.Text = text;
+        }
+
+        private static void Click(Form dialog, string button)
+        {
+            Button b = Find<Button>(dialog, button);
+            b.Focus();
+            b.PerformClick();
+        }
+
+        /// <summary>
         /// Clicks OK and checks the dialog stayed open with an error at the empty field.
         /// </summary>
         private static void AssertRefused(Form dialog, string emptyField)
         {
-            Find<Button>(dialog, "btnOK").PerformClick();
+            Click(dialog, "btnOK");
             Assert.True(dialog.Visible);
             Assert.NotEqual("", Field<ErrorProvider>(dialog, "errorProvider").GetError(Find<Control>(dialog, emptyField)));
         }
@@ -113,14 +131,14 @@ namespace Baustellensicherung.Tests
         {
             Run<StammdatenForm>("btnStammdaten_Click", dialog =>
             {
-                Find<Button>(dialog, "btnNewAdresse").PerformClick();
+                Click(dialog, "btnNewAdresse");
                 AssertRefused(dialog, "bezeichnungTextBoxX");
 
-                Find<Control>(dialog, "bezeichnungTextBoxX").Text = "Stadtamt Teststadt";
-                Find<Control>(dialog, "strasseTextBoxX").Text = "Hauptplatz";
-                Find<Control>(dialog, "hausnummerTextBoxX").Text = "7";
-                Find<Control>(dialog, "ortTextBoxX").Text = "Teststadt";
-                Find<Button>(dialog, "btnOK").PerformClick();
+                Type(dialog, "bezeichnungTextBoxX", "Stadtamt Teststadt");
+                Type(dialog, "strasseTextBoxX", "Hauptplatz");
+                Type(dialog, "hausnummerTextBoxX", "7");
+                Type(dialog, "ortTextBoxX", "Teststadt");
+                Click(dialog, "btnOK");
                 Assert.Equal(DialogResult.OK, dialog.DialogResult);
             });
 
@@ -135,15 +153,15 @@ namespace Baustellensicherung.Tests
             long regelplan = 0;
             Run<TextbausteinForm>("btnTextbausteineVerwaltung_Click", dialog =>
             {
-                Find<Button>(dialog, "btnNew").PerformClick();
+                Click(dialog, "btnNew");
                 AssertRefused(dialog, "titelTextBoxX");
 
-                Find<Control>(dialog, "titelTextBoxX").Text = "Prüfbaustein";
-                Find<Control>(dialog, "textTextBoxX").Text = "Die Zufahrt {0} bleibt frei.";
-                Find<Button>(dialog, "btnNewEingabe").PerformClick();
+                Type(dialog, "titelTextBoxX", "Prüfbaustein");
+                Type(dialog, "textTextBoxX", "Die Zufahrt {0} bleibt frei.");
+                Click(dialog, "btnNewEingabe");
                 Find<CheckedListBox>(dialog, "lstRegelplaene").SetItemChecked(0, true);
                 regelplan = Field<System.Collections.Generic.List<long>>(dialog, "lstRegelplanIDs")[0];
-                Find<Button>(dialog, "btnOK").PerformClick();
+                Click(dialog, "btnOK");
                 Assert.Equal(DialogResult.OK, dialog.DialogResult);
             });
 
@@ -165,12 +183,12 @@ namespace Baustellensicherung.Tests
                 Run<OptionForm>("btnOptions_Click", dialog =>
                 {
                     Find<CheckBox>(dialog, "rbProxyServerManualSettings").Checked = true;
-                    Find<Control>(dialog, "serverNameTextBoxX").Text = "";
+                    Type(dialog, "serverNameTextBoxX", "");
                     AssertRefused(dialog, "serverNameTextBoxX");
 
-                    Find<Control>(dialog, "serverNameTextBoxX").Text = "127.0.0.1";
+                    Type(dialog, "serverNameTextBoxX", "127.0.0.1");
                     Find<NumericUpDown>(dialog, "serverPortIntegerInput").Value = 3128;
-                    Find<Button>(dialog, "btnOK").PerformClick();
+                    Click(dialog, "btnOK");
                 },
                 form => Assert.Equal(new Uri("http://127.0.0.1:3128/"), ((WebProxy)GMapProvider.WebProxy).Address));
                 Assert.Equal(ProxyOption.ProxyServerManualSettings, Properties.Settings.Default.OptionsMapProxy);
@@ -189,7 +207,7 @@ namespace Baustellensicherung.Tests
             Run<InfoForm>("btnInfoInfo_Click", dialog =>
             {
                 Assert.Equal("Version " + Utils.GetVersion(3), Find<Control>(dialog, "lblVersion").Text);
-                Find<Button>(dialog, "btnOK").PerformClick();
+                Click(dialog, "btnOK");
             });
         }
 
@@ -205,7 +223,7 @@ namespace Baustellensicherung.Tests
                 Assert.Equal(3, towns.Items.Count);
                 towns.SelectedIndex = 1;
                 ort = (string)towns.SelectedItem;
-                Find<Button>(dialog, "btnOK").PerformClick();
+                Click(dialog, "btnOK");
             },
             form => Assert.Equal(ort, Field<Control>(form, "tbOrt").Text),
             // 4210 stands for three towns in PLZ.db.
@@ -222,7 +240,7 @@ namespace Baustellensicherung.Tests
                 AssertRefused(dialog, "mapScaleIntegerInput");
 
                 scale.Text = "2500";
-                Find<Button>(dialog, "btnOK").PerformClick();
+                Click(dialog, "btnOK");
             },
             form => Assert.Equal(2500, Field<GMapEnhanced.Map>(form, "map").ScaleFactor));
         }

@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.Configuration;
+using System.Data;
 using System.Diagnostics;
 using System.IO;
 using System.Linq;
@@ -28,7 +29,7 @@ namespace Baustellensicherung.Tests
         private readonly Dictionary<string, object> savedSettings = Settings.Default.Properties.Cast<SettingsProperty>()
             .ToDictionary(p => p.Name, p => Settings.Default[p.Name]);
 
-        /// <summary>The text of every dialog the test left to the window, answered with No.</summary>
+        /// <summary>The text of every dialog the window opened.</summary>
         private readonly List<string> messages = new List<string>();
 
         public MainWindowJobTests()
@@ -64,29 +65,98 @@ namespace Baustellensicherung.Tests
             return control.Text + " " + string.Join(" ", control.Controls.Cast<Control>().Select(AllText));
         }
 
-        /// <summary>A click on a ribbon or backstage button.</summary>
-        private static void Click(PlanGenerationForm form, string button)
+        /// <summary>The title of a file dialog, else the message (Mono's MessageBox draws its text itself).</summary>
+        private static string Message(Form dialog)
         {
-            typeof(BaseItem).GetMethod("OnViewClick", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(F<BaseItem>(form, button), null);
+            FieldInfo text = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance);
+            if (dialog.GetType().DeclaringType == typeof(CommonDialog))
+            {
+                return dialog.Text;
+            }
+            return text != null ? (string)text.GetValue(dialog) : Descendants(dialog).OfType<Label>().Select(l => l.Text).FirstOrDefault() ?? dialog.Text;
         }
 
-        /// <summary>Types the path into an open or save file dialog and confirms it.</summary>
-        private static void ChooseFile(Form dialog, string path)
+        private static IEnumerable<Control> Descendants(Control control)
         {
-            dialog.Controls.OfType<ComboBox>().Single(c => c.GetType() == typeof(ComboBox) && c.DropDownStyle == ComboBoxStyle.DropDown).Text = path;
-            dialog.Controls.OfType<Button>().Single(b => b.Text == "Open" || b.Text == "Save").PerformClick();
+            return control.Controls.Cast<Control>().SelectMany(c => new[] { c }.Concat(Descendants(c)));
+        }
+
+        /// <summary>A click on a ribbon or backstage button.</summary>
+        private static void Click(BaseItem button)
+        {
+            typeof(BaseItem).GetMethod("OnViewClick", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(button, null);
+        }
+
+        private static void Click(PlanGenerationForm form, string button)
+        {
+            Click(F<BaseItem>(form, button));
+        }
+
+        /// <summary>Types the path into an open or save file dialog and confirms it, or cancels it for null.</summary>
+        private static Action<Form> Choose(string path)
+        {
+            return dialog =>
+            {
+                dialog.Controls.OfType<ComboBox>().Single(c => c.GetType() == typeof(ComboBox) && c.DropDownStyle == ComboBoxStyle.DropDown).Text = path;
+                dialog.Controls.OfType<Button>().Single(b => path == null ? b.Text == "Cancel" : b.Text == "Open" || b.Text == "Save").PerformClick();
+            };
+        }
+
+        /// <summary>Acts on the dialog once it is ready (e.g. a wizard that fills itself from a timer).</summary>
+        private Action<Form> When(Func<Form, bool> ready, Action<Form> act)
+        {
+            return dialog =>
+            {
+                Timer wait = new Timer { Interval = 100 };
+                wait.Tick += (s, e) =>
+                {
+                    try
+                    {
+                        if (ready(dialog))
+                        {
+                            wait.Dispose();
+                            act(dialog);
+                        }
+                    }
+                    catch (Exception ex)
+                    {
+                        wait.Dispose();
+                        failure = failure ?? ex;
+                        dialog.Close();
+                    }
+                };
+                wait.Start();
+            };
+        }
+
+        private static Control Find(Form dialog, string name)
+        {
+            return dialog.Controls.Find(name, true).Single();
+        }
+
+        private static Action<Form> Press(string button)
+        {
+            return dialog => ((Button)Find(dialog, button)).PerformClick();
+        }
+
+        private static Action<Form> Answer(DialogResult result)
+        {
+            return dialog => dialog.DialogResult = result;
         }
 
         /// <summary>
         /// Opens the window (with file as the command line argument), runs job once it is up and
-        /// closes it. Each dialog opened meanwhile is handed to answer, which returns false for a
-        /// dialog it leaves to the window: those are answered with No and their text is kept in
+        /// closes it. The dialogs the job opens are handed to the steps in turn, those beyond the
+        /// steps and those of start and end are answered with No; the text of each is kept in
         /// messages.
         /// </summary>
-        private void Window(Action<PlanGenerationForm> job, Func<Form, bool> answer = null, string file = "")
+        private Exception failure;
+
+        private void Window(string file, Action<PlanGenerationForm> job, params Action<Form>[] steps)
         {
-            Exception failure = null;
-            bool shown = false, started = false;
+            failure = null;
+            bool shown = false, started = false, running = false;
+            int step = 0;
             HashSet<Form> seen = new HashSet<Form>();
             Stopwatch watch = Stopwatch.StartNew();
             using (PlanGenerationForm form = new PlanGenerationForm(file))
@@ -94,20 +164,18 @@ namespace Baustellensicherung.Tests
             {
                 timer.Tick += (s, e) =>
                 {
-                    File.AppendAllText("/tmp/mwj.log", watch.Elapsed + " " + string.Join(",", Application.OpenForms.Cast<Form>().Select(f => f.GetType().Name + "/" + f.Modal + "/" + f.Visible + "/" + f.Text)) + "\n");
                     List<Form> dialogs = Application.OpenForms.Cast<Form>().Where(f => f != form && f.Modal && f.Visible).ToList();
                     foreach (Form dialog in dialogs.Where(seen.Add))
                     {
-                        // Posted, as an answer may open the next dialog.
+                        // A file dialog shows the same form each time.
+                        dialog.VisibleChanged += (o, a) => seen.Remove(dialog);
+                        // Posted, as a step may open the next dialog.
                         dialog.BeginInvoke((Action)(() =>
                         {
                             try
                             {
-                                if (!started || answer == null || !answer(dialog))
-                                {
-                                    messages.Add(AllText(dialog));
-                                    dialog.DialogResult = DialogResult.No;
-                                }
+                                messages.Add(Message(dialog));
+                                (running && step < steps.Length ? steps[step++] : Answer(DialogResult.No))(dialog);
                             }
                             catch (Exception ex)
                             {
@@ -119,10 +187,11 @@ namespace Baustellensicherung.Tests
                     if (watch.Elapsed.TotalSeconds > 60)
                     {
                         dialogs.ForEach(d => d.Close());
+                        form.Close();
                     }
                     if (shown && !started && dialogs.Count == 0)
                     {
-                        started = true;
+                        started = running = true;
                         form.BeginInvoke((Action)(() =>
                         {
                             try
@@ -133,6 +202,7 @@ namespace Baustellensicherung.Tests
                             {
                                 failure = failure ?? ex;
                             }
+                            running = false;
                             form.Close();
                         }));
                     }
@@ -146,6 +216,21 @@ namespace Baustellensicherung.Tests
                 ExceptionDispatchInfo.Capture(failure is TargetInvocationException ? failure.InnerException : failure).Throw();
             }
             Assert.True(started);
+            Assert.Equal(steps.Length, step);
+        }
+
+        private static object Sql(string connectionString, string sql, params object[] values)
+        {
+            using (Devart.Data.SQLite.SQLiteConnection connection = new Devart.Data.SQLite.SQLiteConnection(connectionString))
+            {
+                connection.Open();
+                Devart.Data.SQLite.SQLiteCommand command = new Devart.Data.SQLite.SQLiteCommand { Connection = connection, CommandText = sql };
+                for (int i = 0; i < values.Length; i++)
+                {
+                    command.Parameters.Add(new Devart.Data.SQLite.SQLiteParameter { ParameterName = "p" + i, Value = values[i] });
+                }
+                return command.ExecuteScalar();
+            }
         }
 
         /// <summary>Every property of the plan saved in file, as text.</summary>
@@ -186,32 +271,464 @@ namespace Baustellensicherung.Tests
         public void APlanIsSavedAsStartedAnewOpenedByDialogAndSavedAgain()
         {
             string file = System.IO.Path.Combine(Path, "Baustelle.abs");
-            Window(form =>
+            Window("", form =>
             {
                 EnterSite(form);
-                Click(form, "btnSaveAs");
+                Click(form, "btnBackstageSaveAs");
                 Assert.Equal("Kanalbau Hauptstraße", Saved(file)["BaustellenName"]);
                 Assert.StartsWith("Baustelle.abs - ", form.Text);
 
-                Click(form, "btnNewBaustelle");
+                Click(form, "btnBackstageNewFile");
                 Assert.Equal("", F<TextBoxX>(form, "tbBeschreibung").Text);
                 Assert.Empty(F<List<Regelplan>>(form, "lstCurrentRegelplans"));
                 Assert.StartsWith("Baustelle1.abs - ", form.Text);
 
-                Click(form, "btnOpen");
+                Click(form, "btnBackstageOpenFile");
                 Assert.Equal("Kanalbau Hauptstraße", F<TextBoxX>(form, "tbBeschreibung").Text);
-                Assert.Equal(new[] { Regelplan.RP_K1, Regelplan.RP_K7 }, F<List<Regelplan>>(form, "lstCurrentRegelplans"));
+                Assert.Equal(new[] { Regelplan.RP_K1, Regelplan.RP_K7 }, F<List<Regelplan>>(form, "lstCurrentRegelplans").ToArray());
                 Assert.True(F<CheckBoxX>(form, "cbFussnote1").Checked);
 
                 F<TextBoxX>(form, "tbBeschreibung").Text = "Kanalbau Hauptstraße, 2. Teil";
-                Click(form, "btnSave");
+                Click(form, "btnBackstageSave");
                 Assert.Equal("Kanalbau Hauptstraße, 2. Teil", Saved(file)["BaustellenName"]);
-            }, dialog =>
+            }, Choose(file), Choose(file));
+            Assert.Equal(new[] { "Datei speichern unter:", "Datei auswählen:" }, messages);
+        }
+
+        [Fact]
+        public void ASavedPlanFillsTheFormTheSameOpenedAsArgumentAndFromTheRecentFiles()
+        {
+            string[] files = new[] { "A.abs", "B.abs", "C.abs" }.Select(f => System.IO.Path.Combine(Path, f)).ToArray();
+            Regelplan[] plans = null;
+            Window("", form =>
             {
-                ChooseFile(dialog, file);
-                return true;
+                EnterSite(form);
+                // A long site in town, one lane closed, with a junction and a footpath.
+                F<ComboBoxEx>(form, "comboDauer").SelectedItem = F<ComboItem>(form, "ciLongDuration");
+                F<ComboBoxEx>(form, "comboLage").SelectedItem = F<ComboItem>(form, "ciOrtsgebiet");
+                F<ComboBoxEx>(form, "comboRestfahrbahn").SelectedItem = F<ComboItem>(form, "ciL4");
+                F<CheckBoxX>(form, "cbEinmuendungRechts").Checked = true;
+                F<TextBoxX>(form, "tbRoadnameRight").Text = "Schulgasse";
+                F<CheckBoxX>(form, "cbGehUndRadweg").Checked = true;
+                F<ComboBoxEx>(form, "comboFussRadweg").SelectedItem = F<ComboItem>(form, "ciGR3");
+                F<CheckBoxX>(form, "cbFussnote100").Checked = true;
+                F<ComboBoxEx>(form, "comboFussnote100").SelectedValue = 70;
+                plans = F<List<Regelplan>>(form, "lstCurrentRegelplans").ToArray();
+                Click(form, "btnBackstageSaveAs");
+            }, Choose(files[0]));
+
+            Window(files[0], form =>
+            {
+                Assert.StartsWith("A.abs - ", form.Text);
+                Assert.Equal(plans, F<List<Regelplan>>(form, "lstCurrentRegelplans").ToArray());
+                Click(form, "btnBackstageSaveAs");
+            }, Choose(files[1]));
+
+            Window("", form =>
+            {
+                ItemPanel recent = F<ItemPanel>(form, "recentDocsItemPane");
+                Assert.Equal(files.Take(2), recent.Items.Cast<BaseItem>().Select(i => i.Tag));
+                typeof(BaseItem).GetMethod("OnViewClick", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(recent.Items[0], null);
+                Assert.Equal(plans, F<List<Regelplan>>(form, "lstCurrentRegelplans").ToArray());
+                Click(form, "btnBackstageSaveAs");
+            }, Choose(files[2]));
+
+            Assert.Equal(Saved(files[0]), Saved(files[1]));
+            Assert.Equal(Saved(files[0]), Saved(files[2]));
+            Assert.Equal("70", Saved(files[2])["Fussnote100"]);
+            Assert.Contains(Regelplan.L_3_VOR, plans);
+        }
+
+        [Fact]
+        public void TheAbsDatabaseIsBackedUpToAFileAndLoadedBack()
+        {
+            string live = System.IO.Path.Combine(Path, Settings.Default.ABSDatabaseName);
+            string backup = System.IO.Path.Combine(Path, "Sicherung.db");
+            Window("", form =>
+            {
+                Click(form, "btnBackstageSaveDatabase");
+                Assert.Equal(File.ReadAllBytes(live), File.ReadAllBytes(backup));
+
+                Sql("Data Source=\"" + backup + "\"", "UPDATE Regelplan SET Beschreibung = 'Aus der Sicherung' WHERE ID_regelplan = 49");
+                // Loaded without another backup first.
+                Click(form, "btnBackstageLoadDatabase");
+                Assert.Equal(File.ReadAllBytes(backup), File.ReadAllBytes(live));
+                Assert.Equal("Aus der Sicherung", F<BaustellensicherungDataSet>(form, "ds").Regelplan.Single(r => r.ID_regelplan == 49).Beschreibung);
+
+                // With a backup first, which is cancelled: the database stays as it is.
+                Execute(DatabaseType.ABS, "UPDATE Regelplan SET Beschreibung = :value WHERE ID_regelplan = 49", "Geändert");
+                Click(form, "btnBackstageLoadDatabase");
+                Assert.Equal("Geändert", Sql(DatabaseManager.GetDatabaseConnectionString(DatabaseType.ABS), "SELECT Beschreibung FROM Regelplan WHERE ID_regelplan = 49"));
+            }, Choose(backup), Answer(DialogResult.OK),
+               Choose(backup), Answer(DialogResult.No), Answer(DialogResult.OK),
+               Choose(backup), Answer(DialogResult.Yes), Choose(null));
+            Assert.Equal("Die Datenbank wurde erfolgreich gesichert!", messages[1]);
+            Assert.Equal("Die Datenbank wurde erfolgreich importiert!", messages[4]);
+        }
+
+        private static void Select(PlanGenerationForm form, string combo, string item)
+        {
+            F<ComboBoxEx>(form, combo).SelectedItem = item == null ? null : F<ComboItem>(form, item);
+        }
+
+        private static Regelplan[] Plans(PlanGenerationForm form)
+        {
+            return F<List<Regelplan>>(form, "lstCurrentRegelplans").ToArray();
+        }
+
+        /// <summary>The number of pixels of the plan preview that are not white.</summary>
+        private static int Drawn(PlanGenerationForm form)
+        {
+            Control plan = F<Control>(form, "pnlPlan");
+            using (System.Drawing.Bitmap bitmap = new System.Drawing.Bitmap(plan.Width, plan.Height))
+            {
+                plan.DrawToBitmap(bitmap, new System.Drawing.Rectangle(0, 0, plan.Width, plan.Height));
+                int drawn = 0;
+                for (int x = 0; x < bitmap.Width; x += 2)
+                {
+                    for (int y = 0; y < bitmap.Height; y += 2)
+                    {
+                        drawn += bitmap.GetPixel(x, y).ToArgb() == System.Drawing.Color.White.ToArgb() ? 0 : 1;
+                    }
+                }
+                return drawn;
+            }
+        }
+
+        private static void Raise(Control control, string name, EventArgs e)
+        {
+            typeof(Control).GetMethod("On" + name, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(control, new object[] { e });
+        }
+
+        [Fact]
+        public void TheSiteInputsGiveThePlansWithTheirFootnotesAndTheChosenPlanIsDrawnZoomedAndMoved()
+        {
+            Window("", form =>
+            {
+                Click(form, "btnRegelplan");
+                Select(form, "comboDauer", "ciShortDuration");
+                Select(form, "comboWanderbaustelle", "ciStationaer");
+                Select(form, "comboLage", "ciFreiland");
+                Assert.Equal(new[] { Regelplan.RP_K1, Regelplan.RP_K7 }, Plans(form));
+
+                // The grid lists the plans, the first is chosen and its footnotes are offered.
+                DataGridView grid = F<DataGridView>(form, "sgRegelplan");
+                Assert.Equal(new[] { "K1", "K7" }, grid.Rows.Cast<DataGridViewRow>().Select(r => ((DataRowView)r.DataBoundItem)["Kuerzel"]));
+                Assert.StartsWith("K1 - ", F<Control>(form, "pnlRegelplanHeader").Text);
+                Assert.True(F<CheckBoxX>(form, "cbFussnote98").Visible);
+                Assert.False(F<CheckBoxX>(form, "cbFussnote11").Visible);
+                int k1 = Drawn(form);
+
+                grid.CurrentCell = grid.Rows[1].Cells[0];
+                Assert.StartsWith("K7 - ", F<Control>(form, "pnlRegelplanHeader").Text);
+                Assert.False(F<CheckBoxX>(form, "cbFussnote98").Visible);
+                Assert.NotEqual(k1, Drawn(form));
+                Assert.True(Drawn(form) > 0);
+
+                // Zoom with the slider, then move the plan with the mouse.
+                Control plan = F<Control>(form, "pnlPlan");
+                Panel background = F<Panel>(form, "pnlBG");
+                int width = plan.Width;
+                F<Slider>(form, "sliderZoom").Value = 300;
+                Assert.InRange(plan.Width, 3 * width - 2, 3 * width + 2);
+                Raise(plan, "MouseDown", new MouseEventArgs(MouseButtons.Left, 1, 300, 300, 0));
+                Raise(plan, "MouseMove", new MouseEventArgs(MouseButtons.Left, 0, 250, 200, 0));
+                Raise(plan, "MouseUp", new MouseEventArgs(MouseButtons.Left, 1, 250, 200, 0));
+                Assert.Equal(new System.Drawing.Point(-50, -100), background.AutoScrollPosition);
+
+                // With the Ctrl key held a left click zooms in, a right click out.
+                Raise(plan, "KeyDown", new KeyEventArgs(Keys.ControlKey));
+                Raise(plan, "MouseDown", new MouseEventArgs(MouseButtons.Left, 1, 100, 100, 0));
+                Assert.Equal(340, F<Slider>(form, "sliderZoom").Value);
+                Raise(plan, "MouseDown", new MouseEventArgs(MouseButtons.Right, 1, 100, 100, 0));
+                Raise(plan, "KeyUp", new KeyEventArgs(Keys.ControlKey));
+                Assert.Equal(300, F<Slider>(form, "sliderZoom").Value);
             });
+        }
+
+        [Fact]
+        public void TheDecisionTreeRebuildsThePlansWhenTheSiteInputsChange()
+        {
+            Window("", form =>
+            {
+                Select(form, "comboDauer", "ciShortDuration");
+                Select(form, "comboWanderbaustelle", "ciStationaer");
+                Select(form, "comboLage", "ciOrtUndFreiland");
+                Assert.Equal(new[] { Regelplan.RP_K1, Regelplan.RP_K2, Regelplan.RP_K7 }, Plans(form));
+                Select(form, "comboWanderbaustelle", "ciWanderbaustelle");
+                Select(form, "comboLage", "ciOrtsgebiet");
+                Assert.Equal(new[] { Regelplan.RP_KM2, Regelplan.RP_L7D }, Plans(form));
+
+                Select(form, "comboDauer", "ciLongDuration");
+                Select(form, "comboLage", "ciFreiland");
+                Assert.Empty(Plans(form));
+                Select(form, "comboRestfahrbahn", "ciL1");
+                Assert.Equal(new[] { Regelplan.L_1_1_TROTZ, Regelplan.L_2_FUSSNOTEN }, Plans(form));
+                Select(form, "comboRestfahrbahn", "ciL4");
+                F<CheckBoxX>(form, "cbEinmuendungLinks").Checked = true;
+                Assert.Equal(new[] { Regelplan.L_3_TROTZ, Regelplan.L_2_FUSSNOTEN, Regelplan.L_2_LINKS_STRASSENEINMUENDUNG_AMPEL }, Plans(form));
+                F<CheckBoxX>(form, "cbEinmuendungLinks").Checked = false;
+
+                Select(form, "comboLage", "ciOrtUndFreiland");
+                Select(form, "comboRestfahrbahn", "ciUmleitung");
+                Select(form, "comboUmleitung", "ciU4");
+                F<CheckBoxX>(form, "cbUmleitungVorrangaenderung").Checked = true;
+                Assert.Equal(new[] { Regelplan.L_1_2_TROTZ, Regelplan.L_1_2_VOR, Regelplan.L_4_BAB_ANSCHLUSS_MIT_RIA_AUSLEGUNG,
+                    Regelplan.L_4_BAB_ANSCHLUSS_MIT_RIA_ANORDNUNG_FUER_RUECKSTAU }, Plans(form));
+                F<CheckBoxX>(form, "cbGehUndRadweg").Checked = true;
+                Select(form, "comboFussRadweg", "ciGR6");
+                Assert.Equal(new[] { Regelplan.L_1_2_TROTZ, Regelplan.L_1_2_VOR, Regelplan.L_2_GEH_UND_RADWEG_GR_6,
+                    Regelplan.L_4_BAB_ANSCHLUSS_MIT_RIA_AUSLEGUNG, Regelplan.L_4_BAB_ANSCHLUSS_MIT_RIA_ANORDNUNG_FUER_RUECKSTAU }, Plans(form));
+            });
+        }
+
+        /// <summary>Picks the first of the offered postcodes in the PLZSelectionForm.</summary>
+        private static Action<Form> Pick(params int[] offered)
+        {
+            return dialog =>
+            {
+                ComboBox choice = dialog.Controls.Find("selectionComboBoxEx", true).Cast<ComboBox>().Single();
+                Assert.Equal(offered.OrderBy(p => p), choice.Items.Cast<int>().OrderBy(p => p));
+                choice.SelectedItem = offered[0];
+                dialog.Controls.Find("btnOK", true).Cast<Button>().Single().PerformClick();
+            };
+        }
+
+        [Fact]
+        public void ThePostcodeGivesTheTownAndTheTownThePostcode()
+        {
+            Window("", form =>
+            {
+                IntegerInput plz = F<IntegerInput>(form, "iiPLZ");
+                TextBoxX ort = F<TextBoxX>(form, "tbOrt");
+                // The search buttons in the inputs (the postcode input has its clear button "x" too).
+                Action search = () => Raise(plz.Controls.OfType<Button>().First(b => b.Text != "x"), "Click", EventArgs.Empty);
+                Action searchTown = () => Raise(ort.Controls.OfType<Button>().Single(), "Click", EventArgs.Empty);
+
+                plz.Value = 4600;
+                search();
+                Assert.Equal("Wels", ort.Text);
+                plz.Value = 4999;
+                search();
+                Assert.Equal("Wels", ort.Text);
+
+                // Town names match whatever the case, else in part, else not at all.
+                ort.Text = " leonding ";
+                searchTown();
+                Assert.Equal(4060, plz.Value);
+                ort.Text = "Engerwitz";
+                searchTown();
+                Assert.Equal(4209, plz.Value);
+                ort.Text = "Graz";
+                searchTown();
+                Assert.Equal(8020, plz.Value);
+                ort.Text = "Atlantis";
+                searchTown();
+                Assert.Equal(8020, plz.Value);
+            }, Answer(DialogResult.OK), Pick(4209, 4210), Pick(8020, 8010), Answer(DialogResult.OK));
+            Assert.Equal("Es konnte kein Ort mit der Postleitzahl 4999 gefunden werden!", messages[0]);
+            Assert.Equal("Es konnte keine Postleitzahl für den Ort atlantis gefunden werden!", messages[3]);
+        }
+
+        /// <summary>
+        /// This Mono hands a link to no desktop opener (its shell execute has no xdg-open fallback):
+        /// it runs the program of that name found on PATH. A stand-in of each name, in a folder of
+        /// its own on PATH, records what it is handed; the links it got are returned.
+        /// </summary>
+        private List<string> Opened(string[] links, Action open)
+        {
+            string log = System.IO.Path.Combine(Path, "geoeffnet.txt");
+            string path = Environment.GetEnvironmentVariable("PATH");
+            List<string> folders = new List<string>();
+            foreach (string link in links)
+            {
+                string folder = System.IO.Path.Combine(Path, "opener" + folders.Count);
+                string program = folder + "/" + link;
+                Directory.CreateDirectory(System.IO.Path.GetDirectoryName(program));
+                File.WriteAllText(program, "#!/bin/sh\necho \"$0\" >> '" + log + "'\n");
+                Process.Start("chmod", "+x \"" + program + "\"").WaitForExit();
+                folders.Add(folder);
+            }
+            Environment.SetEnvironmentVariable("PATH", string.Join(":", folders) + ":" + path);
+            try
+            {
+                open();
+            }
+            finally
+            {
+                Environment.SetEnvironmentVariable("PATH", path);
+            }
+            Stopwatch watch = Stopwatch.StartNew();
+            while (watch.Elapsed.TotalSeconds < 10 && (!File.Exists(log) || File.ReadAllLines(log).Length < links.Length))
+            {
+                System.Threading.Thread.Sleep(100);
+            }
+            return File.Exists(log) ? File.ReadAllLines(log).Select(l => System.Text.RegularExpressions.Regex.Replace(l, "^.*/opener[0-9]+/", "")).ToList() : new List<string>();
+        }
+
+        [Fact]
+        public void TheInfoAndPublisherButtonsHandTheirPagesToTheSystem()
+        {
+            string[] links =
+            {
+                "http://www.vendor.example", "http://www.vendor.example/default.aspx?loc=kontakt", "mailto:office@publisher.example?subject=ABS-Problemmeldung",
+                "http://www.publisher.example/default.aspx?loc=aboservice", "http://www.publisher.example/default.aspx?loc=newsletter",
+                "http://www.publisher.example/default.aspx?loc=shop", "http://www.publisher.example/default.aspx?loc=veranstaltungen",
+                "http://www.publisher.example/default.aspx?loc=publikationen", "http://www.publisher.example/default.aspx?loc=rve",
+                "http://www.publisher.example/default.aspx?loc=rvs", "http://www.publisher.example/default.aspx?loc=woerterbuch",
+                "http://www.publisher.example/default.aspx?loc=leistung", "http://www.publisher.example/default.aspx?loc=organisation",
+            };
+            string[] buttons =
+            {
+                "btnInfoHomepage", "btnInfoKontakt", "btnFSVSendProblem", "btnFSVServicebereichAbo", "btnFSVNewsletter", "btnFSVShop",
+                "btnFSVVeranstaltungen", "btnFSVPublikationen", "btnFSVRVE", "btnFSVRVS", "btnFSVWoerterbuch", "btnFSVLeistungsbeschreibung",
+                "btnFSVOrganisation", "btnFSVAuthentischeInterpretationen",
+            };
+            List<string> opened = null;
+            Window("", form => opened = Opened(links, () => buttons.ToList().ForEach(b => Click(form, b))));
+
+            Assert.Equal(links.Concat(new[] { "http://www.publisher.example/default.aspx?loc=publikationen" }).OrderBy(l => l), opened.OrderBy(l => l));
             Assert.Empty(messages);
+        }
+
+        /// <summary>
+        /// Both documents are handed to the system by their path. This Mono opens no document (see
+        /// Opened), so the window says it could not: the message names the file it handed over.
+        /// </summary>
+        [Fact]
+        public void TheTermsAreWrittenAsPdfAndTheChecklistIsLookedForNextToTheProgram()
+        {
+            string agb = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "AGB_20170501.pdf");
+            File.Delete(agb);
+            Window("", form =>
+            {
+                Click(form, "btnInfoAGBs");
+                Click(form, "btnInfoHilfe");
+            }, Answer(DialogResult.OK), Answer(DialogResult.OK));
+
+            Assert.Equal(Resources.AGB_20170501, File.ReadAllBytes(agb));
+            Assert.StartsWith($"Die Datei {agb} konnte nicht geöffnet werden!", messages[0]);
+            // The tests run in a test host, whose folder holds no checklist; the program's folder does.
+            Assert.Equal($"Die Datei {Application.StartupPath}/ABS_Checkliste_Baustellen.pdf konnte nicht gefunden werden!", messages[1]);
+            string program = System.IO.Path.GetDirectoryName(new Uri(typeof(PlanGenerationForm).Assembly.CodeBase).LocalPath);
+            Assert.StartsWith("%PDF", File.ReadAllText(System.IO.Path.Combine(program, "ABS_Checkliste_Baustellen.pdf")));
+        }
+
+        [Fact]
+        public void TheLicenceExpiryIsShownAndWarnedOfWhenTheWindowIsShown()
+        {
+            Window("", form => Assert.Equal($"Lizenz gültig bis: {DateTime.Now.AddYears(1):d}", F<Control>(form, "lblBackstageLizenzInfo").Text));
+            Assert.Empty(messages);
+
+            ValidUntil(DateTime.Now.AddDays(20));
+            Window("", form => { });
+            Assert.Equal($"ACHTUNG! die Lizenz ist nur noch bis zum {DateTime.Now.AddDays(20):d} gültig! Bitte denken Sie rechtzeitig daran, die Lizenz zu verlängern!", messages.Single());
+
+            messages.Clear();
+            ValidUntil(DateTime.Now.AddDays(3));
+            Window("", form => { });
+            Assert.StartsWith($"ACHTUNG! die Lizenz ist nur noch bis zum {DateTime.Now.AddDays(3):d} gültig! Um das Programm", messages.Single());
+        }
+
+        [Fact]
+        public void TheWindowSizeAndStateAreKeptInTheSettings()
+        {
+            Settings.Default.FormSize = new System.Drawing.Size(1000, 700);
+            Settings.Default.FormMaximized = false;
+            Window("", form =>
+            {
+                Assert.Equal(new System.Drawing.Size(1000, 700), form.Size);
+                form.Size = new System.Drawing.Size(1100, 750);
+            });
+            Settings.Default.Reload();
+            Assert.Equal(new System.Drawing.Size(1100, 750), Settings.Default.FormSize);
+            Assert.False(Settings.Default.FormMaximized);
+
+            // (Maximized cannot be tried here: under Xvfb with no window manager a window stays Normal.)
+        }
+
+        /// <summary>
+        /// The licence buttons open their ZalveVan dialogs, which ask the refusing licence server.
+        /// The licence folder is as a refused first start leaves it, with a licence row that the
+        /// server does not know.
+        /// </summary>
+        [Fact]
+        public void TheLicenceButtonsOpenTheirDialogsAgainstTheLicenceServer()
+        {
+            string folder = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "FSVABS");
+            string saved = folder + ".vor-hauptfenster";
+            // Shared with the other test processes that use the licence folder.
+            using (FileStream lockFile = new FileStream(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "FSVABS.lock"), FileMode.OpenOrCreate))
+            using (LicenseServer.Server server = LicenseServer.Server.Start(0))
+            {
+                while (true) try { lockFile.Lock(0, 1); break; } catch (IOException) { System.Threading.Thread.Sleep(200); }
+                if (Directory.Exists(folder)) Directory.Move(folder, saved);
+                System.Net.IWebProxy proxy = System.Net.WebRequest.DefaultWebProxy;
+                System.Net.WebRequest.DefaultWebProxy = new System.Net.WebProxy("http://127.0.0.1:" + server.Port);
+                string proxyServer = "127.0.0.1:" + server.Port, online = null, renewal = null, rights = null;
+                try
+                {
+                    Window("", form =>
+                    {
+                        new ZalveVan.clsLizenzStart("FSVABS").Dispose();
+                        Sql("Data Source=\"" + folder + "/RENBEDORLic.fgd\"", "INSERT INTO staLizenzen (IDLizenzen, Lizenznummer, Name, Ort, Lizenzkey, Registrierung, Freischaltung) "
+                            + "VALUES (:p0, 1, 'Muster Bau GmbH', 'Graz', :p1, :p1, :p2)", Guid.NewGuid().ToString(), "HXRFA-SUKCL-HXRFA-SUKCL-HXRFA-SUKCL", "XHXHH-SUKCL-HXRFA-SUKCL-HXRFA-HHHHH");
+
+                        Click(form, "btnLizenzProxy");
+                        System.Net.WebProxy map = Assert.IsType<System.Net.WebProxy>(GMap.NET.MapProviders.GMapProvider.WebProxy);
+                        Assert.Equal(new Uri("http://" + proxyServer + "/"), map.Address);
+                        Assert.Equal("planer", ((System.Net.NetworkCredential)GMap.NET.MapProviders.GMapProvider.Credential).UserName);
+
+                        Click(form, "btnLizenzTestOnline");
+                        Click(form, "btnLizenzTestDataDirectory");
+                        Click(form, "btnLizenzVerlaengern");
+                        Click(form, "btnLizenzLizenz");
+                        Assert.False(form.IsDisposed);
+                    },
+                    Press("butTab1Abbruch"),
+                    dialog =>
+                    {
+                        Find(dialog, "txtSYSProxyServer").Text = proxyServer;
+                        Find(dialog, "txtSYSProxyUser").Text = "planer";
+                        Find(dialog, "txtSYSProxyPassword").Text = "geheim";
+                        Find(dialog, "txtSYSProxyPassword2").Text = "geheim";
+                        Press("butSchreiben")(dialog);
+                    },
+                    dialog =>
+                    {
+                        Press("butTab1Testen")(dialog);
+                        online = Find(dialog, "txtMeldung").Text;
+                        dialog.Close();
+                    },
+                    dialog =>
+                    {
+                        rights = dialog.Controls.OfType<Label>().Single().Text;
+                        dialog.Close();
+                    },
+                    When(dialog => Find(dialog, "butTab1Reaktivieren").Visible, Press("butTab1Reaktivieren")),
+                    When(dialog => Find(dialog, "butTab1Weiter").Visible, dialog =>
+                    {
+                        renewal = (string)((DataGridView)Find(dialog, "dgLizenzen")).Rows[0].Cells["Meldung"].Value;
+                        Press("butTab1Weiter")(dialog);
+                    }),
+                    When(dialog => Find(dialog, "txtTab1Name").Text == "Muster Bau GmbH", Press("butTab2Aktivieren")),
+                    Answer(DialogResult.OK),
+                    Press("butTab2Abbruch"));
+                }
+                finally
+                {
+                    System.Net.WebRequest.DefaultWebProxy = proxy;
+                    GMap.NET.MapProviders.GMapProvider.WebProxy = null;
+                    GMap.NET.MapProviders.GMapProvider.Credential = null;
+                    if (Directory.Exists(folder)) Directory.Delete(folder, true);
+                    if (Directory.Exists(saved)) Directory.Move(saved, folder);
+                }
+                Assert.Contains("Die Verbindung mit dem RENBEDOR-Service konnte NICHT hergestellt werden.", online);
+                Assert.Contains(LicenseServer.Server.CheckReaderVersionRefusal, online);
+                Assert.Equal("Datenordner: " + Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\\FSVABS", rights);
+                Assert.Equal(LicenseServer.Server.ReAktivateLicenseRefusal, renewal);
+                Assert.Contains("Die Lizenz konnte nicht deaktiviert werden!", messages);
+            }
         }
     }
 }

@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.Configuration;
 using System.Drawing;
 using System.Drawing.Drawing2D;
-using System.IO;
 using System.Linq;
 using System.Net;
 using System.Net.Sockets;
@@ -79,7 +78,7 @@ namespace Baustellensicherung.Tests
                     List<Form> dialogs = Application.OpenForms.Cast<Form>().Where(f => f != form && f.Modal).ToList();
                     foreach (Form dialog in dialogs)
                     {
-                        if (dialog is T own && started)
+                        if (drive != null && dialog is T own && started)
                         {
                             try
                             {
@@ -104,6 +103,8 @@ namespace Baustellensicherung.Tests
                         {
                             try
                             {
+                                // The file menu that opens with the window is closed first.
+                                F<ApplicationButton>(form, "btnDatei").Expanded = false;
                                 F<SuperTabControl>(form, "tabControlMain").SelectedTab = F<SuperTabItem>(form, "tabItemMap");
                                 job(form);
                             }
@@ -174,6 +175,12 @@ namespace Baustellensicherung.Tests
             Assert.Equal(expected.Lng, actual.Lng, 4);
         }
 
+        /// <summary>The size inputs show metres to a tenth.</summary>
+        private static void AssertMetres(double expected, double actual)
+        {
+            Assert.InRange(actual, expected - 0.1, expected + 0.1);
+        }
+
         [Fact]
         public void MapTypeZoomAndPositionAreKeptInTheSettings()
         {
@@ -226,10 +233,8 @@ namespace Baustellensicherung.Tests
                         F<TextBoxX>(form, "tbOrt").Text = "Wien";
                         road.Text = "Stephansplatz";
                         F<IntegerInput>(form, "iiHausnummerFrom").Value = 1;
-                        F<SuperTabControl>(form, "tabControlMain").SelectedTab = F<SuperTabItem>(form, "tabItemAllgemein");
                         Button search = road.Controls.OfType<Button>().Single();
                         search.PerformClick();
-
                         Assert.Equal(new PointLatLng(48.20849, 16.37312), map.Position);
                         Assert.Equal(18, map.Zoom);
 
@@ -333,22 +338,22 @@ namespace Baustellensicherung.Tests
 
                 Drag(map, new Point(200, 100), new Point(300, 150));
                 Assert.True(rect.IsCreated);
-                Assert.Equal(100 * metresPerPixel, width.Value, 0);
-                Assert.Equal(50 * metresPerPixel, length.Value, 0);
+                AssertMetres(100 * metresPerPixel, width.Value);
+                AssertMetres(50 * metresPerPixel, length.Value);
 
                 // The bottom right corner is dragged out.
                 Drag(map, new Point(300, 150), new Point(350, 200));
-                Assert.Equal(150 * metresPerPixel, width.Value, 0);
-                Assert.Equal(100 * metresPerPixel, length.Value, 0);
+                AssertMetres(150 * metresPerPixel, width.Value);
+                AssertMetres(100 * metresPerPixel, length.Value);
 
                 // The green point in the middle of the top edge turns it: to the right is 90°.
                 Drag(map, new Point(275, 100), new Point(400, 150));
                 Assert.Equal(90, rect.RotationAngle, 0);
-                Assert.Equal(150 * metresPerPixel, width.Value, 0);
+                AssertMetres(150 * metresPerPixel, width.Value);
 
                 width.Value = 20;
-                Assert.Equal(20, GMapUtils.GetDistanceInMeterWebMercator(rect.Points[0], rect.Points[1]), 0);
-                Assert.Equal(20, width.Value, 0);
+                AssertMetres(20, GMapUtils.GetDistanceInMeterWebMercator(rect.Points[0], rect.Points[1]));
+                AssertMetres(20, width.Value);
                 Assert.Equal(90, rect.RotationAngle, 0);
 
                 F<ButtonX>(form, "btnDelBaufeld").PerformClick();
@@ -456,13 +461,21 @@ namespace Baustellensicherung.Tests
             });
         }
 
+        private static void Save(PlanGenerationForm form, string file)
+        {
+            typeof(PlanGenerationForm).GetField("saveFileName", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(form, file);
+            Assert.True((bool)typeof(PlanGenerationForm).GetMethod("SaveFile", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(form, null));
+        }
+
         [Fact]
         public void TheMapIsSavedInThePlanFileAndRestoredWhenItIsOpened()
         {
-            string file = System.IO.Path.Combine(Path, "Baustelle.abs");
+            string landscape = System.IO.Path.Combine(Path, "Quer.abs"), portrait = System.IO.Path.Combine(Path, "Hoch.abs");
             List<PointLatLng> corners = null;
             RectLatLng selection = RectLatLng.Empty;
             PointLatLng start = PointLatLng.Empty, end = PointLatLng.Empty;
+            Settings.Default.BaufeldUseHatchBrush = true;
+            Settings.Default.BaufeldBackColor = Color.Green;
             Window(form =>
             {
                 Map map = F<Map>(form, "map");
@@ -479,19 +492,21 @@ namespace Baustellensicherung.Tests
                 F<ButtonX>(form, "btnMapBaufeld").Checked = true;
                 Drag(map, new Point(200, 100), new Point(300, 150));
                 Drag(map, new Point(250, 100), new Point(350, 50));
-                GMapPolygonRectangle rect = F<GMapPolygonRectangle>(form, "polygonBaufeldRect");
-                corners = rect.Points.ToList();
+                corners = F<GMapPolygonRectangle>(form, "polygonBaufeldRect").Points.ToList();
 
                 F<ExpandablePanel>(form, "exPnlKartenausschnitt").Expanded = true;
                 F<CheckBoxX>(form, "rbQuerformat").Checked = true;
                 Drag(map, new Point(100, 50), new Point(400, 300));
                 selection = map.SelectedArea;
+                Save(form, landscape);
 
-                typeof(PlanGenerationForm).GetField("saveFileName", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(form, file);
-                Assert.True((bool)typeof(PlanGenerationForm).GetMethod("SaveFile", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(form, null));
+                F<CheckBoxX>(form, "rbHochformat").Checked = true;
+                Save(form, portrait);
             });
             Settings.Default.MapZoom = 8;
             Settings.Default.MapProviderIndex = 0;
+            Settings.Default.BaufeldUseHatchBrush = false;
+            Settings.Default.BaufeldBackColor = Color.Red;
 
             Window(form =>
             {
@@ -509,10 +524,16 @@ namespace Baustellensicherung.Tests
                 {
                     AssertNear(corners[i], rect.Points[i]);
                 }
+                Assert.Equal(Color.Green.ToArgb() & 0xFFFFFF, ((HatchBrush)rect.Fill).BackgroundColor.ToArgb() & 0xFFFFFF);
                 Assert.True(F<CheckBoxX>(form, "rbQuerformat").Checked);
                 Assert.Equal(SelectionPageOrientation.Landscape, map.SelectionOrientation);
                 Assert.Equal(selection, map.SelectedArea);
-            }, file);
+
+                // A portrait plan opened over it turns the print section back.
+                typeof(PlanGenerationForm).GetMethod("LoadFile", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(form, new object[] { portrait });
+                Assert.True(F<CheckBoxX>(form, "rbHochformat").Checked);
+                Assert.Equal(SelectionPageOrientation.Portrait, map.SelectionOrientation);
+            }, landscape);
         }
     }
 }
