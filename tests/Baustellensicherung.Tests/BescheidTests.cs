@@ -123,37 +123,37 @@ namespace Baustellensicherung.Tests
                         {
                             // The plan: a short stationary site in the open country, RP_K1 and RP_K7.
                             Field<ComboBox>(form, "comboDauer").SelectedItem = Field<object>(form, "ciShortDuration");
-                            File.AppendAllText("/tmp/bt.log", "did: Field<ComboBox>(form, \"comboDauer\").SelectedItem = Field<o\n");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<ComboBox>(form, \"comboDauer\").SelectedItem = Field<o w=" + Field<Control>(form, "diWidthBaufeld").Text + "\n");
                             Field<ComboBox>(form, "comboWanderbaustelle").SelectedItem = Field<object>(form, "ciStationaer");
-                            File.AppendAllText("/tmp/bt.log", "did: Field<ComboBox>(form, \"comboWanderbaustelle\").SelectedItem\n");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<ComboBox>(form, \"comboWanderbaustelle\").SelectedItem w=" + Field<Control>(form, "diWidthBaufeld").Text + "\n");
                             Field<ComboBox>(form, "comboLage").SelectedItem = Field<object>(form, "ciFreiland");
-                            File.AppendAllText("/tmp/bt.log", "did: Field<ComboBox>(form, \"comboLage\").SelectedItem = Field<ob\n");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<ComboBox>(form, \"comboLage\").SelectedItem = Field<ob w=" + Field<Control>(form, "diWidthBaufeld").Text + "\n");
                             Field<Control>(form, "tbBeschreibung").Text = "Kanalsanierung Prüfgasse";
-                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbBeschreibung\").Text = \"Kanalsanie\n");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbBeschreibung\").Text = \"Kanalsanie w=" + Field<Control>(form, "diWidthBaufeld").Text + "\n");
                             Field<NumericUpDown>(form, "iiPLZ").Value = 4020;
-                            File.AppendAllText("/tmp/bt.log", "did: Field<NumericUpDown>(form, \"iiPLZ\").Value = 4020;\n");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<NumericUpDown>(form, \"iiPLZ\").Value = 4020; w=" + Field<Control>(form, "diWidthBaufeld").Text + "\n");
                             Field<Control>(form, "tbOrt").Text = "Linz";
-                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbOrt\").Text = \"Linz\";\n");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbOrt\").Text = \"Linz\"; w=" + Field<Control>(form, "diWidthBaufeld").Text + "\n");
                             Field<Control>(form, "tbRoadname").Text = "Prüfgasse";
-                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbRoadname\").Text = \"Prüfgasse\";\n");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbRoadname\").Text = \"Prüfgasse\"; w=" + Field<Control>(form, "diWidthBaufeld").Text + "\n");
                             Field<Control>(form, "tbKreuzungFrom").Text = "Kirchplatz";
-                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbKreuzungFrom\").Text = \"Kirchplatz\n");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbKreuzungFrom\").Text = \"Kirchplatz w=" + Field<Control>(form, "diWidthBaufeld").Text + "\n");
                             Field<Control>(form, "tbKreuzungTo").Text = "Bahnhof";
-                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbKreuzungTo\").Text = \"Bahnhof\";\n");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbKreuzungTo\").Text = \"Bahnhof\"; w=" + Field<Control>(form, "diWidthBaufeld").Text + "\n");
                             Field<NumericUpDown>(form, "diLengthBaufeld").Value = 40;
-                            File.AppendAllText("/tmp/bt.log", "did: Field<NumericUpDown>(form, \"diLengthBaufeld\").Value = 40;\n");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<NumericUpDown>(form, \"diLengthBaufeld\").Value = 40; w=" + Field<Control>(form, "diWidthBaufeld").Text + "\n");
                             Field<NumericUpDown>(form, "diWidthBaufeld").Value = 3;
-                            File.AppendAllText("/tmp/bt.log", "did: Field<NumericUpDown>(form, \"diWidthBaufeld\").Value = 3;\n");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<NumericUpDown>(form, \"diWidthBaufeld\").Value = 3; w=" + Field<Control>(form, "diWidthBaufeld").Text + "\n");
                             Field<NumericUpDown>(form, "diBreiteStrasse").Value = 7;
-                            File.AppendAllText("/tmp/bt.log", "did: Field<NumericUpDown>(form, \"diBreiteStrasse\").Value = 7;\n");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<NumericUpDown>(form, \"diBreiteStrasse\").Value = 7; w=" + Field<Control>(form, "diWidthBaufeld").Text + "\n");
                             Field<NumericUpDown>(form, "diBreiteRestfahrbahn").Value = 4;
-                            File.AppendAllText("/tmp/bt.log", "did: Field<NumericUpDown>(form, \"diBreiteRestfahrbahn\").Value =\n");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<NumericUpDown>(form, \"diBreiteRestfahrbahn\").Value = w=" + Field<Control>(form, "diWidthBaufeld").Text + "\n");
                             Field<Control>(form, "tbBaufuehrerName").Text = "Max Muster";
-                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbBaufuehrerName\").Text = \"Max Must\n");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbBaufuehrerName\").Text = \"Max Must w=" + Field<Control>(form, "diWidthBaufeld").Text + "\n");
                             Field<Control>(form, "tbBaufuehrerTelefon").Text = "0664 1234";
-                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbBaufuehrerTelefon\").Text = \"0664 \n");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbBaufuehrerTelefon\").Text = \"0664  w=" + Field<Control>(form, "diWidthBaufeld").Text + "\n");
                             Field<Control>(form, "tbBaufuehrerTelefonArbeitsfrei").Text = "0664 5678";
-                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbBaufuehrerTelefonArbeitsfrei\").Tex\n");
+                            File.AppendAllText("/tmp/bt.log", "did: Field<Control>(form, \"tbBaufuehrerTelefonArbeitsfrei\").Tex w=" + Field<Control>(form, "diWidthBaufeld").Text + "\n");
                             File.AppendAllText("/tmp/bt.log", "clicking\n");
                             try
                             {
@@ -164,6 +164,9 @@ namespace Baustellensicherung.Tests
                                 failure = failure ?? ex;
                             }
                             File.AppendAllText("/tmp/bt.log", "closing\n");
+                            foreach (string n in new[] { "tbBeschreibung", "iiPLZ", "tbOrt", "tbRoadname", "diLengthBaufeld", "diWidthBaufeld", "diBreiteStrasse", "diBreiteRestfahrbahn", "tbBaufuehrerName", "tbBaufuehrerTelefon", "tbBaufuehrerTelefonArbeitsfrei" })
+                                File.AppendAllText("/tmp/bt.log", n + "=[" + Field<Control>(form, n).Text + "] err=" + Field<ErrorProvider>(form, "errorProvider").GetError(Field<Control>(form, n)) + "\n");
+                            typeof(PlanGenerationForm).GetField("bChangesMade", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(form, false);
                             form.Close();
                             File.AppendAllText("/tmp/bt.log", "closed\n");
                         }));

@@ -148,6 +148,58 @@ namespace Baustellensicherung.Tests
         }
 
         [Fact]
+        public void StammdatenFormAddsAndEditsAnApplicant()
+        {
+            Run<StammdatenForm>("btnStammdaten_Click", dialog =>
+            {
+                // The applicant dialog is modal over the address book, so a timer of its own drives it.
+                void Applicant(string button, Action<AddEditAntragstellerForm> drive)
+                {
+                    Exception failure = null;
+                    using (Timer timer = new Timer { Interval = 200 })
+                    {
+                        timer.Tick += (s, e) =>
+                        {
+                            AddEditAntragstellerForm edit = Application.OpenForms.OfType<AddEditAntragstellerForm>().FirstOrDefault(f => f.Modal);
+                            if (edit == null) return;
+                            timer.Stop();
+                            try { drive(edit); } catch (Exception ex) { failure = ex; }
+                            edit.Close();
+                        };
+                        timer.Start();
+                        Click(dialog, button);
+                    }
+                    if (failure != null) ExceptionDispatchInfo.Capture(failure).Throw();
+                }
+
+                Applicant("btnNewAntragsteller", edit =>
+                {
+                    Type(edit, "firmaTextBoxX", "Prüfbau GmbH");
+                    Type(edit, "vornameTextBoxX", "Anna");
+                    Type(edit, "nachnameTextBoxX", "Berger");
+                    Type(edit, "strasseTextBoxX", "Ringstraße");
+                    Type(edit, "hausnummerTextBoxX", "12");
+                    AssertRefused(edit, "ortTextBoxX");
+
+                    Type(edit, "ortTextBoxX", "Teststadt");
+                    Click(edit, "btnOK");
+                    Assert.Equal(DialogResult.OK, edit.DialogResult);
+                });
+                Applicant("btnEditAntragsteller", edit =>
+                {
+                    Assert.Equal("Prüfbau GmbH", Find<Control>(edit, "firmaTextBoxX").Text);
+                    Type(edit, "ortTextBoxX", "Neustadt");
+                    Click(edit, "btnOK");
+                    Assert.Equal(DialogResult.OK, edit.DialogResult);
+                });
+            });
+
+            var row = new AntragstellerTableAdapter { Connection = Connect(DatabaseType.Adressen) }.GetData()
+                .Single(x => (string)x["Firma"] == "Prüfbau GmbH");
+            Assert.Equal(new object[] { "Anna", "Ringstraße", 0, "Neustadt" }, new[] { row["Vorname"], row["Strasse"], row["Postleitzahl"], row["Ort"] });
+        }
+
+        [Fact]
         public void TextbausteinFormSavesANewTextBlockWithInputAndPlan()
         {
             long regelplan = 0;
