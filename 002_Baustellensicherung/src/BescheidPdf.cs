@@ -124,7 +124,7 @@ namespace Baustellensicherung
                 }
             }
 
-            if (settings.PDFIncludeMap && !settings.SelectionTopLeftPosition.IsEmpty && !settings.SelectionBottomRightPosition.IsEmpty)
+            if (settings.PDFIncludeMap && !settings.SelectionTopLeftPosition.IsEmpty)
             {
                 pdf.NewPage(settings.MapLandscapeOrientation ? PageOrientation.Landscape : PageOrientation.Portrait);
                 pdf.WriteText("Kartenausschnitt", pdf.fontTitle);

@@ -152,24 +152,38 @@ namespace Baustellensicherung.Tests
         {
             Run<StammdatenForm>("btnStammdaten_Click", dialog =>
             {
-                // The applicant dialog is modal over the address book, so a timer of its own drives it.
+                // The applicant dialog is modal over the address book, so a timer of its own drives it,
+                // outside its ticks, and answers an error message of the dialog with No.
                 void Applicant(string button, Action<AddEditAntragstellerForm> drive)
                 {
                     Exception failure = null;
+                    bool driven = false;
                     using (Timer timer = new Timer { Interval = 200 })
                     {
                         timer.Tick += (s, e) =>
                         {
-                            AddEditAntragstellerForm edit = Application.OpenForms.OfType<AddEditAntragstellerForm>().FirstOrDefault(f => f.Modal);
-                            if (edit == null) return;
-                            timer.Stop();
-                            try { drive(edit); } catch (Exception ex) { failure = ex; }
-                            edit.Close();
+                            foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f.Modal && f != dialog).ToList())
+                            {
+                                if (!(f is AddEditAntragstellerForm edit))
+                                {
+                                    f.DialogResult = DialogResult.No;
+                                }
+                                else if (!driven)
+                                {
+                                    driven = true;
+                                    edit.BeginInvoke((Action)(() =>
+                                    {
+                                        try { drive(edit); } catch (Exception ex) { failure = ex; }
+                                        edit.Close();
+                                    }));
+                                }
+                            }
                         };
                         timer.Start();
                         Click(dialog, button);
                     }
                     if (failure != null) ExceptionDispatchInfo.Capture(failure).Throw();
+                    Assert.True(driven);
                 }
 
                 Applicant("btnNewAntragsteller", edit =>

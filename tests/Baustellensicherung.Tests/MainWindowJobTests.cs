@@ -186,8 +186,9 @@ namespace Baustellensicherung.Tests
                     }
                     if (watch.Elapsed.TotalSeconds > 60)
                     {
-                        dialogs.ForEach(d => d.Close());
-                        form.Close();
+                        // Stuck: every dialog is closed, so the job returns and the window closes.
+                        failure = failure ?? new TimeoutException(string.Join(", ", dialogs.Select(d => d.GetType().Name)));
+                        dialogs.AsEnumerable().Reverse().ToList().ForEach(d => d.Close());
                     }
                     if (shown && !started && dialogs.Count == 0)
                     {
@@ -705,15 +706,19 @@ namespace Baustellensicherung.Tests
                         rights = dialog.Controls.OfType<Label>().Single().Text;
                         dialog.Close();
                     },
-                    When(dialog => Find(dialog, "butTab1Reaktivieren").Visible, Press("butTab1Reaktivieren")),
-                    When(dialog => Find(dialog, "butTab1Weiter").Visible, dialog =>
+                    When(dialog => Find(dialog, "butTab1Reaktivieren").Visible, dialog =>
                     {
+                        Press("butTab1Reaktivieren")(dialog);
                         renewal = (string)((DataGridView)Find(dialog, "dgLizenzen")).Rows[0].Cells["Meldung"].Value;
                         Press("butTab1Weiter")(dialog);
                     }),
-                    When(dialog => Find(dialog, "txtTab1Name").Text == "Muster Bau GmbH", Press("butTab2Aktivieren")),
-                    Answer(DialogResult.OK),
-                    Press("butTab2Abbruch"));
+                    When(dialog => Find(dialog, "txtTab1Name").Text == "Muster Bau GmbH", dialog =>
+                    {
+                        // The refusal is answered by the next step.
+                        Press("butTab2Aktivieren")(dialog);
+                        Press("butTab2Abbruch")(dialog);
+                    }),
+                    Answer(DialogResult.OK));
                 }
                 finally
                 {
