@@ -256,6 +256,7 @@ INSERT INTO Textbaustein VALUES (8, 8, 'Restfahrbahnbreite', 'Bei einer Restfahr
 INSERT INTO Textbaustein VALUES (9, 9, 'Handregelung', 'Bei Bedarf wird der Verkehr durch {0} geregelt.', 1, 1152);
 INSERT INTO Textbaustein VALUES (10, 10, 'Geschwindigkeitsbeschränkung', 'Im Bereich der Arbeitsstelle gilt eine Geschwindigkeitsbeschränkung auf 30 km/h.', 0, 512);
 INSERT INTO Textbaustein VALUES (11, 26, 'Länge der Arbeitsstelle', 'Die Länge der Arbeitsstelle ist im Lageplan angegeben.', 0, 0);
+INSERT INTO Textbaustein VALUES (12, 11, 'Räumzeiten', 'Die Verkehrslichtsignalanlage wird mit folgenden Räumzeiten betrieben:', 1, 16);
 
 INSERT INTO TextbausteinEingabe VALUES (1, 4, 1, 'durch eine Verkehrslichtsignalanlage', 1, 1, 'Art der Regelung');
 INSERT INTO TextbausteinEingabe VALUES (2, 4, 1, 'durch Verkehrszeichen', 1, 2, 'Art der Regelung');
@@ -282,6 +283,8 @@ INSERT INTO Regelplan_Textbaustein VALUES (124, 8); -- L_2_TROTZ
 INSERT INTO Regelplan_Textbaustein VALUES (125, 8); -- L_2_VOR
 INSERT INTO Regelplan_Textbaustein VALUES (126, 9); -- L_3_TROTZ
 INSERT INTO Regelplan_Textbaustein VALUES (127, 9); -- L_3_VOR
+INSERT INTO Regelplan_Textbaustein VALUES (126, 12); -- L_3_TROTZ
+INSERT INTO Regelplan_Textbaustein VALUES (127, 12); -- L_3_VOR
 INSERT INTO Regelplan_Textbaustein VALUES (132, 10); -- L_4_TROTZ
 INSERT INTO Regelplan_Textbaustein VALUES (133, 10); -- L_4_VOR
 
