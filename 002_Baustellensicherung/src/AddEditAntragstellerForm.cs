@@ -17,6 +17,9 @@ namespace Baustellensicherung
         public AddEditAntragstellerForm(long id)
         {
             InitializeComponent();
+            // Mono's Binding constructor drops formattingEnabled; without it the empty logo (DBNull,
+            // no Image) throws in Load instead of being reported through BindingComplete.
+            this.pbLogo.DataBindings["Image"].FormattingEnabled = true;
 
             this.intID = id;
             // Iconfiles

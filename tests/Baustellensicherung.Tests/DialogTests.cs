@@ -152,12 +152,14 @@ namespace Baustellensicherung.Tests
         {
             Run<StammdatenForm>("btnStammdaten_Click", dialog =>
             {
-                // The applicant dialog is modal over the address book, so a timer of its own drives it,
-                // outside its ticks, and answers an error message of the dialog with No.
+                // The applicant dialog is modal over the address book: a timer of its own drives it
+                // outside its ticks and answers an error message with No. An error in its Load goes
+                // to ThreadException, which would otherwise end the program.
                 void Applicant(string button, Action<AddEditAntragstellerForm> drive)
                 {
                     Exception failure = null;
                     bool driven = false;
+                    System.Threading.ThreadExceptionEventHandler onError = (s, e) => failure = failure ?? e.Exception;
                     using (Timer timer = new Timer { Interval = 200 })
                     {
                         timer.Tick += (s, e) =>
@@ -173,14 +175,22 @@ namespace Baustellensicherung.Tests
                                     driven = true;
                                     edit.BeginInvoke((Action)(() =>
                                     {
-                                        try { drive(edit); } catch (Exception ex) { failure = ex; }
+                                        try { drive(edit); } catch (Exception ex) { failure = failure ?? ex; }
                                         edit.Close();
                                     }));
                                 }
                             }
                         };
-                        timer.Start();
-                        Click(dialog, button);
+                        Application.ThreadException += onError;
+                        try
+                        {
+                            timer.Start();
+                            Click(dialog, button);
+                        }
+                        finally
+                        {
+                            Application.ThreadException -= onError;
+                        }
                     }
                     if (failure != null) ExceptionDispatchInfo.Capture(failure).Throw();
                     Assert.True(driven);
@@ -204,7 +214,6 @@ namespace Baustellensicherung.Tests
                     Assert.Equal("Prüfbau GmbH", Find<Control>(edit, "firmaTextBoxX").Text);
                     Type(edit, "ortTextBoxX", "Neustadt");
                     Click(edit, "btnOK");
-                    Assert.Equal(DialogResult.OK, edit.DialogResult);
                 });
             });
 

@@ -60,20 +60,15 @@ namespace Baustellensicherung.Tests
             return (T)owner.GetType().GetField(name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(owner);
         }
 
-        private static string AllText(Control control)
-        {
-            return control.Text + " " + string.Join(" ", control.Controls.Cast<Control>().Select(AllText));
-        }
-
         /// <summary>The title of a file dialog, else the message (Mono's MessageBox draws its text itself).</summary>
         private static string Message(Form dialog)
         {
             FieldInfo text = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance);
-            if (dialog.GetType().DeclaringType == typeof(CommonDialog))
+            if (dialog.GetType().DeclaringType == typeof(CommonDialog) || text == null && !Descendants(dialog).OfType<Label>().Any())
             {
                 return dialog.Text;
             }
-            return text != null ? (string)text.GetValue(dialog) : Descendants(dialog).OfType<Label>().Select(l => l.Text).FirstOrDefault() ?? dialog.Text;
+            return text != null ? (string)text.GetValue(dialog) : Descendants(dialog).OfType<Label>().First().Text;
         }
 
         private static IEnumerable<Control> Descendants(Control control)
@@ -98,7 +93,7 @@ namespace Baustellensicherung.Tests
             return dialog =>
             {
                 dialog.Controls.OfType<ComboBox>().Single(c => c.GetType() == typeof(ComboBox) && c.DropDownStyle == ComboBoxStyle.DropDown).Text = path;
-                dialog.Controls.OfType<Button>().Single(b => path == null ? b.Text == "Cancel" : b.Text == "Open" || b.Text == "Save").PerformClick();
+                (path == null ? dialog.CancelButton : dialog.AcceptButton).PerformClick();
             };
         }
 
@@ -144,14 +139,15 @@ namespace Baustellensicherung.Tests
             return dialog => dialog.DialogResult = result;
         }
 
+        /// <summary>The first error of the job or of a step.</summary>
+        private Exception failure;
+
         /// <summary>
         /// Opens the window (with file as the command line argument), runs job once it is up and
         /// closes it. The dialogs the job opens are handed to the steps in turn, those beyond the
         /// steps and those of start and end are answered with No; the text of each is kept in
         /// messages.
         /// </summary>
-        private Exception failure;
-
         private void Window(string file, Action<PlanGenerationForm> job, params Action<Form>[] steps)
         {
             failure = null;
@@ -162,6 +158,8 @@ namespace Baustellensicherung.Tests
             using (PlanGenerationForm form = new PlanGenerationForm(file))
             using (Timer timer = new Timer { Interval = 100 })
             {
+                // The file dialogs start in the data folder, not in the last folder Mono remembers for the user.
+                F<FileDialog>(form, "saveFileDialog").InitialDirectory = F<FileDialog>(form, "openFileDialog").InitialDirectory = Path;
                 timer.Tick += (s, e) =>
                 {
                     List<Form> dialogs = Application.OpenForms.Cast<Form>().Where(f => f != form && f.Modal && f.Visible).ToList();
@@ -246,6 +244,16 @@ namespace Baustellensicherung.Tests
             }
         }
 
+        private static void Select(PlanGenerationForm form, string combo, string item)
+        {
+            F<ComboBoxEx>(form, combo).SelectedItem = item == null ? null : F<ComboItem>(form, item);
+        }
+
+        private static Regelplan[] Plans(PlanGenerationForm form)
+        {
+            return F<List<Regelplan>>(form, "lstCurrentRegelplans").ToArray();
+        }
+
         /// <summary>A short stationary site in the open country, as a user enters it.</summary>
         private static void EnterSite(PlanGenerationForm form)
         {
@@ -262,9 +270,9 @@ namespace Baustellensicherung.Tests
             F<DoubleInput>(form, "diWidthBaufeld").Value = 3;
             F<TextBoxX>(form, "tbBaufuehrerName").Text = "Franz Huber";
             F<TextBoxX>(form, "tbBaufuehrerTelefon").Text = "0316 123";
-            F<ComboBoxEx>(form, "comboDauer").SelectedItem = F<ComboItem>(form, "ciShortDuration");
-            F<ComboBoxEx>(form, "comboWanderbaustelle").SelectedItem = F<ComboItem>(form, "ciStationaer");
-            F<ComboBoxEx>(form, "comboLage").SelectedItem = F<ComboItem>(form, "ciFreiland");
+            Select(form, "comboDauer", "ciShortDuration");
+            Select(form, "comboWanderbaustelle", "ciStationaer");
+            Select(form, "comboLage", "ciFreiland");
             F<CheckBoxX>(form, "cbFussnote1").Checked = true;
         }
 
@@ -281,12 +289,12 @@ namespace Baustellensicherung.Tests
 
                 Click(form, "btnBackstageNewFile");
                 Assert.Equal("", F<TextBoxX>(form, "tbBeschreibung").Text);
-                Assert.Empty(F<List<Regelplan>>(form, "lstCurrentRegelplans"));
+                Assert.Empty(Plans(form));
                 Assert.StartsWith("Baustelle1.abs - ", form.Text);
 
                 Click(form, "btnBackstageOpenFile");
                 Assert.Equal("Kanalbau Hauptstraße", F<TextBoxX>(form, "tbBeschreibung").Text);
-                Assert.Equal(new[] { Regelplan.RP_K1, Regelplan.RP_K7 }, F<List<Regelplan>>(form, "lstCurrentRegelplans").ToArray());
+                Assert.Equal(new[] { Regelplan.RP_K1, Regelplan.RP_K7 }, Plans(form));
                 Assert.True(F<CheckBoxX>(form, "cbFussnote1").Checked);
 
                 F<TextBoxX>(form, "tbBeschreibung").Text = "Kanalbau Hauptstraße, 2. Teil";
@@ -305,23 +313,23 @@ namespace Baustellensicherung.Tests
             {
                 EnterSite(form);
                 // A long site in town, one lane closed, with a junction and a footpath.
-                F<ComboBoxEx>(form, "comboDauer").SelectedItem = F<ComboItem>(form, "ciLongDuration");
-                F<ComboBoxEx>(form, "comboLage").SelectedItem = F<ComboItem>(form, "ciOrtsgebiet");
-                F<ComboBoxEx>(form, "comboRestfahrbahn").SelectedItem = F<ComboItem>(form, "ciL4");
+                Select(form, "comboDauer", "ciLongDuration");
+                Select(form, "comboLage", "ciOrtsgebiet");
+                Select(form, "comboRestfahrbahn", "ciL4");
                 F<CheckBoxX>(form, "cbEinmuendungRechts").Checked = true;
                 F<TextBoxX>(form, "tbRoadnameRight").Text = "Schulgasse";
                 F<CheckBoxX>(form, "cbGehUndRadweg").Checked = true;
-                F<ComboBoxEx>(form, "comboFussRadweg").SelectedItem = F<ComboItem>(form, "ciGR3");
+                Select(form, "comboFussRadweg", "ciGR3");
                 F<CheckBoxX>(form, "cbFussnote100").Checked = true;
                 F<ComboBoxEx>(form, "comboFussnote100").SelectedValue = 70;
-                plans = F<List<Regelplan>>(form, "lstCurrentRegelplans").ToArray();
+                plans = Plans(form);
                 Click(form, "btnBackstageSaveAs");
             }, Choose(files[0]));
 
             Window(files[0], form =>
             {
                 Assert.StartsWith("A.abs - ", form.Text);
-                Assert.Equal(plans, F<List<Regelplan>>(form, "lstCurrentRegelplans").ToArray());
+                Assert.Equal(plans, Plans(form));
                 Click(form, "btnBackstageSaveAs");
             }, Choose(files[1]));
 
@@ -329,8 +337,8 @@ namespace Baustellensicherung.Tests
             {
                 ItemPanel recent = F<ItemPanel>(form, "recentDocsItemPane");
                 Assert.Equal(files.Take(2), recent.Items.Cast<BaseItem>().Select(i => i.Tag));
-                typeof(BaseItem).GetMethod("OnViewClick", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(recent.Items[0], null);
-                Assert.Equal(plans, F<List<Regelplan>>(form, "lstCurrentRegelplans").ToArray());
+                Click(recent.Items[0]);
+                Assert.Equal(plans, Plans(form));
                 Click(form, "btnBackstageSaveAs");
             }, Choose(files[2]));
 
@@ -365,16 +373,6 @@ namespace Baustellensicherung.Tests
                Choose(backup), Answer(DialogResult.Yes), Choose(null));
             Assert.Equal("Die Datenbank wurde erfolgreich gesichert!", messages[1]);
             Assert.Equal("Die Datenbank wurde erfolgreich importiert!", messages[4]);
-        }
-
-        private static void Select(PlanGenerationForm form, string combo, string item)
-        {
-            F<ComboBoxEx>(form, combo).SelectedItem = item == null ? null : F<ComboItem>(form, item);
-        }
-
-        private static Regelplan[] Plans(PlanGenerationForm form)
-        {
-            return F<List<Regelplan>>(form, "lstCurrentRegelplans").ToArray();
         }
 
         /// <summary>The number of pixels of the plan preview that are not white.</summary>
@@ -534,14 +532,15 @@ namespace Baustellensicherung.Tests
         /// <summary>
         /// This Mono hands a link to no desktop opener (its shell execute has no xdg-open fallback):
         /// it runs the program of that name found on PATH. A stand-in of each name, in a folder of
-        /// its own on PATH, records what it is handed; the links it got are returned.
+        /// its own on PATH, records what it is handed; the links it got are returned (waiting for as
+        /// many as given).
         /// </summary>
         private List<string> Opened(string[] links, Action open)
         {
             string log = System.IO.Path.Combine(Path, "geoeffnet.txt");
             string path = Environment.GetEnvironmentVariable("PATH");
             List<string> folders = new List<string>();
-            foreach (string link in links)
+            foreach (string link in links.Distinct())
             {
                 string folder = System.IO.Path.Combine(Path, "opener" + folders.Count);
                 string program = folder + "/" + link;
@@ -578,6 +577,8 @@ namespace Baustellensicherung.Tests
                 "http://www.publisher.example/default.aspx?loc=publikationen", "http://www.publisher.example/default.aspx?loc=rve",
                 "http://www.publisher.example/default.aspx?loc=rvs", "http://www.publisher.example/default.aspx?loc=woerterbuch",
                 "http://www.publisher.example/default.aspx?loc=leistung", "http://www.publisher.example/default.aspx?loc=organisation",
+                // The authentic interpretations are among the publications.
+                "http://www.publisher.example/default.aspx?loc=publikationen",
             };
             string[] buttons =
             {
@@ -588,7 +589,7 @@ namespace Baustellensicherung.Tests
             List<string> opened = null;
             Window("", form => opened = Opened(links, () => buttons.ToList().ForEach(b => Click(form, b))));
 
-            Assert.Equal(links.Concat(new[] { "http://www.publisher.example/default.aspx?loc=publikationen" }).OrderBy(l => l), opened.OrderBy(l => l));
+            Assert.Equal(links.OrderBy(l => l), opened.OrderBy(l => l));
             Assert.Empty(messages);
         }
 
