@@ -26,6 +26,9 @@ namespace Baustellensicherung.Tests
         public DataFolder()
         {
             Settings.Default.DatabaseDirectory = Path;
+            // Mono's file dialog opens in the last folder it remembers and hangs when that folder was
+            // deleted since, as the earlier tests' data folders are.
+            File.Delete(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".mono", "mwf_config"));
         }
 
         internal void Copy()

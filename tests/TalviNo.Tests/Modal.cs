@@ -16,8 +16,18 @@ namespace TalviNo.Tests
     /// </summary>
     static class Modal
     {
+        /// <summary>
+        /// Mono's file dialog opens in the last folder it remembers (~/.mono/mwf_config) and hangs when that
+        /// folder was deleted since, as the tests' temporary folders are.
+        /// </summary>
+        public static void ForgetLastFolder()
+        {
+            System.IO.File.Delete(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".mono", "mwf_config"));
+        }
+
         public static List<Form> Answer(Action action, Action<Form> onForm = null, params string[] fileNames)
         {
+            ForgetLastFolder();
             var fileQueue = new Queue<string>(fileNames);
             var answered = new List<Form>();
             using (var timer = new Timer { Interval = 100 })
