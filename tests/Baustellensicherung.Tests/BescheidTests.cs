@@ -92,6 +92,7 @@ namespace Baustellensicherung.Tests
                                 Textbaustein haltestelle = blocks.Single(x => x.TextbausteinDataRow.Titel == "Öffentlicher Verkehr");
                                 regelung.CheckBox.Checked = true;
                                 haltestelle.CheckBox.Checked = true;
+                                blocks.Single(x => x.TextbausteinDataRow.Titel == "Räumzeiten").CheckBox.Checked = true;
                                 haltestelle.LstTextBoxes[0].Text = "Prüfplatz";
                                 haltestelle.LstTextBoxes[1].Text = "12";
                                 bescheid.BeginInvoke((Action)(() => Field<ButtonX>(bescheid, "btnOK").PerformClick()));
@@ -179,6 +180,9 @@ namespace Baustellensicherung.Tests
             Assert.Contains("Stadtamt Teststadt z. H. Herr Karl Amtmann Hauptplatz 7 4600 Teststadt", text);
             Assert.Contains("Der Verkehr wird im Bereich der Arbeitsstelle durch Verkehrszeichen geregelt.", text);
             Assert.Contains("Die Haltestelle Prüfplatz der Linie 12 wird für die Dauer der Arbeiten verlegt.", text);
+            // The clearance-time table for 40 m of site: 90 m, rounded up to 100 m.
+            Assert.Contains("Räumzeiten für den Räumweg von 100 m:", text);
+            Assert.Contains("Bei 50 km/h: 8 sek", text);
 
             // The logo on the first page, the plan K1 and the map section drawn on pages of their own.
             Assert.NotNull(document.Pages[0].Resources.Elements.GetDictionary("/XObject"));
