@@ -20,10 +20,6 @@ namespace Baustellensicherung.Tests
 {
     public class BescheidTests : DataFolder
     {
-        private static T Field<T>(object owner, string name)
-        {
-            return (T)owner.GetType().GetField(name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(owner);
-        }
 
         private static IEnumerable<string> Strings(CObject content)
         {
@@ -194,9 +190,5 @@ namespace Baustellensicherung.Tests
             Assert.NotNull(section.Resources.Elements.GetDictionary("/XObject"));
         }
 
-        private static IEnumerable<Control> Descendants(Control parent)
-        {
-            return parent.Controls.Cast<Control>().SelectMany(c => new[] { c }.Concat(Descendants(c)));
-        }
     }
 }

@@ -1,5 +1,10 @@
 using System;
+using System.Collections.Generic;
+using System.Configuration;
 using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
 using Baustellensicherung.Properties;
 using Devart.Data.SQLite;
 using Xunit;
@@ -19,7 +24,10 @@ namespace Baustellensicherung.Tests
     {
         internal static readonly DatabaseType[] All = { DatabaseType.ABS, DatabaseType.PLZ, DatabaseType.Adressen };
 
-        private readonly string savedDirectory = Settings.Default.DatabaseDirectory;
+        // The tests and the window write into the settings (data folder, window size, map, recent files):
+        // they are put back.
+        private readonly Dictionary<string, object> savedSettings = Settings.Default.Properties.Cast<SettingsProperty>()
+            .ToDictionary(p => p.Name, p => Settings.Default[p.Name]);
 
         internal readonly string Path = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "abs-data-" + Guid.NewGuid().ToString("N"));
 
@@ -57,9 +65,23 @@ namespace Baustellensicherung.Tests
             }
         }
 
+        internal static T Field<T>(object owner, string name)
+        {
+            return (T)owner.GetType().GetField(name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(owner);
+        }
+
+        internal static IEnumerable<Control> Descendants(Control control)
+        {
+            return control.Controls.Cast<Control>().SelectMany(c => new[] { c }.Concat(Descendants(c)));
+        }
+
         public void Dispose()
         {
-            Settings.Default.DatabaseDirectory = savedDirectory;
+            foreach (KeyValuePair<string, object> setting in savedSettings)
+            {
+                Settings.Default[setting.Key] = setting.Value;
+            }
+            Settings.Default.Save();
             if (Directory.Exists(Path))
             {
                 Directory.Delete(Path, true);

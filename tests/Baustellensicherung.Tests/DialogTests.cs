@@ -19,10 +19,6 @@ namespace Baustellensicherung.Tests
     /// </summary>
     public class DialogTests : DataFolder
     {
-        private static T Field<T>(object owner, string name)
-        {
-            return (T)owner.GetType().GetField(name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(owner);
-        }
 
         private static T Find<T>(Control parent, string name) where T : Control
         {

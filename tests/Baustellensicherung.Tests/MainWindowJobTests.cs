@@ -23,11 +23,8 @@ namespace Baustellensicherung.Tests
     /// The file, plan and info jobs of the main window, started as Program.Main does after the
     /// licence check and driven through its buttons and inputs as a user would.
     /// </summary>
-    public class MainWindowJobTests : DataFolder, IDisposable
+    public class MainWindowJobTests : DataFolder
     {
-        // The window writes its size, the map and the recent files into the settings: they are put back.
-        private readonly Dictionary<string, object> savedSettings = Settings.Default.Properties.Cast<SettingsProperty>()
-            .ToDictionary(p => p.Name, p => Settings.Default[p.Name]);
 
         /// <summary>The text of every dialog the window opened.</summary>
         private readonly List<string> messages = new List<string>();
@@ -45,21 +42,6 @@ namespace Baustellensicherung.Tests
             typeof(Utils).GetProperty("LizenzGueltigBis").SetValue(null, date);
         }
 
-        public new void Dispose()
-        {
-            foreach (KeyValuePair<string, object> setting in savedSettings)
-            {
-                Settings.Default[setting.Key] = setting.Value;
-            }
-            Settings.Default.Save();
-            base.Dispose();
-        }
-
-        private static T F<T>(object owner, string name)
-        {
-            return (T)owner.GetType().GetField(name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(owner);
-        }
-
         /// <summary>The title of a file dialog, else the message (Mono's MessageBox draws its text itself).</summary>
         private static string Message(Form dialog)
         {
@@ -71,10 +53,6 @@ namespace Baustellensicherung.Tests
             return text != null ? (string)text.GetValue(dialog) : Descendants(dialog).OfType<Label>().First().Text;
         }
 
-        private static IEnumerable<Control> Descendants(Control control)
-        {
-            return control.Controls.Cast<Control>().SelectMany(c => new[] { c }.Concat(Descendants(c)));
-        }
 
         /// <summary>A click on a ribbon or backstage button.</summary>
         private static void Click(BaseItem button)
@@ -84,7 +62,7 @@ namespace Baustellensicherung.Tests
 
         private static void Click(PlanGenerationForm form, string button)
         {
-            Click(F<BaseItem>(form, button));
+            Click(Field<BaseItem>(form, button));
         }
 
         /// <summary>Types the path into an open or save file dialog and confirms it, or cancels it for null.</summary>
@@ -159,7 +137,7 @@ namespace Baustellensicherung.Tests
             using (Timer timer = new Timer { Interval = 100 })
             {
                 // The file dialogs start in the data folder, not in the last folder Mono remembers for the user.
-                F<FileDialog>(form, "saveFileDialog").InitialDirectory = F<FileDialog>(form, "openFileDialog").InitialDirectory = Path;
+                Field<FileDialog>(form, "saveFileDialog").InitialDirectory = Field<FileDialog>(form, "openFileDialog").InitialDirectory = Path;
                 timer.Tick += (s, e) =>
                 {
                     List<Form> dialogs = Application.OpenForms.Cast<Form>().Where(f => f != form && f.Modal && f.Visible).ToList();
@@ -246,34 +224,34 @@ namespace Baustellensicherung.Tests
 
         private static void Select(PlanGenerationForm form, string combo, string item)
         {
-            F<ComboBoxEx>(form, combo).SelectedItem = item == null ? null : F<ComboItem>(form, item);
+            Field<ComboBoxEx>(form, combo).SelectedItem = item == null ? null : Field<ComboItem>(form, item);
         }
 
         private static Regelplan[] Plans(PlanGenerationForm form)
         {
-            return F<List<Regelplan>>(form, "lstCurrentRegelplans").ToArray();
+            return Field<List<Regelplan>>(form, "lstCurrentRegelplans").ToArray();
         }
 
         /// <summary>A short stationary site in the open country, as a user enters it.</summary>
         private static void EnterSite(PlanGenerationForm form)
         {
-            F<TextBoxX>(form, "tbBeschreibung").Text = "Kanalbau Hauptstraße";
-            F<TextBoxX>(form, "tbAdditionalInfo").Text = "Zwei Schächte";
-            F<IntegerInput>(form, "iiPLZ").Value = 8010;
-            F<TextBoxX>(form, "tbOrt").Text = "Graz";
-            F<TextBoxX>(form, "tbRoadname").Text = "Hauptstraße";
-            F<DoubleInput>(form, "diVonKM").Value = 1.2;
-            F<IntegerInput>(form, "iiHausnummerTo").Value = 17;
-            F<TextBoxX>(form, "tbKreuzungFrom").Text = "Bahnhofstraße";
-            F<DoubleInput>(form, "diLengthBaufeld").Value = 40;
-            F<DoubleInput>(form, "diBreiteStrasse").Value = 7.5;
-            F<DoubleInput>(form, "diWidthBaufeld").Value = 3;
-            F<TextBoxX>(form, "tbBaufuehrerName").Text = "Franz Huber";
-            F<TextBoxX>(form, "tbBaufuehrerTelefon").Text = "0316 123";
+            Field<TextBoxX>(form, "tbBeschreibung").Text = "Kanalbau Hauptstraße";
+            Field<TextBoxX>(form, "tbAdditionalInfo").Text = "Zwei Schächte";
+            Field<IntegerInput>(form, "iiPLZ").Value = 8010;
+            Field<TextBoxX>(form, "tbOrt").Text = "Graz";
+            Field<TextBoxX>(form, "tbRoadname").Text = "Hauptstraße";
+            Field<DoubleInput>(form, "diVonKM").Value = 1.2;
+            Field<IntegerInput>(form, "iiHausnummerTo").Value = 17;
+            Field<TextBoxX>(form, "tbKreuzungFrom").Text = "Bahnhofstraße";
+            Field<DoubleInput>(form, "diLengthBaufeld").Value = 40;
+            Field<DoubleInput>(form, "diBreiteStrasse").Value = 7.5;
+            Field<DoubleInput>(form, "diWidthBaufeld").Value = 3;
+            Field<TextBoxX>(form, "tbBaufuehrerName").Text = "Franz Huber";
+            Field<TextBoxX>(form, "tbBaufuehrerTelefon").Text = "0316 123";
             Select(form, "comboDauer", "ciShortDuration");
             Select(form, "comboWanderbaustelle", "ciStationaer");
             Select(form, "comboLage", "ciFreiland");
-            F<CheckBoxX>(form, "cbFussnote1").Checked = true;
+            Field<CheckBoxX>(form, "cbFussnote1").Checked = true;
         }
 
         [Fact]
@@ -288,16 +266,16 @@ namespace Baustellensicherung.Tests
                 Assert.StartsWith("Baustelle.abs - ", form.Text);
 
                 Click(form, "btnBackstageNewFile");
-                Assert.Equal("", F<TextBoxX>(form, "tbBeschreibung").Text);
+                Assert.Equal("", Field<TextBoxX>(form, "tbBeschreibung").Text);
                 Assert.Empty(Plans(form));
                 Assert.StartsWith("Baustelle1.abs - ", form.Text);
 
                 Click(form, "btnBackstageOpenFile");
-                Assert.Equal("Kanalbau Hauptstraße", F<TextBoxX>(form, "tbBeschreibung").Text);
+                Assert.Equal("Kanalbau Hauptstraße", Field<TextBoxX>(form, "tbBeschreibung").Text);
                 Assert.Equal(new[] { Regelplan.RP_K1, Regelplan.RP_K7 }, Plans(form));
-                Assert.True(F<CheckBoxX>(form, "cbFussnote1").Checked);
+                Assert.True(Field<CheckBoxX>(form, "cbFussnote1").Checked);
 
-                F<TextBoxX>(form, "tbBeschreibung").Text = "Kanalbau Hauptstraße, 2. Teil";
+                Field<TextBoxX>(form, "tbBeschreibung").Text = "Kanalbau Hauptstraße, 2. Teil";
                 Click(form, "btnBackstageSave");
                 Assert.Equal("Kanalbau Hauptstraße, 2. Teil", Saved(file)["BaustellenName"]);
             }, Choose(file), Choose(file));
@@ -316,12 +294,12 @@ namespace Baustellensicherung.Tests
                 Select(form, "comboDauer", "ciLongDuration");
                 Select(form, "comboLage", "ciOrtsgebiet");
                 Select(form, "comboRestfahrbahn", "ciL4");
-                F<CheckBoxX>(form, "cbEinmuendungRechts").Checked = true;
-                F<TextBoxX>(form, "tbRoadnameRight").Text = "Schulgasse";
-                F<CheckBoxX>(form, "cbGehUndRadweg").Checked = true;
+                Field<CheckBoxX>(form, "cbEinmuendungRechts").Checked = true;
+                Field<TextBoxX>(form, "tbRoadnameRight").Text = "Schulgasse";
+                Field<CheckBoxX>(form, "cbGehUndRadweg").Checked = true;
                 Select(form, "comboFussRadweg", "ciGR3");
-                F<CheckBoxX>(form, "cbFussnote100").Checked = true;
-                F<ComboBoxEx>(form, "comboFussnote100").SelectedValue = 70;
+                Field<CheckBoxX>(form, "cbFussnote100").Checked = true;
+                Field<ComboBoxEx>(form, "comboFussnote100").SelectedValue = 70;
                 plans = Plans(form);
                 Click(form, "btnBackstageSaveAs");
             }, Choose(files[0]));
@@ -335,7 +313,7 @@ namespace Baustellensicherung.Tests
 
             Window("", form =>
             {
-                ItemPanel recent = F<ItemPanel>(form, "recentDocsItemPane");
+                ItemPanel recent = Field<ItemPanel>(form, "recentDocsItemPane");
                 Assert.Equal(files.Take(2), recent.Items.Cast<BaseItem>().Select(i => i.Tag));
                 Click(recent.Items[0]);
                 Assert.Equal(plans, Plans(form));
@@ -362,7 +340,7 @@ namespace Baustellensicherung.Tests
                 // Loaded without another backup first.
                 Click(form, "btnBackstageLoadDatabase");
                 Assert.Equal(File.ReadAllBytes(backup), File.ReadAllBytes(live));
-                Assert.Equal("Aus der Sicherung", F<BaustellensicherungDataSet>(form, "ds").Regelplan.Single(r => r.ID_regelplan == 49).Beschreibung);
+                Assert.Equal("Aus der Sicherung", Field<BaustellensicherungDataSet>(form, "ds").Regelplan.Single(r => r.ID_regelplan == 49).Beschreibung);
 
                 // With a backup first, which is cancelled: the database stays as it is.
                 Execute(DatabaseType.ABS, "UPDATE Regelplan SET Beschreibung = :value WHERE ID_regelplan = 49", "Geändert");
@@ -378,7 +356,7 @@ namespace Baustellensicherung.Tests
         /// <summary>The number of pixels of the plan preview that are not white.</summary>
         private static int Drawn(PlanGenerationForm form)
         {
-            Control plan = F<Control>(form, "pnlPlan");
+            Control plan = Field<Control>(form, "pnlPlan");
             using (System.Drawing.Bitmap bitmap = new System.Drawing.Bitmap(plan.Width, plan.Height))
             {
                 plan.DrawToBitmap(bitmap, new System.Drawing.Rectangle(0, 0, plan.Width, plan.Height));
@@ -411,24 +389,24 @@ namespace Baustellensicherung.Tests
                 Assert.Equal(new[] { Regelplan.RP_K1, Regelplan.RP_K7 }, Plans(form));
 
                 // The grid lists the plans, the first is chosen and its footnotes are offered.
-                DataGridView grid = F<DataGridView>(form, "sgRegelplan");
+                DataGridView grid = Field<DataGridView>(form, "sgRegelplan");
                 Assert.Equal(new[] { "K1", "K7" }, grid.Rows.Cast<DataGridViewRow>().Select(r => ((DataRowView)r.DataBoundItem)["Kuerzel"]));
-                Assert.StartsWith("K1 - ", F<Control>(form, "pnlRegelplanHeader").Text);
-                Assert.True(F<CheckBoxX>(form, "cbFussnote98").Visible);
-                Assert.False(F<CheckBoxX>(form, "cbFussnote11").Visible);
+                Assert.StartsWith("K1 - ", Field<Control>(form, "pnlRegelplanHeader").Text);
+                Assert.True(Field<CheckBoxX>(form, "cbFussnote98").Visible);
+                Assert.False(Field<CheckBoxX>(form, "cbFussnote11").Visible);
                 int k1 = Drawn(form);
 
                 grid.CurrentCell = grid.Rows[1].Cells[0];
-                Assert.StartsWith("K7 - ", F<Control>(form, "pnlRegelplanHeader").Text);
-                Assert.False(F<CheckBoxX>(form, "cbFussnote98").Visible);
+                Assert.StartsWith("K7 - ", Field<Control>(form, "pnlRegelplanHeader").Text);
+                Assert.False(Field<CheckBoxX>(form, "cbFussnote98").Visible);
                 Assert.NotEqual(k1, Drawn(form));
                 Assert.True(Drawn(form) > 0);
 
                 // Zoom with the slider, then move the plan with the mouse.
-                Control plan = F<Control>(form, "pnlPlan");
-                Panel background = F<Panel>(form, "pnlBG");
+                Control plan = Field<Control>(form, "pnlPlan");
+                Panel background = Field<Panel>(form, "pnlBG");
                 int width = plan.Width;
-                F<Slider>(form, "sliderZoom").Value = 300;
+                Field<Slider>(form, "sliderZoom").Value = 300;
                 Assert.InRange(plan.Width, 3 * width - 2, 3 * width + 2);
                 Raise(plan, "MouseDown", new MouseEventArgs(MouseButtons.Left, 1, 300, 300, 0));
                 Raise(plan, "MouseMove", new MouseEventArgs(MouseButtons.Left, 0, 250, 200, 0));
@@ -438,10 +416,10 @@ namespace Baustellensicherung.Tests
                 // With the Ctrl key held a left click zooms in, a right click out.
                 Raise(plan, "KeyDown", new KeyEventArgs(Keys.ControlKey));
                 Raise(plan, "MouseDown", new MouseEventArgs(MouseButtons.Left, 1, 100, 100, 0));
-                Assert.Equal(340, F<Slider>(form, "sliderZoom").Value);
+                Assert.Equal(340, Field<Slider>(form, "sliderZoom").Value);
                 Raise(plan, "MouseDown", new MouseEventArgs(MouseButtons.Right, 1, 100, 100, 0));
                 Raise(plan, "KeyUp", new KeyEventArgs(Keys.ControlKey));
-                Assert.Equal(300, F<Slider>(form, "sliderZoom").Value);
+                Assert.Equal(300, Field<Slider>(form, "sliderZoom").Value);
             });
         }
 
@@ -464,17 +442,17 @@ namespace Baustellensicherung.Tests
                 Select(form, "comboRestfahrbahn", "ciL1");
                 Assert.Equal(new[] { Regelplan.L_1_1_TROTZ, Regelplan.L_2_FUSSNOTEN }, Plans(form));
                 Select(form, "comboRestfahrbahn", "ciL4");
-                F<CheckBoxX>(form, "cbEinmuendungLinks").Checked = true;
+                Field<CheckBoxX>(form, "cbEinmuendungLinks").Checked = true;
                 Assert.Equal(new[] { Regelplan.L_3_TROTZ, Regelplan.L_2_FUSSNOTEN, Regelplan.L_2_LINKS_STRASSENEINMUENDUNG_AMPEL }, Plans(form));
-                F<CheckBoxX>(form, "cbEinmuendungLinks").Checked = false;
+                Field<CheckBoxX>(form, "cbEinmuendungLinks").Checked = false;
 
                 Select(form, "comboLage", "ciOrtUndFreiland");
                 Select(form, "comboRestfahrbahn", "ciUmleitung");
                 Select(form, "comboUmleitung", "ciU4");
-                F<CheckBoxX>(form, "cbUmleitungVorrangaenderung").Checked = true;
+                Field<CheckBoxX>(form, "cbUmleitungVorrangaenderung").Checked = true;
                 Assert.Equal(new[] { Regelplan.L_1_2_TROTZ, Regelplan.L_1_2_VOR, Regelplan.L_4_BAB_ANSCHLUSS_MIT_RIA_AUSLEGUNG,
                     Regelplan.L_4_BAB_ANSCHLUSS_MIT_RIA_ANORDNUNG_FUER_RUECKSTAU }, Plans(form));
-                F<CheckBoxX>(form, "cbGehUndRadweg").Checked = true;
+                Field<CheckBoxX>(form, "cbGehUndRadweg").Checked = true;
                 Select(form, "comboFussRadweg", "ciGR6");
                 Assert.Equal(new[] { Regelplan.L_1_2_TROTZ, Regelplan.L_1_2_VOR, Regelplan.L_2_GEH_UND_RADWEG_GR_6,
                     Regelplan.L_4_BAB_ANSCHLUSS_MIT_RIA_AUSLEGUNG, Regelplan.L_4_BAB_ANSCHLUSS_MIT_RIA_ANORDNUNG_FUER_RUECKSTAU }, Plans(form));
@@ -498,8 +476,8 @@ namespace Baustellensicherung.Tests
         {
             Window("", form =>
             {
-                IntegerInput plz = F<IntegerInput>(form, "iiPLZ");
-                TextBoxX ort = F<TextBoxX>(form, "tbOrt");
+                IntegerInput plz = Field<IntegerInput>(form, "iiPLZ");
+                TextBoxX ort = Field<TextBoxX>(form, "tbOrt");
                 // The search buttons in the inputs (the postcode input has its clear button "x" too).
                 Action search = () => Raise(plz.Controls.OfType<Button>().First(b => b.Text != "x"), "Click", EventArgs.Empty);
                 Action searchTown = () => Raise(ort.Controls.OfType<Button>().Single(), "Click", EventArgs.Empty);
@@ -619,7 +597,7 @@ namespace Baustellensicherung.Tests
         [Fact]
         public void TheLicenceExpiryIsShownAndWarnedOfWhenTheWindowIsShown()
         {
-            Window("", form => Assert.Equal($"Lizenz gültig bis: {DateTime.Now.AddYears(1):d}", F<Control>(form, "lblBackstageLizenzInfo").Text));
+            Window("", form => Assert.Equal($"Lizenz gültig bis: {DateTime.Now.AddYears(1):d}", Field<Control>(form, "lblBackstageLizenzInfo").Text));
             Assert.Empty(messages);
 
             ValidUntil(DateTime.Now.AddDays(20));

@@ -28,9 +28,6 @@ namespace Baustellensicherung.Tests
     /// </summary>
     public class MapJobTests : DataFolder, IDisposable
     {
-        // The window writes the map position, zoom and proxy into the settings: they are put back.
-        private readonly Dictionary<string, object> savedSettings = Settings.Default.Properties.Cast<SettingsProperty>()
-            .ToDictionary(p => p.Name, p => Settings.Default[p.Name]);
 
         private readonly List<string> messages = new List<string>();
 
@@ -41,20 +38,11 @@ namespace Baustellensicherung.Tests
 
         public new void Dispose()
         {
-            foreach (KeyValuePair<string, object> setting in savedSettings)
-            {
-                Settings.Default[setting.Key] = setting.Value;
-            }
-            Settings.Default.Save();
             GMapProvider.WebProxy = null;
             GMapProvider.Credential = null;
             base.Dispose();
         }
 
-        private static T F<T>(object owner, string name)
-        {
-            return (T)owner.GetType().GetField(name, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(owner);
-        }
 
         private static string AllText(Control control)
         {
@@ -104,8 +92,8 @@ namespace Baustellensicherung.Tests
                             try
                             {
                                 // The file menu that opens with the window is closed first.
-                                F<ApplicationButton>(form, "btnDatei").Expanded = false;
-                                F<SuperTabControl>(form, "tabControlMain").SelectedTab = F<SuperTabItem>(form, "tabItemMap");
+                                Field<ApplicationButton>(form, "btnDatei").Expanded = false;
+                                Field<SuperTabControl>(form, "tabControlMain").SelectedTab = Field<SuperTabItem>(form, "tabItemMap");
                                 job(form);
                             }
                             catch (Exception ex)
@@ -186,16 +174,16 @@ namespace Baustellensicherung.Tests
         {
             Window(form =>
             {
-                Map map = F<Map>(form, "map");
-                F<ComboBoxEx>(form, "cbMapType").SelectedIndex = 1;
+                Map map = Field<Map>(form, "map");
+                Field<ComboBoxEx>(form, "cbMapType").SelectedIndex = 1;
                 Assert.Same(GMapProviders.BaseMapATOrtho, map.MapProvider);
 
                 map.Zoom = 10;
-                F<ButtonX>(form, "btnZoomIn").PerformClick();
+                Field<ButtonX>(form, "btnZoomIn").PerformClick();
                 Assert.Equal(11, map.Zoom);
-                Assert.Equal("Zoom: 11", F<LabelX>(form, "lblMapZoom").Text);
-                F<ButtonX>(form, "btnZoomOut").PerformClick();
-                F<ButtonX>(form, "btnZoomOut").PerformClick();
+                Assert.Equal("Zoom: 11", Field<LabelX>(form, "lblMapZoom").Text);
+                Field<ButtonX>(form, "btnZoomOut").PerformClick();
+                Field<ButtonX>(form, "btnZoomOut").PerformClick();
                 Assert.Equal(9, map.Zoom);
                 map.Position = new PointLatLng(47.07086, 15.4388);
             });
@@ -203,10 +191,10 @@ namespace Baustellensicherung.Tests
 
             Window(form =>
             {
-                Map map = F<Map>(form, "map");
+                Map map = Field<Map>(form, "map");
                 Assert.Same(GMapProviders.BaseMapATOrtho, map.MapProvider);
                 Assert.Equal(9, map.Zoom);
-                Assert.Equal("Zoom: 9", F<LabelX>(form, "lblMapZoom").Text);
+                Assert.Equal("Zoom: 9", Field<LabelX>(form, "lblMapZoom").Text);
                 Assert.Equal(new PointLatLng(47.07086, 15.4388), map.Position);
             });
         }
@@ -227,12 +215,12 @@ namespace Baustellensicherung.Tests
                 {
                     Window(form =>
                     {
-                        Map map = F<Map>(form, "map");
-                        TextBoxX road = F<TextBoxX>(form, "tbRoadname");
-                        F<IntegerInput>(form, "iiPLZ").Value = 1010;
-                        F<TextBoxX>(form, "tbOrt").Text = "Wien";
+                        Map map = Field<Map>(form, "map");
+                        TextBoxX road = Field<TextBoxX>(form, "tbRoadname");
+                        Field<IntegerInput>(form, "iiPLZ").Value = 1010;
+                        Field<TextBoxX>(form, "tbOrt").Text = "Wien";
                         road.Text = "Stephansplatz";
-                        F<IntegerInput>(form, "iiHausnummerFrom").Value = 1;
+                        Field<IntegerInput>(form, "iiHausnummerFrom").Value = 1;
                         Button search = road.Controls.OfType<Button>().Single();
                         search.PerformClick();
                         Assert.Equal(new PointLatLng(48.20849, 16.37312), map.Position);
@@ -256,9 +244,9 @@ namespace Baustellensicherung.Tests
         {
             Window(form =>
             {
-                Map map = F<Map>(form, "map");
-                GMapMarker start = F<GMapMarker>(form, "markerStart"), end = F<GMapMarker>(form, "markerEnd");
-                F<ExpandablePanel>(form, "exPnlBaufeld").Expanded = true;
+                Map map = Field<Map>(form, "map");
+                GMapMarker start = Field<GMapMarker>(form, "markerStart"), end = Field<GMapMarker>(form, "markerEnd");
+                Field<ExpandablePanel>(form, "exPnlBaufeld").Expanded = true;
 
                 Drop(map, MapDragDropMode.StartMarker, new Point(200, 150));
                 Drop(map, MapDragDropMode.EndMarker, new Point(400, 150));
@@ -270,7 +258,7 @@ namespace Baustellensicherung.Tests
                 AssertNear(map.FromLocalToLatLng(250, 220), start.Position);
                 AssertNear(map.FromLocalToLatLng(400, 150), end.Position);
 
-                F<ButtonX>(form, "btnBaustelleSetStart").PerformClick();
+                Field<ButtonX>(form, "btnBaustelleSetStart").PerformClick();
                 Assert.False(start.IsVisible);
                 Assert.True(start.Position.IsEmpty);
                 Assert.True(end.IsVisible);
@@ -282,12 +270,12 @@ namespace Baustellensicherung.Tests
         {
             Window(form =>
             {
-                Map map = F<Map>(form, "map");
-                GMapPolygon polygon = F<GMapPolygon>(form, "polygonBaufeld");
-                GMapOverlay vertices = F<GMapOverlay>(form, "baufeldMarkerOverlay");
-                F<ExpandablePanel>(form, "exPnlBaufeld").Expanded = true;
-                F<CheckBoxX>(form, "rbMapBaufeldPolygon").Checked = true;
-                F<ButtonX>(form, "btnMapBaufeld").Checked = true;
+                Map map = Field<Map>(form, "map");
+                GMapPolygon polygon = Field<GMapPolygon>(form, "polygonBaufeld");
+                GMapOverlay vertices = Field<GMapOverlay>(form, "baufeldMarkerOverlay");
+                Field<ExpandablePanel>(form, "exPnlBaufeld").Expanded = true;
+                Field<CheckBoxX>(form, "rbMapBaufeldPolygon").Checked = true;
+                Field<ButtonX>(form, "btnMapBaufeld").Checked = true;
                 Assert.True(vertices.IsVisible);
 
                 Click(map, MouseButtons.Left, new Point(200, 100));
@@ -298,9 +286,9 @@ namespace Baustellensicherung.Tests
 
                 // The context menu of the first point inserts one halfway to the next.
                 Click(map, MouseButtons.Right, new Point(200, 100));
-                ContextMenuStrip menu = F<ContextMenuStrip>(form, "contextMenuMapBaufeld");
+                ContextMenuStrip menu = Field<ContextMenuStrip>(form, "contextMenuMapBaufeld");
                 Assert.True(menu.Visible);
-                F<ToolStripMenuItem>(form, "btnMapInsertPoint").PerformClick();
+                Field<ToolStripMenuItem>(form, "btnMapInsertPoint").PerformClick();
                 menu.Close();
                 Assert.Equal(4, polygon.Points.Count);
                 AssertNear(map.FromLocalToLatLng(250, 100), polygon.Points[1]);
@@ -309,13 +297,13 @@ namespace Baustellensicherung.Tests
                 AssertNear(map.FromLocalToLatLng(320, 260), polygon.Points[3]);
 
                 Click(map, MouseButtons.Right, new Point(250, 100));
-                F<ToolStripMenuItem>(form, "btnMapDelBaufeldPoint").PerformClick();
+                Field<ToolStripMenuItem>(form, "btnMapDelBaufeldPoint").PerformClick();
                 menu.Close();
                 Assert.Equal(3, polygon.Points.Count);
                 Assert.Equal(3, vertices.Markers.Count);
                 AssertNear(map.FromLocalToLatLng(300, 100), polygon.Points[1]);
 
-                F<ButtonX>(form, "btnDelBaufeld").PerformClick();
+                Field<ButtonX>(form, "btnDelBaufeld").PerformClick();
                 Assert.Empty(polygon.Points);
                 Assert.Empty(vertices.Markers);
             });
@@ -326,15 +314,15 @@ namespace Baustellensicherung.Tests
         {
             Window(form =>
             {
-                Map map = F<Map>(form, "map");
-                GMapPolygonRectangle rect = F<GMapPolygonRectangle>(form, "polygonBaufeldRect");
-                DoubleInput width = F<DoubleInput>(form, "diWidthBaufeld"), length = F<DoubleInput>(form, "diLengthBaufeld");
+                Map map = Field<Map>(form, "map");
+                GMapPolygonRectangle rect = Field<GMapPolygonRectangle>(form, "polygonBaufeldRect");
+                DoubleInput width = Field<DoubleInput>(form, "diWidthBaufeld"), length = Field<DoubleInput>(form, "diLengthBaufeld");
                 map.Zoom = 18;
                 double metresPerPixel = map.MapProvider.Projection.GetGroundResolution(18, map.Position.Lat);
-                F<ExpandablePanel>(form, "exPnlBaufeld").Expanded = true;
-                F<CheckBoxX>(form, "rbMapBaufeldRectangle").Checked = true;
-                F<CheckBoxX>(form, "cbBaufeldAutoSize").Checked = true;
-                F<ButtonX>(form, "btnMapBaufeld").Checked = true;
+                Field<ExpandablePanel>(form, "exPnlBaufeld").Expanded = true;
+                Field<CheckBoxX>(form, "rbMapBaufeldRectangle").Checked = true;
+                Field<CheckBoxX>(form, "cbBaufeldAutoSize").Checked = true;
+                Field<ButtonX>(form, "btnMapBaufeld").Checked = true;
 
                 Drag(map, new Point(200, 100), new Point(300, 150));
                 Assert.True(rect.IsCreated);
@@ -356,7 +344,7 @@ namespace Baustellensicherung.Tests
                 AssertMetres(20, width.Value);
                 Assert.Equal(90, rect.RotationAngle, 0);
 
-                F<ButtonX>(form, "btnDelBaufeld").PerformClick();
+                Field<ButtonX>(form, "btnDelBaufeld").PerformClick();
                 Assert.False(rect.IsCreated);
                 Assert.Equal(0, width.Value);
             });
@@ -367,16 +355,16 @@ namespace Baustellensicherung.Tests
         {
             Window<BrushPicker>(form =>
             {
-                GMapPolygon polygon = F<GMapPolygon>(form, "polygonBaufeld");
-                F<ExpandablePanel>(form, "exPnlBaufeld").Expanded = true;
-                F<ButtonX>(form, "btnMapBaufeldColor").PerformClick();
+                GMapPolygon polygon = Field<GMapPolygon>(form, "polygonBaufeld");
+                Field<ExpandablePanel>(form, "exPnlBaufeld").Expanded = true;
+                Field<ButtonX>(form, "btnMapBaufeldColor").PerformClick();
 
                 HatchBrush fill = Assert.IsType<HatchBrush>(polygon.Fill);
                 Assert.Equal(HatchStyle.Cross, fill.HatchStyle);
                 Assert.Equal(Color.FromArgb(100, Color.Yellow), fill.BackgroundColor);
                 Assert.Equal(Color.Blue.ToArgb(), polygon.Stroke.Color.ToArgb());
                 Assert.Equal(3, polygon.Stroke.Width);
-                Assert.Same(fill, F<GMapPolygonRectangle>(form, "polygonBaufeldRect").Fill);
+                Assert.Same(fill, Field<GMapPolygonRectangle>(form, "polygonBaufeldRect").Fill);
             },
             picker =>
             {
@@ -402,10 +390,10 @@ namespace Baustellensicherung.Tests
         {
             Window<SetPlanScaleForm>(form =>
             {
-                Map map = F<Map>(form, "map");
-                LabelX scale = F<LabelX>(form, "lblCurrentScale");
-                ButtonX setScale = F<ButtonX>(form, "btnSetScale");
-                F<ExpandablePanel>(form, "exPnlKartenausschnitt").Expanded = true;
+                Map map = Field<Map>(form, "map");
+                LabelX scale = Field<LabelX>(form, "lblCurrentScale");
+                ButtonX setScale = Field<ButtonX>(form, "btnSetScale");
+                Field<ExpandablePanel>(form, "exPnlKartenausschnitt").Expanded = true;
                 Assert.Equal(SelectionPageFormat.Custom, map.SelectionFormat);
 
                 // Portrait: the custom page of 18 x 21.6 cm.
@@ -418,7 +406,7 @@ namespace Baustellensicherung.Tests
                 Assert.True(setScale.Enabled);
                 Assert.Equal(string.Format("1 : {0}", map.ScaleFactor), scale.Text);
 
-                F<CheckBoxX>(form, "rbQuerformat").Checked = true;
+                Field<CheckBoxX>(form, "rbQuerformat").Checked = true;
                 Assert.Equal(SelectionPageOrientation.Landscape, map.SelectionOrientation);
                 Assert.Equal(new SizeF(18f / (210f / 252f), 18f), map.PDFSelectionSizeInCm);
                 tl = Local(map, map.SelectedArea.LocationTopLeft);
@@ -430,7 +418,7 @@ namespace Baustellensicherung.Tests
                 Application.DoEvents();
                 Assert.Equal("1 : 500", scale.Text);
 
-                F<ButtonX>(form, "btnMapClearSelection").PerformClick();
+                Field<ButtonX>(form, "btnMapClearSelection").PerformClick();
                 Assert.True(map.SelectedArea.IsEmpty);
                 Assert.Equal("-", scale.Text);
                 Assert.False(setScale.Enabled);
@@ -478,29 +466,29 @@ namespace Baustellensicherung.Tests
             Settings.Default.BaufeldBackColor = Color.Green;
             Window(form =>
             {
-                Map map = F<Map>(form, "map");
-                F<ComboBoxEx>(form, "cbMapType").SelectedIndex = 2;
+                Map map = Field<Map>(form, "map");
+                Field<ComboBoxEx>(form, "cbMapType").SelectedIndex = 2;
                 map.Position = new PointLatLng(48.3058, 14.2864);
                 map.Zoom = 17;
 
-                F<ExpandablePanel>(form, "exPnlBaufeld").Expanded = true;
+                Field<ExpandablePanel>(form, "exPnlBaufeld").Expanded = true;
                 Drop(map, MapDragDropMode.StartMarker, new Point(150, 150));
                 Drop(map, MapDragDropMode.EndMarker, new Point(450, 150));
-                start = F<GMapMarker>(form, "markerStart").Position;
-                end = F<GMapMarker>(form, "markerEnd").Position;
-                F<CheckBoxX>(form, "rbMapBaufeldRectangle").Checked = true;
-                F<ButtonX>(form, "btnMapBaufeld").Checked = true;
+                start = Field<GMapMarker>(form, "markerStart").Position;
+                end = Field<GMapMarker>(form, "markerEnd").Position;
+                Field<CheckBoxX>(form, "rbMapBaufeldRectangle").Checked = true;
+                Field<ButtonX>(form, "btnMapBaufeld").Checked = true;
                 Drag(map, new Point(200, 100), new Point(300, 150));
                 Drag(map, new Point(250, 100), new Point(350, 50));
-                corners = F<GMapPolygonRectangle>(form, "polygonBaufeldRect").Points.ToList();
+                corners = Field<GMapPolygonRectangle>(form, "polygonBaufeldRect").Points.ToList();
 
-                F<ExpandablePanel>(form, "exPnlKartenausschnitt").Expanded = true;
-                F<CheckBoxX>(form, "rbQuerformat").Checked = true;
+                Field<ExpandablePanel>(form, "exPnlKartenausschnitt").Expanded = true;
+                Field<CheckBoxX>(form, "rbQuerformat").Checked = true;
                 Drag(map, new Point(100, 50), new Point(400, 300));
                 selection = map.SelectedArea;
                 Save(form, landscape);
 
-                F<CheckBoxX>(form, "rbHochformat").Checked = true;
+                Field<CheckBoxX>(form, "rbHochformat").Checked = true;
                 Save(form, portrait);
             });
             Settings.Default.MapZoom = 8;
@@ -510,28 +498,28 @@ namespace Baustellensicherung.Tests
 
             Window(form =>
             {
-                Map map = F<Map>(form, "map");
+                Map map = Field<Map>(form, "map");
                 Assert.Same(GMapProviders.BaseMapATHybrid, map.MapProvider);
                 Assert.Equal(17, map.Zoom);
                 Assert.Equal(new PointLatLng(48.3058, 14.2864), map.Position);
-                Assert.Equal(start, F<GMapMarker>(form, "markerStart").Position);
-                Assert.Equal(end, F<GMapMarker>(form, "markerEnd").Position);
-                Assert.True(F<GMapMarker>(form, "markerEnd").IsVisible);
-                Assert.True(F<CheckBoxX>(form, "rbMapBaufeldRectangle").Checked);
-                GMapPolygonRectangle rect = F<GMapPolygonRectangle>(form, "polygonBaufeldRect");
+                Assert.Equal(start, Field<GMapMarker>(form, "markerStart").Position);
+                Assert.Equal(end, Field<GMapMarker>(form, "markerEnd").Position);
+                Assert.True(Field<GMapMarker>(form, "markerEnd").IsVisible);
+                Assert.True(Field<CheckBoxX>(form, "rbMapBaufeldRectangle").Checked);
+                GMapPolygonRectangle rect = Field<GMapPolygonRectangle>(form, "polygonBaufeldRect");
                 Assert.True(rect.IsCreated);
                 for (int i = 0; i < 4; i++)
                 {
                     AssertNear(corners[i], rect.Points[i]);
                 }
                 Assert.Equal(Color.Green.ToArgb() & 0xFFFFFF, ((HatchBrush)rect.Fill).BackgroundColor.ToArgb() & 0xFFFFFF);
-                Assert.True(F<CheckBoxX>(form, "rbQuerformat").Checked);
+                Assert.True(Field<CheckBoxX>(form, "rbQuerformat").Checked);
                 Assert.Equal(SelectionPageOrientation.Landscape, map.SelectionOrientation);
                 Assert.Equal(selection, map.SelectedArea);
 
                 // A portrait plan opened over it turns the print section back.
                 typeof(PlanGenerationForm).GetMethod("LoadFile", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(form, new object[] { portrait });
-                Assert.True(F<CheckBoxX>(form, "rbHochformat").Checked);
+                Assert.True(Field<CheckBoxX>(form, "rbHochformat").Checked);
                 Assert.Equal(SelectionPageOrientation.Portrait, map.SelectionOrientation);
             }, landscape);
         }
