@@ -34,9 +34,10 @@ namespace Baustellensicherung.Tests
         public DataFolder()
         {
             Settings.Default.DatabaseDirectory = Path;
-            // Mono's file dialog opens in the last folder it remembers and hangs when that folder was
-            // deleted since, as the earlier tests' data folders are.
+            // Mono's file dialog opens in the last folder it remembers, else on the Desktop, and stops at
+            // an error box when that folder doesn't exist, as the earlier tests' data folders don't.
             File.Delete(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".mono", "mwf_config"));
+            Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory));
         }
 
         internal void Copy()

@@ -17,12 +17,13 @@ namespace TalviNo.Tests
     static class Modal
     {
         /// <summary>
-        /// Mono's file dialog opens in the last folder it remembers (~/.mono/mwf_config) and hangs when that
-        /// folder was deleted since, as the tests' temporary folders are.
+        /// Mono's file dialog opens in the last folder it remembers (~/.mono/mwf_config), else on the Desktop,
+        /// and stops at an error box when that folder doesn't exist, as the tests' deleted temporary folders don't.
         /// </summary>
         public static void ForgetLastFolder()
         {
             System.IO.File.Delete(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".mono", "mwf_config"));
+            System.IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory));
         }
 
         public static List<Form> Answer(Action action, Action<Form> onForm = null, params string[] fileNames)
