@@ -1,20 +1,10 @@
-using Baustellensicherung.Utilities;
-
 namespace Baustellensicherung
 {
     // ============================================================================
     /// <summary>
-    /// Shown while longer work runs; it has no buttons and is closed by its owner.
+    /// The wait dialog PlanGenerationForm keeps a field for; nothing in the program shows it.
     /// </summary>
-    public partial class WaitDialog : DevComponents.DotNetBar.Metro.MetroForm
+    public class WaitDialog : DevComponents.DotNetBar.Metro.MetroForm
     {
-        // ----------------------------------------------------------------------------
-        public WaitDialog()
-        {
-            InitializeComponent();
-
-            this.Icon = Utils.StandardFormIcon;
-            this.Text = "RENBEDOR-ABS";
-        }
     }
 }

@@ -5,7 +5,6 @@
 ''' </summary>
 Public Class NetworkInformation
     Public Enum JoinStatus
-        Unknown
         Unjoined
         Workgroup
         Domain

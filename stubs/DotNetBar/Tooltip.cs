@@ -21,23 +21,15 @@ namespace DevComponents.DotNetBar
             HeaderText = headerText;
             FooterText = footerText;
             BodyText = bodyText;
-            BodyImage = bodyImage;
-            FooterImage = footerImage;
-            Color = color;
             HeaderVisible = headerVisible;
             FooterVisible = footerVisible;
-            CustomSize = customSize;
         }
 
         public string HeaderText { get; }
         public string FooterText { get; }
         public string BodyText { get; }
-        public Image BodyImage { get; }
-        public Image FooterImage { get; }
-        public eTooltipColor Color { get; }
         public bool HeaderVisible { get; }
         public bool FooterVisible { get; }
-        public Size CustomSize { get; }
     }
 
     /// <summary>Shows the texts of each control's SuperTooltipInfo as a tooltip of that control.</summary>

@@ -47,8 +47,6 @@ namespace GMap.NET
         public long X { get; set; }
         public long Y { get; set; }
 
-        public bool IsEmpty { get { return X == 0 && Y == 0; } }
-
         public void Offset(GPoint p)
         {
             X += p.X;

@@ -9,19 +9,17 @@ namespace GMap.NET.WindowsForms
     {
         bool visible = true;
 
-        public GMapOverlay() : this(null)
+        public GMapOverlay(string id) : this()
         {
         }
 
-        public GMapOverlay(string id)
+        public GMapOverlay()
         {
-            Id = id;
             Markers.CollectionChanged += ItemsChanged;
             Routes.CollectionChanged += ItemsChanged;
             Polygons.CollectionChanged += ItemsChanged;
         }
 
-        public string Id { get; set; }
         public GMapControl Control { get; internal set; }
         public ObservableCollection<GMapMarker> Markers { get; } = new ObservableCollection<GMapMarker>();
         public ObservableCollection<GMapRoute> Routes { get; } = new ObservableCollection<GMapRoute>();

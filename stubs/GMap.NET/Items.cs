@@ -144,10 +144,8 @@ namespace GMap.NET.WindowsForms
         public GMapRoute(IEnumerable<PointLatLng> points, string name)
         {
             Points.AddRange(points);
-            Name = name;
         }
 
-        public string Name { get; set; }
         public GMapOverlay Overlay { get; internal set; }
         public List<PointLatLng> Points { get; } = new List<PointLatLng>();
         public List<GPoint> LocalPoints { get; } = new List<GPoint>();
@@ -214,10 +212,8 @@ namespace GMap.NET.WindowsForms
         public GMapPolygon(List<PointLatLng> points, string name)
         {
             Points.AddRange(points);
-            Name = name;
         }
 
-        public string Name { get; set; }
         public GMapOverlay Overlay { get; internal set; }
         public List<PointLatLng> Points { get; } = new List<PointLatLng>();
         public List<GPoint> LocalPoints { get; } = new List<GPoint>();

@@ -9,18 +9,18 @@ using System.Windows.Forms;
 
 namespace Infragistics.Win.UltraWinGrid
 {
-    public enum AllowAddNew { Default, No, Yes }
-    public enum AllowColMoving { Default, NotAllowed, WithinBand }
-    public enum AllowColSwapping { Default, NotAllowed, WithinBand }
-    public enum AllowColSizing { Default, None, Free, Synchronized }
-    public enum CellClickAction { Default, Edit, RowSelect, CellSelect }
-    public enum FixedHeaderIndicator { Default, None, Button }
-    public enum HeaderClickAction { Default, Select, SortMulti, SortSingle }
-    public enum RowConnectorStyle { Default, None, Solid }
-    public enum ScrollBounds { ScrollToLastItem, ScrollToFill }
-    public enum ScrollStyle { Deferred, Immediate }
-    public enum SelectType { Default, None, Single, Extended }
-    public enum ViewStyle { MultiBand, SingleBand }
+    public enum AllowAddNew { Default, No }
+    public enum AllowColMoving { Default, NotAllowed }
+    public enum AllowColSwapping { Default, NotAllowed }
+    public enum AllowColSizing { Default, Free }
+    public enum CellClickAction { Default, RowSelect }
+    public enum FixedHeaderIndicator { Default, None }
+    public enum HeaderClickAction { Default, Select, SortMulti }
+    public enum RowConnectorStyle { Default, Solid }
+    public enum ScrollBounds { ScrollToFill }
+    public enum ScrollStyle { Immediate }
+    public enum SelectType { Default, None, Single }
+    public enum ViewStyle { SingleBand }
 
     public class InitializeLayoutEventArgs : EventArgs
     {
@@ -81,7 +81,6 @@ namespace Infragistics.Win.UltraWinGrid
     {
         internal readonly DataGridViewRow Row;
         internal UltraGridRow(DataGridViewRow row) { Row = row; }
-        public int Index => Row.Index;
         public UltraGridCell Cells(string key) => new UltraGridCell(Row.Cells[key]);
     }
 
@@ -89,7 +88,7 @@ namespace Infragistics.Win.UltraWinGrid
     {
         internal readonly DataGridViewCell Cell;
         internal UltraGridCell(DataGridViewCell cell) { Cell = cell; }
-        public object Value { get => Cell.Value; set => Cell.Value = value; }
+        public object Value => Cell.Value;
 
         public Appearance Appearance
         {

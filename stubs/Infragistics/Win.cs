@@ -8,7 +8,7 @@ namespace Infragistics.Win
 {
     public enum DefaultableBoolean { Default, True, False }
     public enum HAlign { Default, Left, Center, Right }
-    public enum VAlign { Default, Top, Middle, Bottom }
+    public enum VAlign { Default, Middle }
     public enum UIElementButtonStyle { Default, Office2003ToolbarButton, Office2007RibbonButton }
 
     public class FontData

@@ -88,41 +88,12 @@ namespace Baustellensicherung.Utilities
         }
 
         /// <summary>
-        /// Builds a cursor from a bitmap with the hot spot at (xHotSpot, yHotSpot). The bitmap is
-        /// written as a black and white cursor file: transparent pixels stay transparent, light
-        /// ones become white and dark ones black.
+        /// Builds a cursor from a bitmap with the hot spot at (xHotSpot, yHotSpot); the map
+        /// library already does this for its own cursors.
         /// </summary>
         public static Cursor CreateCursor(Bitmap bmp, int xHotSpot, int yHotSpot)
         {
-            int w = bmp.Width, h = bmp.Height, stride = ((w + 31) / 32) * 4;
-            byte[] xor = new byte[stride * h], and = new byte[stride * h];
-            for (int y = 0; y < h; y++)
-            {
-                for (int x = 0; x < w; x++)
-                {
-                    Color c = bmp.GetPixel(x, y);
-                    // rows are stored bottom up, 8 pixels a byte
-                    int i = (h - 1 - y) * stride + x / 8, bit = 0x80 >> (x % 8);
-                    if (c.A < 128) and[i] |= (byte)bit;
-                    else if (c.GetBrightness() >= 0.5f) xor[i] |= (byte)bit;
-                }
-            }
-
-            MemoryStream ms = new MemoryStream();
-            BinaryWriter bw = new BinaryWriter(ms);
-            // header and directory entry of one cursor image
-            bw.Write((short)0); bw.Write((short)2); bw.Write((short)1);
-            bw.Write((byte)w); bw.Write((byte)h); bw.Write((byte)2); bw.Write((byte)0);
-            bw.Write((short)xHotSpot); bw.Write((short)yHotSpot);
-            bw.Write(40 + 8 + 2 * stride * h); bw.Write(22);
-            // bitmap header (height of image and mask), black and white palette, image, mask
-            bw.Write(40); bw.Write(w); bw.Write(2 * h); bw.Write((short)1); bw.Write((short)1);
-            bw.Write(0); bw.Write(2 * stride * h); bw.Write(0); bw.Write(0); bw.Write(2); bw.Write(0);
-            bw.Write(0x00000000); bw.Write(0x00FFFFFF);
-            bw.Write(xor);
-            bw.Write(and);
-            ms.Position = 0;
-            return new Cursor(ms);
+            return GMapEnhanced.GMapUtils.CreateCursor(bmp, xHotSpot, yHotSpot);
         }
         #endregion
 
