@@ -61,7 +61,10 @@ namespace Baustellensicherung
             if (ValidateData() == true)
             {
                 // Commits the pending edit of the current row to the table; without it UpdateAll
-                // would not see the changes.
+                // would not see the changes. Mono's EndEdit, unlike .NET's, does not pull the bound
+                // values first, so the logo and height set in code are written here.
+                this.pbLogo.DataBindings["Image"].WriteValue();
+                this.logo_hoeheDoubleInput.DataBindings["ValueObject"].WriteValue();
                 this.antragstellerBindingSource.EndEdit();
                 try
                 {

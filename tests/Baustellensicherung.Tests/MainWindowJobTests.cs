@@ -353,6 +353,24 @@ namespace Baustellensicherung.Tests
             Assert.Equal("Die Datenbank wurde erfolgreich importiert!", messages[4]);
         }
 
+        [Fact]
+        public void ALogoChosenForAnApplicantIsStoredWithItsHeight()
+        {
+            string png = System.IO.Path.Combine(Path, "Logo.png");
+            new System.Drawing.Bitmap(30, 10).Save(png);
+            Window("", form => Click(form, "btnBackstageStammdaten"),
+                   stammdaten => { Press("btnEditAntragsteller")(stammdaten); stammdaten.Close(); },
+                   edit =>
+                   {
+                       // A click on the picture.
+                       typeof(Control).GetMethod("OnClick", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(Find(edit, "pbLogo"), new object[] { EventArgs.Empty });
+                       Press("btnOK")(edit);
+                   }, Choose(png));
+            var row = new AdressenDataSetTableAdapters.AntragstellerTableAdapter { Connection = Connect(DatabaseType.Adressen) }.GetData().Single(r => r["Logo"] is byte[]);
+            Assert.Equal(30, System.Drawing.Image.FromStream(new MemoryStream((byte[])row["Logo"])).Width);
+            Assert.Equal(new object[] { 1L, 1.5 }, new[] { row["ID_antragsteller"], row["Logo_hoehe"] });
+        }
+
         /// <summary>The number of pixels of the plan preview that are not white.</summary>
         private static int Drawn(PlanGenerationForm form)
         {
