@@ -130,7 +130,10 @@ namespace Baustellensicherung
                 pdf.WriteText("Kartenausschnitt", pdf.fontTitle);
                 using (Bitmap section = GetMapSection(map, settings.SelectionTopLeftPosition, settings.SelectionBottomRightPosition))
                 {
-                    pdf.DrawImage(section);
+                    // At the size of the page the section was chosen for (18 x 21.6 cm, turned in
+                    // Querformat), centred below the title, so that its scale holds on paper.
+                    double width = XUnit.FromCentimeter(map.PDFSelectionSizeInCm.Width).Point;
+                    pdf.gfx.DrawImage(ToXImage(section), (pdf.page.Width.Point - width) / 2, pdf.y, width, XUnit.FromCentimeter(map.PDFSelectionSizeInCm.Height).Point);
                 }
             }
 

@@ -21,7 +21,7 @@ namespace Baustellensicherung.Tests
     public class BescheidTests : DataFolder
     {
 
-        private static IEnumerable<string> Strings(CObject content)
+        internal static IEnumerable<string> Strings(CObject content)
         {
             if (content is CString text)
                 return new[] { text.Value };

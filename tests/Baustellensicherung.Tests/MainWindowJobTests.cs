@@ -3,6 +3,7 @@ using System.Collections.Generic;
 using System.Configuration;
 using System.Data;
 using System.Diagnostics;
+using System.Globalization;
 using System.IO;
 using System.Linq;
 using System.Reflection;
@@ -14,6 +15,10 @@ using Baustellensicherung.Utilities;
 using DevComponents.DotNetBar;
 using DevComponents.DotNetBar.Controls;
 using DevComponents.Editors;
+using PdfSharp.Pdf;
+using PdfSharp.Pdf.Content;
+using PdfSharp.Pdf.Content.Objects;
+using PdfSharp.Pdf.IO;
 using SydeLio;
 using Xunit;
 
@@ -421,6 +426,50 @@ namespace Baustellensicherung.Tests
                 Raise(plan, "KeyUp", new KeyEventArgs(Keys.ControlKey));
                 Assert.Equal(300, Field<Slider>(form, "sliderZoom").Value);
             });
+        }
+
+        /// <summary>
+        /// "4. Bescheidantrag generieren" puts the map section on its PDF page at the size of the page it
+        /// was drawn for, 18 x 21.6 cm (21.6 x 18 cm in Querformat), so that the scale set holds on paper.
+        /// </summary>
+        [Fact]
+        public void TheApplicationPdfShowsTheMapSectionAtTheScaleSet()
+        {
+            foreach (int scale in new[] { 500, 680 })
+            {
+                string pdf = System.IO.Path.Combine(Path, scale + ".pdf");
+                Window("", form =>
+                {
+                    EnterSite(form);
+                    Field<TextBoxX>(form, "tbBaufuehrerTelefonArbeitsfrei").Text = "0316 456";
+                    Field<SuperTabControl>(form, "tabControlMain").SelectedTab = Field<SuperTabItem>(form, "tabItemMap");
+                    Field<ExpandablePanel>(form, "exPnlKartenausschnitt").Expanded = true;
+                    Field<CheckBoxX>(form, "rbQuerformat").Checked = scale == 680;
+                    GMapEnhanced.Map map = Field<GMapEnhanced.Map>(form, "map");
+                    map.Zoom = 17;
+                    Raise(map, "MouseDown", new MouseEventArgs(MouseButtons.Left, 1, 50, 50, 0));
+                    Raise(map, "MouseMove", new MouseEventArgs(MouseButtons.Left, 0, 250, 250, 0));
+                    Raise(map, "MouseUp", new MouseEventArgs(MouseButtons.Left, 1, 250, 250, 0));
+                    map.Refresh();
+                    Field<ButtonX>(form, "btnSetScale").PerformClick();
+                    Assert.Equal(scale, map.ScaleFactor);
+                    Click(form, "btnCreateBescheid");
+                }, dialog =>
+                {
+                    ((NumericUpDown)Find(dialog, "mapScaleIntegerInput")).Text = scale.ToString();
+                    Press("btnOK")(dialog);
+                }, dialog =>
+                {
+                    // Without text blocks, which would ask for inputs.
+                    Field<List<Textbaustein>>(dialog, "lstTextbaustein").ForEach(t => t.CheckBox.Checked = false);
+                    Press("btnOK")(dialog);
+                }, Choose(pdf));
+
+                // The section is the page's one image, drawn at the width and height (in points) of its cm operator.
+                PdfPage page = PdfReader.Open(pdf, PdfDocumentOpenMode.Import).Pages.Cast<PdfPage>().Single(p => BescheidTests.Strings(ContentReader.ReadContent(p)).Contains("Kartenausschnitt"));
+                COperator cm = ContentReader.ReadContent(page).OfType<COperator>().Single(o => o.OpCode.Name == "cm");
+                Assert.Equal(scale == 500 ? new[] { 18, 21.6 } : new[] { 21.6, 18 }, new[] { 0, 3 }.Select(i => Math.Round(double.Parse(cm.Operands[i].ToString(), CultureInfo.InvariantCulture) / 72 * 2.54, 2)));
+            }
         }
 
         [Fact]
