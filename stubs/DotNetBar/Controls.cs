@@ -318,6 +318,8 @@ namespace DevComponents.DotNetBar.Controls
 
     public class ComboBoxEx : ComboBox
     {
+        bool clearing;
+
         public eDotNetBarStyle Style { get; set; }
         public bool FocusCuesEnabled { get; set; }
         /// <summary>True when a derived class draws the items itself.</summary>
@@ -325,6 +327,15 @@ namespace DevComponents.DotNetBar.Controls
         public string WatermarkText { get; set; }
         public Font WatermarkFont { get; set; }
         public eWatermarkBehavior WatermarkBehavior { get; set; }
+
+        /// <summary>-1 selects no item, also in a bound list (Mono's ComboBox would move to the list's first row).</summary>
+        public override int SelectedIndex
+        {
+            get { return base.SelectedIndex; }
+            set { clearing = value == -1; base.SelectedIndex = value; clearing = false; }
+        }
+
+        protected override bool AllowSelection => !clearing && base.AllowSelection;
 
         protected override void OnDrawItem(DrawItemEventArgs e)
         {

@@ -27,11 +27,13 @@ namespace DevComponents.Editors
 
     /// <summary>
     /// Common part of IntegerInput and DoubleInput: a NumericUpDown that may be empty (ValueObject null),
-    /// formats its value with DisplayFormat and can show clear and custom buttons.
+    /// formats its value with DisplayFormat and can show clear and custom buttons. It starts empty while
+    /// AllowEmptyState (true unless set) allows it.
     /// </summary>
     public abstract class NumericInputBase : NumericUpDown
     {
         bool isEmpty;
+        bool allowEmptyState = true;
         bool showUpDown;
         string displayFormat;
         bool updatingText;
@@ -42,13 +44,19 @@ namespace DevComponents.Editors
             ButtonCustom.Attach(this, (s, e) => ButtonCustomClick?.Invoke(this, e));
             ButtonClear.Attach(this, (s, e) => ValueObject = null);
             ButtonClear.Text = "x";
+            ValueObject = null;
         }
 
         public ElementStyle BackgroundStyle { get; } = new ElementStyle();
         public InputButtonSettings ButtonClear { get; } = new InputButtonSettings();
         public InputButtonSettings ButtonCustom { get; } = new InputButtonSettings();
         public InputButtonSettings ButtonFreeText { get; } = new InputButtonSettings();
-        public bool AllowEmptyState { get; set; }
+        public bool AllowEmptyState
+        {
+            get { return allowEmptyState; }
+            set { allowEmptyState = value; isEmpty &= value; UpdateEditText(); }
+        }
+
         public event EventHandler ButtonCustomClick;
         public event EventHandler ValueObjectChanged;
 
@@ -73,7 +81,8 @@ namespace DevComponents.Editors
         [Bindable(true)]
         public object ValueObject
         {
-            get { return isEmpty ? null : ToValueObject(base.Value); }
+            // base.Value takes the typed text first, which may empty the input
+            get { decimal value = base.Value; return isEmpty ? null : ToValueObject(value); }
             set
             {
                 if (value == null || value == DBNull.Value)
@@ -127,13 +136,23 @@ namespace DevComponents.Editors
             else if (!string.IsNullOrEmpty(displayFormat)) Text = base.Value.ToString(displayFormat, CultureInfo.CurrentCulture);
             else base.UpdateEditText();
             updatingText = false;
+            UserEdit = false;
+        }
+
+        // Mono's NumericUpDown only rewrites the text when it loses the focus; the typed text counts, as on .NET
+        protected override void OnLostFocus(EventArgs e)
+        {
+            if (UserEdit) ValidateEditText();
+            base.OnLostFocus(e);
         }
 
         protected override void ValidateEditText()
         {
             if (updatingText) return;
+            UserEdit = false;
             if (string.IsNullOrWhiteSpace(Text) && AllowEmptyState) ValueObject = null;
-            else if (!string.IsNullOrWhiteSpace(Text)) base.ValidateEditText();
+            // a number typed into an empty input counts, also one equal to the value kept while empty
+            else if (decimal.TryParse(Text, NumberStyles.Number, CultureInfo.CurrentCulture, out decimal typed)) SetDecimal(typed);
             else UpdateEditText();
         }
     }

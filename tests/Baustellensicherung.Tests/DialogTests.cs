@@ -27,13 +27,13 @@ namespace Baustellensicherung.Tests
 
         /// <summary>
         /// Types into a field as a user does: the field gets the focus, and the binding takes the
-        /// text once the focus moves on.
+        /// text once the focus moves on. A number input takes the keys in its text box.
         /// </summary>
         private static void Type(Form dialog, string field, string text)
         {
             Control control = Find<Control>(dialog, field);
             control.Focus();
-            control.Text = text;
+            (control is NumericUpDown ? control.Controls.OfType<TextBox>().Single() : control).Text = text;
         }
 
         private static void Click(Form dialog, string button)
@@ -199,6 +199,9 @@ namespace Baustellensicherung.Tests
                     Type(edit, "nachnameTextBoxX", "Berger");
                     Type(edit, "strasseTextBoxX", "Ringstraße");
                     Type(edit, "hausnummerTextBoxX", "12");
+                    // Typed into the empty postcode and left with Tab.
+                    Type(edit, "postleitzahlIntegerInput", "5020");
+                    edit.SelectNextControl(edit.ActiveControl, true, true, true, true);
                     AssertRefused(edit, "ortTextBoxX");
 
                     Type(edit, "ortTextBoxX", "Teststadt");
@@ -208,6 +211,9 @@ namespace Baustellensicherung.Tests
                 Applicant("btnEditAntragsteller", edit =>
                 {
                     Assert.Equal("Prüfbau GmbH", Find<Control>(edit, "firmaTextBoxX").Text);
+                    Assert.Equal("5020", Find<Control>(edit, "postleitzahlIntegerInput").Text);
+                    // Typed over the filled postcode and left with a click into the town.
+                    Type(edit, "postleitzahlIntegerInput", "4020");
                     Type(edit, "ortTextBoxX", "Neustadt");
                     Click(edit, "btnOK");
                 });
@@ -215,7 +221,7 @@ namespace Baustellensicherung.Tests
 
             var row = new AntragstellerTableAdapter { Connection = Connect(DatabaseType.Adressen) }.GetData()
                 .Single(x => (string)x["Firma"] == "Prüfbau GmbH");
-            Assert.Equal(new object[] { "Anna", "Ringstraße", 0, "Neustadt" }, new[] { row["Vorname"], row["Strasse"], row["Postleitzahl"], row["Ort"] });
+            Assert.Equal(new object[] { "Anna", "Ringstraße", 4020, "Neustadt" }, new[] { row["Vorname"], row["Strasse"], row["Postleitzahl"], row["Ort"] });
         }
 
         [Fact]
@@ -306,11 +312,10 @@ namespace Baustellensicherung.Tests
         {
             Run<SetPlanScaleForm>("btnSetScale_Click", dialog =>
             {
-                NumericUpDown scale = Find<NumericUpDown>(dialog, "mapScaleIntegerInput");
-                scale.Text = "";
+                Type(dialog, "mapScaleIntegerInput", "");
                 AssertRefused(dialog, "mapScaleIntegerInput");
 
-                scale.Text = "2500";
+                Type(dialog, "mapScaleIntegerInput", "2500");
                 Click(dialog, "btnOK");
             },
             form => Assert.Equal(2500, Field<GMapEnhanced.Map>(form, "map").ScaleFactor));

@@ -263,6 +263,8 @@ namespace Baustellensicherung.Tests
                 EnterSite(form);
                 Click(form, "btnBackstageSaveAs");
                 Assert.Equal("Kanalbau Hauptstraße", Saved(file)["BaustellenName"]);
+                // "bis km" of this first plan was never entered: it starts empty.
+                Assert.Equal("-1", Saved(file)["EndKm"]);
                 Assert.StartsWith("Baustelle.abs - ", form.Text);
 
                 Click(form, "btnBackstageNewFile");

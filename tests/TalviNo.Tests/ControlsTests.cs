@@ -49,16 +49,21 @@ namespace TalviNo.Tests
             var combo = new ObratorComboBoxXNullable();
             host.Controls.Add(combo);
             host.Show();
-            // Items of its own: under Mono a bound list moves the selection straight back to its first row.
-            combo.DataComboBox.Items.AddRange(new object[] { "Aachen", "Bonn" });
-            combo.DataComboBox.SelectedIndex = 1;
+            var antrag = new DataTable();
+            antrag.Columns.Add("OrtID", typeof(int));
+            antrag.Rows.Add(2);
+            combo.SetComboBoxDataSource(new BindingSource { DataSource = Orte() }, "Name", "ID", "OrtID", new BindingSource { DataSource = antrag });
             int selectedWhenRaised = 0;
             combo.AfterResetButtonClicked += (s, e) => selectedWhenRaised = combo.DataComboBox.SelectedIndex;
 
             combo.ResetButton.PerformClick();
+            // The binding takes the value once the form validates its inputs.
+            host.ValidateChildren();
 
             Assert.Equal(-1, combo.DataComboBox.SelectedIndex);
             Assert.Equal(-1, selectedWhenRaised);
+            Assert.Null(combo.DataComboBox.SelectedValue);
+            Assert.Equal(DBNull.Value, antrag.Rows[0]["OrtID"]);
         }
 
         [Fact]
