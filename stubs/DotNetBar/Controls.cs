@@ -180,6 +180,12 @@ namespace DevComponents.DotNetBar
             }
         }
 
+        /// <summary>Collapsed, the panel keeps the expanded area for its children, so Mono's anchoring keeps their places.</summary>
+        public override Rectangle DisplayRectangle
+        {
+            get { return expanded ? base.DisplayRectangle : new Rectangle(0, 0, Width, ExpandedBounds.Height); }
+        }
+
         protected override void OnMouseClick(MouseEventArgs e)
         {
             base.OnMouseClick(e);

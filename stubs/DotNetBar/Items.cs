@@ -336,7 +336,11 @@ namespace DevComponents.DotNetBar
                 expanded = value;
                 if (backstageTab == null) return;
                 backstageTab.Visible = value;
-                if (value) backstageTab.BringToFront();
+                if (!value) return;
+                // Mono's layout passes over hidden controls: the backstage is fitted to the window and laid out as it opens
+                backstageTab.Bounds = backstageTab.Parent.ClientRectangle;
+                backstageTab.PerformLayout();
+                backstageTab.BringToFront();
             }
         }
 

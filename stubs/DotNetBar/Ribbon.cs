@@ -3,6 +3,7 @@
 using System;
 using System.ComponentModel;
 using System.Drawing;
+using System.Linq;
 using System.Windows.Forms;
 
 namespace DevComponents.DotNetBar
@@ -76,6 +77,18 @@ namespace DevComponents.DotNetBar
         public ElementStyle Style { get; } = new ElementStyle();
         public ElementStyle StyleMouseDown { get; } = new ElementStyle();
         public ElementStyle StyleMouseOver { get; } = new ElementStyle();
+
+        protected override void OnLayout(LayoutEventArgs e)
+        {
+            base.OnLayout(e);
+            // the groups stand side by side: one that widened to show its items moves those right of it along
+            int right = 0;
+            foreach (RibbonBar bar in Controls.OfType<RibbonBar>().OrderBy(b => b.Left))
+            {
+                bar.Left = Math.Max(bar.Left, right);
+                right = bar.Right;
+            }
+        }
     }
 
     /// <summary>A group of items in a ribbon panel, with its title (Text) at the bottom.</summary>

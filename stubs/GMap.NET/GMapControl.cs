@@ -413,6 +413,13 @@ namespace GMap.NET.WindowsForms
             }
         }
 
+        protected override void OnMouseEnter(EventArgs e)
+        {
+            // Mono hands the wheel to the control with the focus: the map takes it when the mouse comes over it
+            Focus();
+            base.OnMouseEnter(e);
+        }
+
         protected override void OnMouseWheel(MouseEventArgs e)
         {
             if (e.Delta != 0 && MouseWheelZoomType == MouseWheelZoomType.MousePositionAndCenter)

@@ -353,6 +353,36 @@ namespace Baustellensicherung.Tests
             Assert.Equal("Die Datenbank wurde erfolgreich importiert!", messages[4]);
         }
 
+        [Fact]
+        public void NoTwoGroupsOfARibbonTabOverlap()
+        {
+            Window("", form =>
+            {
+                foreach (RibbonTabItem tab in Field<RibbonControl>(form, "ribbonControl").Items.OfType<RibbonTabItem>())
+                {
+                    Click(tab);
+                    RibbonBar[] groups = tab.Panel.Controls.OfType<RibbonBar>().ToArray();
+                    Assert.All(groups, g => Assert.DoesNotContain(groups, o => o != g && o.Bounds.IntersectsWith(g.Bounds)));
+                }
+            });
+        }
+
+        [Fact]
+        public void TheFileBackstageFillsTheWindowAfterAStartWithAPlan()
+        {
+            string file = System.IO.Path.Combine(Path, "Baustelle.abs");
+            Window("", form => Click(form, "btnBackstageSaveAs"), Choose(file));
+            Window(file, form =>
+            {
+                Click(form, "btnDatei");
+                Control backstage = Field<Control>(form, "superTabControlBackstage");
+                Assert.Equal(form.ClientSize, backstage.Size);
+                // Its buttons are laid out in its strip, down to the last one.
+                Control close = Descendants(backstage).OfType<Button>().Single(b => b.Text == "Schließen");
+                Assert.True(close.Parent.ClientRectangle.Contains(close.Bounds));
+            });
+        }
+
         /// <summary>The number of pixels of the plan preview that are not white.</summary>
         private static int Drawn(PlanGenerationForm form)
         {

@@ -351,6 +351,39 @@ namespace Baustellensicherung.Tests
         }
 
         [Fact]
+        public void TheChildrenOfAnExpandablePanelKeepTheirPlaces()
+        {
+            Window(form =>
+            {
+                ExpandablePanel panel = Field<ExpandablePanel>(form, "exPnlBaufeld");
+                Rectangle[] places = panel.Controls.Cast<Control>().Select(c => c.Bounds).ToArray();
+                panel.Expanded = true;
+                panel.Expanded = false;
+                panel.Expanded = true;
+                Assert.Equal(places, panel.Controls.Cast<Control>().Select(c => c.Bounds));
+            });
+        }
+
+        /// <summary>Mono's X11 driver hands the wheel to the control with the focus, not to the one under the mouse.</summary>
+        [Fact]
+        public void TheWheelOverTheMapZoomsIt()
+        {
+            Window(form =>
+            {
+                Map map = Field<Map>(form, "map");
+                map.Zoom = 10;
+                typeof(Control).GetMethod("OnMouseEnter", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(map, new object[] { EventArgs.Empty });
+                foreach (Control focused in Descendants(form).Where(c => c.Focused).ToList())
+                {
+                    typeof(Control).GetMethod("OnMouseWheel", BindingFlags.NonPublic | BindingFlags.Instance)
+                        .Invoke(focused, new object[] { new MouseEventArgs(MouseButtons.None, 0, 300, 200, 120) });
+                }
+                Assert.Equal(11, map.Zoom);
+                Assert.Equal("Zoom: 11", Field<LabelX>(form, "lblMapZoom").Text);
+            });
+        }
+
+        [Fact]
         public void TheSiteAreaColoursComeFromTheBrushPickerAndStayInTheSettings()
         {
             Window<BrushPicker>(form =>
