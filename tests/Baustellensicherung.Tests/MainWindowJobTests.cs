@@ -370,7 +370,7 @@ namespace Baustellensicherung.Tests
                    edit =>
                    {
                        // A click on the picture.
-                       typeof(Control).GetMethod("OnClick", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(Find(edit, "pbLogo"), new object[] { EventArgs.Empty });
+                       Raise(Find(edit, "pbLogo"), "Click", EventArgs.Empty);
                        Press("btnOK")(edit);
                    }, Choose(png));
             var row = new AdressenDataSetTableAdapters.AntragstellerTableAdapter { Connection = Connect(DatabaseType.Adressen) }.GetData().Single(r => r["Logo"] is byte[]);
