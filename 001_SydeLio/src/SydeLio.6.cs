@@ -172,17 +172,17 @@ namespace SydeLio {
 
             // Calculate the (repositioned) text coordinates
             float xPuffer = -(textSize.Height / 2f);
-            // The box offsets match DrawStringRot90, so the optional box sits at the same spot as
-            // in that method.
+            // The offsets match DrawStringRot90; the optional box is shifted below to sit behind
+            // the string.
             float yPuffer = textSize.Width / 2f - textSize.Height;
 
             // Check if we should draw a rectangle
             if (drawRect) {
                 // Draw a white rectangle with black edges
-                g.FillRectangle(Brushes.White, xPuffer, yPuffer, textSize.Width, textSize.Height);
-                // The box is drawn at xPuffer, while the string below starts one text width
-                // earlier along the rotated x axis.
-                g.DrawRectangle(Pens.Black, xPuffer, yPuffer, textSize.Width, textSize.Height);
+                g.FillRectangle(Brushes.White, xPuffer - textSize.Width, yPuffer, textSize.Width, textSize.Height);
+                // The box starts one text width before xPuffer along the rotated x axis, where
+                // the string below starts as well.
+                g.DrawRectangle(Pens.Black, xPuffer - textSize.Width, yPuffer, textSize.Width, textSize.Height);
             }
 
             // Draw the repositioned string
