@@ -74,6 +74,7 @@ namespace Baustellensicherung
                 {
                     DevComponents.DotNetBar.MessageBoxEx.Show("Fehler beim Speichern:\r\n" + ex.Message, "RENBEDOR-ABS",
                                                               MessageBoxButtons.OK, MessageBoxIcon.Error);
+                    return;
                 }
 
                 this.DialogResult = DialogResult.OK;
