@@ -46,10 +46,10 @@ namespace Baustellensicherung
 
             // The offset is the point minus half the visible panel, so the point lands in the
             // middle of the view. For example, point (900, 600) in an 800×500 panel gives w = 400
-            // and h = 250, so the scroll position is (500, 350). Math.Abs keeps both values
+            // and h = 250, so the scroll position is (500, 350). Math.Max keeps both values
             // non-negative.
-            int x = Math.Abs(point.X - w);
-            int y = Math.Abs(point.Y - h);
+            int x = Math.Max(0, point.X - w);
+            int y = Math.Max(0, point.Y - h);
 
             pnlBG.AutoScrollPosition = new Point(x, y);
         }
@@ -149,7 +149,7 @@ namespace Baustellensicherung
                 {
                     using (var ms = new MemoryStream(row.Tooltip_bild))
                     {
-                        Image returnImage = Image.FromStream(ms);
+                        Image returnImage = new Bitmap(Image.FromStream(ms));
                         superTooltip.SetSuperTooltip(dictFussnotenLabels[row.ID_fussnote], new SuperTooltipInfo(
                             row.Kurzbeschreibung,
                             "", sTooltip,
