@@ -310,18 +310,18 @@ namespace Baustellensicherung
                 else
                     return;
             }
-            saveFileName = filename;
 
             //Deserialize binary
             Stream stream = null;
             try
             {
-                stream = File.Open(saveFileName, FileMode.Open);
+                stream = File.Open(filename, FileMode.Open);
                 BinaryFormatter bformatter = new BinaryFormatter();
                 baustellenSettings = (Utilities.ConstructionSettings)bformatter.Deserialize(stream);
 
                 SetInput();
 
+                saveFileName = filename;
                 SetFormTitle();
                 bChangesMade = false;
                 ResetAllErrors();
@@ -329,7 +329,7 @@ namespace Baustellensicherung
             }
             catch (Exception ex)
             {
-                MessageBoxEx.Show(string.Format("Fehler beim Laden der Datei \"{0}\"!\r\n{1}", saveFileName, ex.Message), "FSV-ABS", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                MessageBoxEx.Show(string.Format("Fehler beim Laden der Datei \"{0}\"!\r\n{1}", filename, ex.Message), "FSV-ABS", MessageBoxButtons.OK, MessageBoxIcon.Error);
                 return;
             }
             finally
