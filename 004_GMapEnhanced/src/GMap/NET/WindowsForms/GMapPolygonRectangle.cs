@@ -353,6 +353,11 @@ namespace GMap.NET.WindowsForms
                         map.Cursor = Cursors.Default;
                     }
                 }
+                else if (bCreating && Points[0].IsEmpty)
+                {
+                    bCreating = false;
+                    map.Cursor = Cursors.Default;
+                }
                 else if (bCreating)
                 {
                     map.HoldInvalidation = true;
