@@ -109,6 +109,7 @@ public class GMapMarkerCircleScaled : GMapMarkerBase
         if (!this.disposed)
         {
             disposed = true;
+            this.map.OnMapZoomChanged -= new MapZoomChanged(this.map_OnMapZoomChanged);
             if (OuterPen != null)
             {
                 OuterPen.Dispose();
