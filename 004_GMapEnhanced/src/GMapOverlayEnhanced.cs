@@ -70,7 +70,7 @@ namespace GMapEnhanced
                                 {
                                     r.OnRender(g);
                                 }
-                                else if (r != null)
+                                else if (!(r is GMapRouteEnhanced))
                                 {
                                     r.OnRender(g);
                                 }
@@ -91,7 +91,7 @@ namespace GMapEnhanced
                                 {
                                     r.OnRender(g);
                                 }
-                                else if (r != null)
+                                else if (!(r is GMapRouteEnhanced))
                                 {
                                     r.OnRender(g);
                                 }
