@@ -251,7 +251,7 @@ namespace GMapEnhanced
             // empty before this call.
             OffsetBars.RemoveAll(x => x.Parts.Count == 0);
 
-            if (bStatus)
+            if (bStatus && Overlay != null)
             {
                 if (!((GMapOverlayEnhanced)Overlay).MapControl.HoldInvalidation)
                 {
@@ -305,7 +305,7 @@ namespace GMapEnhanced
                 }
             }
 
-            if (bstatus)
+            if (bstatus && Overlay != null)
             {
                 if (!((GMapOverlayEnhanced)Overlay).MapControl.HoldInvalidation)
                 {
@@ -352,7 +352,7 @@ namespace GMapEnhanced
                     break;
                 }
             }
-            if (bstatus)
+            if (bstatus && Overlay != null)
             {
                 if (!((GMapOverlayEnhanced)Overlay).MapControl.HoldInvalidation)
                 {
@@ -390,7 +390,7 @@ namespace GMapEnhanced
                 }
             }
 
-            if (bstatus)
+            if (bstatus && Overlay != null)
             {
                 if (!((GMapOverlayEnhanced)Overlay).MapControl.HoldInvalidation)
                 {
@@ -423,7 +423,7 @@ namespace GMapEnhanced
                 bstatus = true;
             }
 
-            if (bstatus)
+            if (bstatus && Overlay != null)
             {
                 if (!((GMapOverlayEnhanced)Overlay).MapControl.HoldInvalidation)
                 {
@@ -458,7 +458,7 @@ namespace GMapEnhanced
             if (createNewBar == false && iCount > 0)
             {
                 //new part for a existing OffsetBar with existing position
-                ret = OffsetBars.Where(x => x.BarPosition == pos).Single();
+                ret = OffsetBars.Where(x => x.BarPosition == pos).First();
                 var part = ret.AddPart(start, end, from, to, text, font);
                 part.MiddleGPSPoint = midPoint;
                 part.MiddleIndex = mid;
@@ -586,7 +586,7 @@ namespace GMapEnhanced
                     {
                         throw new ArgumentException("The OffsetBar must have a positve length!");
                     }
-                    GMapOffsetBar bar = OffsetBars.Where(x => x.BarPosition == pos).Single();
+                    GMapOffsetBar bar = OffsetBars.Where(x => x.BarPosition == pos).First();
                     if (bAllowOverlappingOffsetbars == false)
                     {
                         foreach (var berg in bar.Parts.OrderBy(x => x.StartIndex))
