@@ -308,10 +308,13 @@ namespace GMapEnhanced
             set
             {
                 selectedArea = value;
-                // Setting the area also resets the drag corners, so later move and resize steps
-                // start from it.
-                selectionStart = selectedArea.LocationTopLeft;
-                selectionEnd = selectedArea.LocationRightBottom;
+                // Outside a new-selection drag, setting the area also resets the drag corners, so
+                // later move and resize steps start from it.
+                if (!isSelectingArea && !bSelectionMode)
+                {
+                    selectionStart = selectedArea.LocationTopLeft;
+                    selectionEnd = selectedArea.LocationRightBottom;
+                }
                 Invalidate();
             }
         }
@@ -877,7 +880,7 @@ namespace GMapEnhanced
                             {
                                 GMapRouteEnhanced route = (GMapRouteEnhanced)r;
                                 if (!route.HitTestVisibleEnhanced)
-                                    return;
+                                    continue;
                                 foreach (GMapOffsetBar offsetBar in route.OffsetBars)
                                 {
                                     if (offsetBar.IsVisible)
