@@ -21,7 +21,7 @@ namespace TalviNo
         {
             // The invariant culture keeps the decimal separator a dot in every locale, which the
             // search below relies on.
-            string temp = d.ToString(CultureInfo.InvariantCulture.NumberFormat);
+            string temp = d.ToString("0.###############", CultureInfo.InvariantCulture.NumberFormat);
 
             // A value with no dot, such as a whole number, comes back unchanged.
             if (!temp.Contains("."))
@@ -43,8 +43,8 @@ namespace TalviNo
                 digit = afterDecimal[zeroCount];
             }
 
-            // Math.Round throws ArgumentOutOfRangeException when digits + zeroCount is above 15.
-            return Math.Round(d, digits + zeroCount);
+            // Math.Round accepts at most 15 decimals, so the count is capped there.
+            return Math.Round(d, Math.Min(digits + zeroCount, 15));
         }
 
         /// <summary>
