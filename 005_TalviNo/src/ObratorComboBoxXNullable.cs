@@ -68,10 +68,15 @@ namespace TalviNo
             this.ComboBox.DisplayMember = displayMember;
             this.ComboBox.ValueMember = valueMember;
 
-            // Without a binding member only the item list is set. Earlier bindings are never
-            // removed, so a repeat call with a member binds SelectedValue a second time.
+            // Without a binding member only the item list is set. With a member, an earlier
+            // SelectedValue binding is replaced by the new one.
             if (!String.IsNullOrEmpty(dataBindingMember))
             {
+                Binding existingBinding = this.ComboBox.DataBindings["SelectedValue"];
+                if (existingBinding != null)
+                {
+                    this.ComboBox.DataBindings.Remove(existingBinding);
+                }
                 // Formatting enabled lets the binding convert between the bound column's type and
                 // SelectedValue.
                 this.ComboBox.DataBindings.Add(new Binding("SelectedValue", bs_dataBinding, dataBindingMember, true));
@@ -95,6 +100,11 @@ namespace TalviNo
 
             if (!String.IsNullOrEmpty(dataBindingMember))
             {
+                Binding existingBinding = this.ComboBox.DataBindings["SelectedValue"];
+                if (existingBinding != null)
+                {
+                    this.ComboBox.DataBindings.Remove(existingBinding);
+                }
                 this.ComboBox.DataBindings.Add(new Binding("SelectedValue", bs_dataBinding, dataBindingMember, true));
             }
         }
