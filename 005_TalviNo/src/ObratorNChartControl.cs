@@ -97,7 +97,7 @@ namespace TalviNo
 
 		[Category("Misc")]
 		[Description("Gets or sets a value if the fullscreen chart is shown as dialog.")]
-		[DefaultValue(true)]
+		[DefaultValue(false)]
 		public bool ShowFullscreenChartAsDialog { get; set; }
 
 		[Category("Misc")]
