@@ -220,6 +220,7 @@ namespace Baustellensicherung
                 {
                     MessageBoxEx.Show("Fehler beim Speichern:\r\n" + ex.Message, "RENBEDOR-ABS",
                                       MessageBoxButtons.OK, MessageBoxIcon.Error);
+                    return;
                 }
 
                 this.DialogResult = DialogResult.OK;
