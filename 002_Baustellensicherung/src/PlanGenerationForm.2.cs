@@ -98,21 +98,21 @@ namespace Baustellensicherung
             bChangesMade = false;
             if (!string.IsNullOrEmpty(strStartUpFile))
             {
-                saveFileName = strStartUpFile;
                 Stream stream = null;
                 try
                 {
-                    stream = File.Open(saveFileName, FileMode.Open);
+                    stream = File.Open(strStartUpFile, FileMode.Open);
                     BinaryFormatter formatter = new BinaryFormatter();
                     baustellenSettings = (ConstructionSettings)formatter.Deserialize(stream);
 
                     SetInput();
+                    saveFileName = strStartUpFile;
                     SetFormTitle();
                     bChangesMade = false;
                 }
                 catch (Exception ex)
                 {
-                    MessageBoxEx.Show(string.Format("Fehler beim Laden der Datei \"{0}\"!\r\n{1}", saveFileName, ex.Message), "FSV-ABS", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                    MessageBoxEx.Show(string.Format("Fehler beim Laden der Datei \"{0}\"!\r\n{1}", strStartUpFile, ex.Message), "FSV-ABS", MessageBoxButtons.OK, MessageBoxIcon.Error);
                 }
                 finally
                 {
