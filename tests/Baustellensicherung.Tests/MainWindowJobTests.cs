@@ -262,7 +262,7 @@ namespace Baustellensicherung.Tests
         [Fact]
         public void APlanIsSavedAsStartedAnewOpenedByDialogAndSavedAgain()
         {
-            string file = System.IO.Path.Combine(Path, "Baustelle.abs");
+            string file = System.IO.Path.Combine(Path, "Baustelle.abs"), broken = System.IO.Path.Combine(Path, "Kaputt.abs");
             Window("", form =>
             {
                 EnterSite(form);
@@ -282,11 +282,16 @@ namespace Baustellensicherung.Tests
                 Assert.Equal(new[] { Regelplan.RP_K1, Regelplan.RP_K7 }, Plans(form));
                 Assert.True(Field<CheckBoxX>(form, "cbFussnote1").Checked);
 
+                // A file that fails to load leaves the plan and its file as they were.
+                File.WriteAllText(broken, "kein Plan");
+                Click(form, "btnBackstageOpenFile");
                 Field<TextBoxX>(form, "tbBeschreibung").Text = "Kanalbau Hauptstraße, 2. Teil";
                 Click(form, "btnBackstageSave");
                 Assert.Equal("Kanalbau Hauptstraße, 2. Teil", Saved(file)["BaustellenName"]);
-            }, Choose(file), Choose(file));
-            Assert.Equal(new[] { "Datei speichern unter:", "Datei auswählen:" }, messages);
+                Assert.Equal("kein Plan", File.ReadAllText(broken));
+            }, Choose(file), Choose(file), Choose(broken));
+            Assert.Equal(new[] { "Datei speichern unter:", "Datei auswählen:", "Datei auswählen:" }, messages.Take(3));
+            Assert.StartsWith("Fehler beim Laden der Datei \"" + broken + "\"!", messages[3]);
         }
 
         [Fact]
