@@ -39,6 +39,15 @@ namespace GMapEnhanced.Tests
                 Point tl = map.Local(map.SelectedArea.LocationTopLeft), br = map.Local(map.SelectedArea.LocationRightBottom);
                 Assert.True(br.Y - tl.Y > br.X - tl.X);
                 Assert.Equal(new SizeF(17f, 26.7f), map.PDFSelectionSizeInCm);
+
+                // A new selection dragged up and to the left keeps the press point as its corner.
+                map.SelectedArea = RectLatLng.Empty;
+                map.Down(MouseButtons.Left, 500, 400);
+                map.Move(MouseButtons.Left, 400, 350);
+                map.Move(MouseButtons.Left, 300, 300);
+                map.Up(MouseButtons.Left, 300, 300);
+                Assert.Equal(new Point(500, 400), map.Local(map.SelectedArea.LocationRightBottom));
+                Assert.Equal(300, map.Local(map.SelectedArea.LocationTopLeft).X);
             }
         }
 
