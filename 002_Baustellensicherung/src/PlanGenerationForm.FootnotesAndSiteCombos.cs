@@ -235,7 +235,6 @@ namespace Baustellensicherung
 
         /// <summary>
         /// Setzt die Maßeingabefelder bei Fußnote 14 auf nicht visible, wenn auch die FN invisibel wird
-        /// Fix für Ant#96499
         /// </summary>
         /// <param name="sender"></param>
         /// <param name="e"></param>
