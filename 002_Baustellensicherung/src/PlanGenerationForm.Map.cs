@@ -244,7 +244,7 @@ namespace Baustellensicherung
             // longitude.
             PointLatLng latlng = map.FromLocalToWebMercator(pos.X, pos.Y);
 
-            switch ((MapDragDropMode)dragDropMode)
+            switch (dragDropMode)
             {
                 case MapDragDropMode.StartMarker:
                     markerStart.Position = latlng;
