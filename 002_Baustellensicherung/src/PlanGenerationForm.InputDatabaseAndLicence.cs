@@ -53,7 +53,7 @@ namespace Baustellensicherung
             }
             else
             {
-                this.diVonKM.Value = (double)this.baustellenSettings.StartKm;
+                this.diVonKM.Value = this.baustellenSettings.StartKm;
             }
 
             if (this.baustellenSettings.EndKm == -1)
@@ -62,7 +62,7 @@ namespace Baustellensicherung
             }
             else
             {
-                this.diBisKM.Value = (double)this.baustellenSettings.EndKm;
+                this.diBisKM.Value = this.baustellenSettings.EndKm;
             }
 
             if (this.baustellenSettings.StartNumber == -1)
