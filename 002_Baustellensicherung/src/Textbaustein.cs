@@ -269,9 +269,7 @@ public class Textbaustein
 			// written.
 			foreach (var kvp in DictText)
 			{
-				int key = kvp.Key;
-				string value = kvp.Value;
-				_text = _text.Replace("{" + key.ToString() + "}", value);
+				_text = _text.Replace("{" + kvp.Key.ToString() + "}", kvp.Value);
 			}
 
 			tb.Text = _text;
