@@ -41,8 +41,7 @@ namespace Baustellensicherung
 
         private void SetupRecentFileList()
         {
-            var recentFilePaths = Settings.Default.RecentFiles;
-            if (recentFilePaths != null && Settings.Default.RecentFiles.Length > 0)
+            if (Settings.Default.RecentFiles != null && Settings.Default.RecentFiles.Length > 0)
             {
                 recentDocsItemPane.Items.Clear();
                 var paths = Settings.Default.RecentFiles.Split(';');
