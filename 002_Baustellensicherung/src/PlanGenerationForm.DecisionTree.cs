@@ -237,23 +237,23 @@ public partial class PlanGenerationForm : Office2007RibbonForm
         }
         ComboItem comboItem = (ComboItem)comboUmleitung.SelectedItem;
         // With no detour variant chosen, the list is left without any detour plan.
-        if ((object)comboItem == null)
+        if (comboItem == null)
         {
             return;
         }
-        if (((object)comboItem).Equals((object)ciU1))
+        if (comboItem.Equals(ciU1))
         {
             lstCurrentRegelplans.Add(Regelplan.L_4_EINMUENDENDE_UMLEITUNG_MIT_RUECKSTAUSICHERUNG);
         }
-        else if (((object)comboItem).Equals((object)ciU2))
+        else if (comboItem.Equals(ciU2))
         {
             lstCurrentRegelplans.Add(Regelplan.L4_EINMUENDENDE_UMLEITUNG_MIT_SPERRPFOSTEN);
         }
-        else if (((object)comboItem).Equals((object)ciU3))
+        else if (comboItem.Equals(ciU3))
         {
             lstCurrentRegelplans.Add(Regelplan.L_4_EINMUENDENDE_UMLEITUNG_OHNE_RUECKSTAUSICHERUNG);
         }
-        else if (((object)comboItem).Equals((object)ciU4))
+        else if (comboItem.Equals(ciU4))
         {
             lstCurrentRegelplans.Add(Regelplan.L_4_BAB_ANSCHLUSS_MIT_RIA_AUSLEGUNG);
             // The priority-change option only exists for ciU4. Its extra plan is added only while
@@ -277,31 +277,31 @@ public partial class PlanGenerationForm : Office2007RibbonForm
             return;
         }
         ComboItem comboItem = (ComboItem)comboFussRadweg.SelectedItem;
-        if ((object)comboItem == null)
+        if (comboItem == null)
         {
             return;
         }
-        if (((object)comboItem).Equals((object)ciGR2))
+        if (comboItem.Equals(ciGR2))
         {
             lstCurrentRegelplans.Add(Regelplan.L_2_GEH_UND_RADWEG_GR_2);
         }
-        else if (((object)comboItem).Equals((object)ciGR1))
+        else if (comboItem.Equals(ciGR1))
         {
             lstCurrentRegelplans.Add(Regelplan.GEH_UND_RADWEG_GR1);
         }
-        else if (((object)comboItem).Equals((object)ciGR3))
+        else if (comboItem.Equals(ciGR3))
         {
             lstCurrentRegelplans.Add(Regelplan.L_2_GEH_UND_RADWEG_GR_3);
         }
-        else if (((object)comboItem).Equals((object)ciGR4))
+        else if (comboItem.Equals(ciGR4))
         {
             lstCurrentRegelplans.Add(Regelplan.L_2_GEH_UND_RADWEG_GR_4);
         }
-        else if (((object)comboItem).Equals((object)ciGR5))
+        else if (comboItem.Equals(ciGR5))
         {
             lstCurrentRegelplans.Add(Regelplan.L_2_GEH_UND_RADWEG_GR_5);
         }
-        else if (((object)comboItem).Equals((object)ciGR6))
+        else if (comboItem.Equals(ciGR6))
         {
             lstCurrentRegelplans.Add(Regelplan.L_2_GEH_UND_RADWEG_GR_6);
         }
