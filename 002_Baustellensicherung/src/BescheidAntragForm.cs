@@ -256,9 +256,9 @@ namespace Baustellensicherung
             // rule applies to it.
             foreach (BaustellensicherungDataSet.TextbausteinRow tbRow in ds.Textbaustein.OrderBy(x => x.Reihenfolge))
             {
-                bool hideCheckbox = false;
-                bool ignoreTextbaustein = false;
-                bool setCustomText = false;
+                bool hideCheckbox;
+                bool ignoreTextbaustein;
+                bool setCustomText;
 
                 //Gewisse Textbausteine sollen nur inkludiert/ausgeblendet werden wenn der Kunde diese wünscht
                 string specialText = GetSpecialTextbausteinText(tbRow, out hideCheckbox, out ignoreTextbaustein, out setCustomText);
