@@ -510,8 +510,7 @@ namespace GMapEnhanced
             //switch start and end point if dist is negative
             if (dist < 0)
             {
-                PointLatLng tmp = new PointLatLng();
-                tmp = start;
+                PointLatLng tmp = start;
                 start = end;
                 end = tmp;
             }
