@@ -1726,17 +1726,13 @@ namespace GMapEnhanced
                 {
                     selectionEnd = FromLocalToLatLng(e.X, e.Y);
 
-                    // Convert from Pixels to Lat and Lng
-                    PointLatLng tempSelectionStart = selectionStart;
-                    PointLatLng tempSelectionEnd = selectionEnd;
-
                     // Here minLat holds the smaller longitude and minLng the smaller latitude. The
                     // rectangle is top latitude, left longitude, width in longitude and height in
                     // latitude, which works whichever way the drag went.
-                    double minLat = Math.Min(tempSelectionStart.Lng, tempSelectionEnd.Lng);
-                    double maxLat = Math.Max(tempSelectionStart.Lat, tempSelectionEnd.Lat);
-                    double maxLng = Math.Max(tempSelectionStart.Lng, tempSelectionEnd.Lng);
-                    double minLng = Math.Min(tempSelectionStart.Lat, tempSelectionEnd.Lat);
+                    double minLat = Math.Min(selectionStart.Lng, selectionEnd.Lng);
+                    double maxLat = Math.Max(selectionStart.Lat, selectionEnd.Lat);
+                    double maxLng = Math.Max(selectionStart.Lng, selectionEnd.Lng);
+                    double minLng = Math.Min(selectionStart.Lat, selectionEnd.Lat);
 
                     SelectedArea = new RectLatLng(maxLat, minLat, maxLng - minLat, maxLat - minLng);
                 }
@@ -1754,13 +1750,10 @@ namespace GMapEnhanced
                     selectionEnd.Lng += lngDif;
 
 
-                    PointLatLng tempSelectionStart = selectionStart;
-                    PointLatLng tempSelectionEnd = selectionEnd;
-
-                    double minLat = Math.Min(tempSelectionStart.Lng, tempSelectionEnd.Lng);
-                    double maxLat = Math.Max(tempSelectionStart.Lat, tempSelectionEnd.Lat);
-                    double maxLng = Math.Max(tempSelectionStart.Lng, tempSelectionEnd.Lng);
-                    double minLng = Math.Min(tempSelectionStart.Lat, tempSelectionEnd.Lat);
+                    double minLat = Math.Min(selectionStart.Lng, selectionEnd.Lng);
+                    double maxLat = Math.Max(selectionStart.Lat, selectionEnd.Lat);
+                    double maxLng = Math.Max(selectionStart.Lng, selectionEnd.Lng);
+                    double minLng = Math.Min(selectionStart.Lat, selectionEnd.Lat);
 
                     // The move anchor advances to the current point so each event applies only the
                     // delta since the last one.
@@ -1834,14 +1827,10 @@ namespace GMapEnhanced
                             // the height follow the horizontal drag.
                             selectionEnd = GetRestrainedPoint(selectionStart, point, false);
 
-                            // Convert from Pixels to Lat and Lng
-                            PointLatLng tempSelectionStart = selectionStart;
-                            PointLatLng tempSelectionEnd = selectionEnd;
-
-                            double minLat = Math.Min(tempSelectionStart.Lng, tempSelectionEnd.Lng);
-                            double maxLat = Math.Max(tempSelectionStart.Lat, tempSelectionEnd.Lat);
-                            double maxLng = Math.Max(tempSelectionStart.Lng, tempSelectionEnd.Lng);
-                            double minLng = Math.Min(tempSelectionStart.Lat, tempSelectionEnd.Lat);
+                            double minLat = Math.Min(selectionStart.Lng, selectionEnd.Lng);
+                            double maxLat = Math.Max(selectionStart.Lat, selectionEnd.Lat);
+                            double maxLng = Math.Max(selectionStart.Lng, selectionEnd.Lng);
+                            double minLng = Math.Min(selectionStart.Lat, selectionEnd.Lat);
 
                             SelectedArea = new RectLatLng(maxLat, minLat, maxLng - minLat, maxLat - minLng);
                         }
@@ -1860,13 +1849,10 @@ namespace GMapEnhanced
                             selectionEnd.Lat += latDif;
                             selectionEnd.Lng += lngDif;
 
-                            PointLatLng tempSelectionStart = selectionStart;
-                            PointLatLng tempSelectionEnd = selectionEnd;
-
-                            double minLat = Math.Min(tempSelectionStart.Lng, tempSelectionEnd.Lng);
-                            double maxLat = Math.Max(tempSelectionStart.Lat, tempSelectionEnd.Lat);
-                            double maxLng = Math.Max(tempSelectionStart.Lng, tempSelectionEnd.Lng);
-                            double minLng = Math.Min(tempSelectionStart.Lat, tempSelectionEnd.Lat);
+                            double minLat = Math.Min(selectionStart.Lng, selectionEnd.Lng);
+                            double maxLat = Math.Max(selectionStart.Lat, selectionEnd.Lat);
+                            double maxLng = Math.Max(selectionStart.Lng, selectionEnd.Lng);
+                            double minLng = Math.Min(selectionStart.Lat, selectionEnd.Lat);
 
                             selectionMoveStart = point;
                             SelectedArea = new RectLatLng(maxLat, minLat, maxLng - minLat, maxLat - minLng);
