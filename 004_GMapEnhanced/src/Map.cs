@@ -416,7 +416,7 @@ namespace GMapEnhanced
                     // The ratio of the current scale to the requested one shrinks or grows the
                     // selected extent around its top-left corner. Example: current 1:10000 and new
                     // 1:5000 give a ratio of 2, so width and height in degrees are halved.
-                    RectLatLng newSelectedArea = new(SelectedArea.LocationTopLeft.Lat, SelectedArea.LocationTopLeft.Lng, (double)SelectedArea.WidthLng / newScale, (double)SelectedArea.HeightLat / newScale);
+                    RectLatLng newSelectedArea = new(SelectedArea.LocationTopLeft.Lat, SelectedArea.LocationTopLeft.Lng, SelectedArea.WidthLng / newScale, SelectedArea.HeightLat / newScale);
                     SelectedArea = newSelectedArea;
                 }
             }
@@ -1185,7 +1185,7 @@ namespace GMapEnhanced
 
                             // The font size follows the block height and is clamped to 1 because
                             // Font rejects sizes of 0 or less.
-                            float fontSize = selectionPlanKopf.Height / (float)(borderInPixel * 1.5f);
+                            float fontSize = selectionPlanKopf.Height / (borderInPixel * 1.5f);
                             if (fontSize < 1)
                                 fontSize = 1;
                             plankopfPDFFont = new Font("Arial", fontSize);
@@ -1195,7 +1195,7 @@ namespace GMapEnhanced
                             if (stringSize.Height + 6 < selectionPlanKopf.Height)
                             {
                                 int xpos = selectionPlanKopf.Left + selectionPlanKopf.Width / 2 - (int)(stringSize.Width / 2);
-                                int ypos = selectionPlanKopf.Top + selectionPlanKopf.Height / (int)(borderInPixel * 2) - (int)(stringSize.Height / 2);
+                                int ypos = selectionPlanKopf.Top + selectionPlanKopf.Height / (borderInPixel * 2) - (int)(stringSize.Height / 2);
                                 g.DrawString("Plankopf", plankopfPDFFont, SelectionPen.Brush, xpos, ypos);
                             }
                         }
