@@ -1009,11 +1009,10 @@ namespace GMapEnhanced
                 _selectionResolutionInDPI = (int)(selectionWidthInPX / PDFSelectionSizeInInch.Width);
 
                 // calculate resolution per cm
-                float fOneCmWidthResolution = 0;
                 // Pixels per centimetre come from the outer selection width over the full paper
                 // width, not the printable width. All margins, holes and blocks below are scaled
                 // by this value. Example: 891 px over 29.7 cm gives 30 px/cm.
-                fOneCmWidthResolution = selectionWidthInPX / fWidthInCmTotal;
+                float fOneCmWidthResolution = selectionWidthInPX / fWidthInCmTotal;
                 
 
                 #region Fill or not unavailable area also outer area
