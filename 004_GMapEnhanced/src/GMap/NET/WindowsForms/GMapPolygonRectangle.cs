@@ -872,9 +872,7 @@ namespace GMap.NET.WindowsForms
             Points.Add(bottomRight);
             Points.Add(new PointLatLng(bottomRight.Lat, topLeft.Lng));
 
-            var pointMid = middlePos;
-
-            PointMiddle = pointMid;
+            PointMiddle = middlePos;
             // This uses the markers' old positions. The rotate handle is placed correctly again
             // when DrawRotatedRectangle calls SetMiddlePos.
             MarkerRotation.Position = new PointLatLng((MarkerTopRight.Position.Lat + MarkerTopLeft.Position.Lat) / 2,
