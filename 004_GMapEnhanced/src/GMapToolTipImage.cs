@@ -173,8 +173,7 @@ namespace GMapEnhanced
                 {
                     if (this.ImageRightSize.Width + this.ImageLeftSize.Width + this.TextPadding.Width <= toolTipSize.Width)
                     {
-                        int wID = ((rect.Left + (toolTipSize.Width - (this.ImageLeftSize.Width + this.TextPadding.Width + this.ImageRightSize.Width)) / 2) + TextPadding.Width / 2);
-                        imgPointLeft.X = wID;
+                        imgPointLeft.X = ((rect.Left + (toolTipSize.Width - (this.ImageLeftSize.Width + this.TextPadding.Width + this.ImageRightSize.Width)) / 2) + TextPadding.Width / 2);
                         imgPointRight.X = imgPointLeft.X + this.ImageLeftSize.Width + this.TextPadding.Width;
                     }
                     else
