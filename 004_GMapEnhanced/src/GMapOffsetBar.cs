@@ -706,10 +706,9 @@ namespace GMapEnhanced
                 }
                 if (!String.IsNullOrEmpty(part.Text))
                 {
-                    Control iControl = route.Overlay.Control;
                     // A temporary Graphics is used only for DPI and text measurement, and is
                     // disposed below.
-                    Graphics g = iControl.CreateGraphics();
+                    Graphics g = route.Overlay.Control.CreateGraphics();
                     if (!part.AutoScaleFont)
                     {
                         SizeF textSize = g.MeasureString(part.Text, part.TextFont);
