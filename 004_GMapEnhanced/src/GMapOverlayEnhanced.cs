@@ -165,10 +165,10 @@ namespace GMapEnhanced
                     {
                         if (r.IsVisible && r is GMapRouteEnhanced)
                         {
-                            GMapRouteEnhanced bar = (GMapRouteEnhanced)r;
-                            if (bar != null && bar.IsHitTestVisible)
+                            GMapRouteEnhanced route = (GMapRouteEnhanced)r;
+                            if (route != null && route.IsHitTestVisible)
                             {
-                                foreach (GMapOffsetBar offsetBar in bar.OffsetBars)
+                                foreach (GMapOffsetBar offsetBar in route.OffsetBars)
                                 {
                                     if (offsetBar.IsVisible)
                                     {
@@ -230,10 +230,10 @@ namespace GMapEnhanced
                     {
                         if (r.IsVisible && r is GMapRouteEnhanced)
                         {
-                            GMapRouteEnhanced bar = (GMapRouteEnhanced)r;
-                            if (bar != null && bar.IsHitTestVisible)
+                            GMapRouteEnhanced route = (GMapRouteEnhanced)r;
+                            if (route != null && route.IsHitTestVisible)
                             {
-                                foreach (GMapOffsetBar offsetBar in bar.OffsetBars)
+                                foreach (GMapOffsetBar offsetBar in route.OffsetBars)
                                 {
                                     if (offsetBar.IsVisible)
                                     {
