@@ -378,18 +378,17 @@ namespace GMapEnhanced
                     // 400 px.
                     selectionEnd = FromLocalToLatLng(oldStartPoint.X + height, oldStartPoint.Y + width);
 
-                    // Here minLat holds the smaller longitude and minLng the smaller latitude. The
-                    // rectangle is built from the top latitude, the left longitude, the width in
+                    // The rectangle is built from the top latitude, the left longitude, the width in
                     // longitude and the height in latitude.
-                    double minLat = Math.Min(selectionStart.Lng, selectionEnd.Lng);
+                    double minLng = Math.Min(selectionStart.Lng, selectionEnd.Lng);
                     double maxLat = Math.Max(selectionStart.Lat, selectionEnd.Lat);
 
                     double maxLng = Math.Max(selectionStart.Lng, selectionEnd.Lng);
-                    double minLng = Math.Min(selectionStart.Lat, selectionEnd.Lat);
+                    double minLat = Math.Min(selectionStart.Lat, selectionEnd.Lat);
 
                     // SelectedArea's setter also resets selectionStart and selectionEnd and
                     // repaints.
-                    SelectedArea = new RectLatLng(maxLat, minLat, maxLng - minLat, maxLat - minLng);
+                    SelectedArea = new RectLatLng(maxLat, minLng, maxLng - minLng, maxLat - minLat);
                 }
                 // The paper sizes must be recomputed after the orientation flag changes, because
                 // SetSelectionSizes reads SelectionOrientation.
@@ -1725,15 +1724,14 @@ namespace GMapEnhanced
                 {
                     selectionEnd = FromLocalToLatLng(e.X, e.Y);
 
-                    // Here minLat holds the smaller longitude and minLng the smaller latitude. The
-                    // rectangle is top latitude, left longitude, width in longitude and height in
-                    // latitude, which works whichever way the drag went.
-                    double minLat = Math.Min(selectionStart.Lng, selectionEnd.Lng);
+                    // The rectangle is top latitude, left longitude, width in longitude and height
+                    // in latitude, which works whichever way the drag went.
+                    double minLng = Math.Min(selectionStart.Lng, selectionEnd.Lng);
                     double maxLat = Math.Max(selectionStart.Lat, selectionEnd.Lat);
                     double maxLng = Math.Max(selectionStart.Lng, selectionEnd.Lng);
-                    double minLng = Math.Min(selectionStart.Lat, selectionEnd.Lat);
+                    double minLat = Math.Min(selectionStart.Lat, selectionEnd.Lat);
 
-                    SelectedArea = new RectLatLng(maxLat, minLat, maxLng - minLat, maxLat - minLng);
+                    SelectedArea = new RectLatLng(maxLat, minLng, maxLng - minLng, maxLat - minLat);
                 }
                 else if (bMoveSelection)
                 {
@@ -1749,16 +1747,16 @@ namespace GMapEnhanced
                     selectionEnd.Lng += lngDif;
 
 
-                    double minLat = Math.Min(selectionStart.Lng, selectionEnd.Lng);
+                    double minLng = Math.Min(selectionStart.Lng, selectionEnd.Lng);
                     double maxLat = Math.Max(selectionStart.Lat, selectionEnd.Lat);
                     double maxLng = Math.Max(selectionStart.Lng, selectionEnd.Lng);
-                    double minLng = Math.Min(selectionStart.Lat, selectionEnd.Lat);
+                    double minLat = Math.Min(selectionStart.Lat, selectionEnd.Lat);
 
                     // The move anchor advances to the current point so each event applies only the
                     // delta since the last one.
                     selectionMoveStart = point;
 
-                    SelectedArea = new RectLatLng(maxLat, minLat, maxLng - minLat, maxLat - minLng);
+                    SelectedArea = new RectLatLng(maxLat, minLng, maxLng - minLng, maxLat - minLat);
                 }
                 else if (bSizeSelection)
                 {
@@ -1798,18 +1796,18 @@ namespace GMapEnhanced
                             break;
                     }
 
-                    double minLat = Math.Min(topLeft.Lng, rightBottom.Lng);
+                    double minLng = Math.Min(topLeft.Lng, rightBottom.Lng);
                     double maxLat = Math.Max(topLeft.Lat, rightBottom.Lat);
 
                     double maxLng = Math.Max(topLeft.Lng, rightBottom.Lng);
-                    double minLng = Math.Min(topLeft.Lat, rightBottom.Lat);
+                    double minLat = Math.Min(topLeft.Lat, rightBottom.Lat);
 
                     // After resizing, the start and end are rebuilt as the normalised top-left and
                     // bottom-right corners, so a later move starts from consistent corners.
-                    selectionStart = new PointLatLng(maxLat, minLat);
-                    selectionEnd = new PointLatLng(minLng, maxLng);
+                    selectionStart = new PointLatLng(maxLat, minLng);
+                    selectionEnd = new PointLatLng(minLat, maxLng);
 
-                    SelectedArea = new RectLatLng(maxLat, minLat, maxLng - minLat, maxLat - minLng);
+                    SelectedArea = new RectLatLng(maxLat, minLng, maxLng - minLng, maxLat - minLat);
                 }
             }
             else
@@ -1826,12 +1824,12 @@ namespace GMapEnhanced
                             // the height follow the horizontal drag.
                             selectionEnd = GetRestrainedPoint(selectionStart, point, false);
 
-                            double minLat = Math.Min(selectionStart.Lng, selectionEnd.Lng);
+                            double minLng = Math.Min(selectionStart.Lng, selectionEnd.Lng);
                             double maxLat = Math.Max(selectionStart.Lat, selectionEnd.Lat);
                             double maxLng = Math.Max(selectionStart.Lng, selectionEnd.Lng);
-                            double minLng = Math.Min(selectionStart.Lat, selectionEnd.Lat);
+                            double minLat = Math.Min(selectionStart.Lat, selectionEnd.Lat);
 
-                            SelectedArea = new RectLatLng(maxLat, minLat, maxLng - minLat, maxLat - minLng);
+                            SelectedArea = new RectLatLng(maxLat, minLng, maxLng - minLng, maxLat - minLat);
                         }
                         #endregion
                         #region move selection
@@ -1848,13 +1846,13 @@ namespace GMapEnhanced
                             selectionEnd.Lat += latDif;
                             selectionEnd.Lng += lngDif;
 
-                            double minLat = Math.Min(selectionStart.Lng, selectionEnd.Lng);
+                            double minLng = Math.Min(selectionStart.Lng, selectionEnd.Lng);
                             double maxLat = Math.Max(selectionStart.Lat, selectionEnd.Lat);
                             double maxLng = Math.Max(selectionStart.Lng, selectionEnd.Lng);
-                            double minLng = Math.Min(selectionStart.Lat, selectionEnd.Lat);
+                            double minLat = Math.Min(selectionStart.Lat, selectionEnd.Lat);
 
                             selectionMoveStart = point;
-                            SelectedArea = new RectLatLng(maxLat, minLat, maxLng - minLat, maxLat - minLng);
+                            SelectedArea = new RectLatLng(maxLat, minLng, maxLng - minLng, maxLat - minLat);
                         }
                         #endregion
                         #region size selection
@@ -1916,16 +1914,16 @@ namespace GMapEnhanced
                                     break;
                             }
 
-                            double minLat = Math.Min(topLeft.Lng, rightBottom.Lng);
+                            double minLng = Math.Min(topLeft.Lng, rightBottom.Lng);
                             double maxLat = Math.Max(topLeft.Lat, rightBottom.Lat);
 
                             double maxLng = Math.Max(topLeft.Lng, rightBottom.Lng);
-                            double minLng = Math.Min(topLeft.Lat, rightBottom.Lat);
+                            double minLat = Math.Min(topLeft.Lat, rightBottom.Lat);
 
-                            selectionStart = new PointLatLng(maxLat, minLat);
-                            selectionEnd = new PointLatLng(minLng, maxLng);
+                            selectionStart = new PointLatLng(maxLat, minLng);
+                            selectionEnd = new PointLatLng(minLat, maxLng);
 
-                            SelectedArea = new RectLatLng(maxLat, minLat, maxLng - minLat, maxLat - minLng);
+                            SelectedArea = new RectLatLng(maxLat, minLng, maxLng - minLng, maxLat - minLat);
                         }
                         #endregion
                     }
