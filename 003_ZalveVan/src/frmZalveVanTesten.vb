@@ -84,7 +84,7 @@ Public Class frmZalveVanTesten
         Me.Close()
     End Sub
 
-    Private Sub butTab1Reaktivieren_Click(sender As Object, e As System.EventArgs) Handles butTab1Testen.Click
+    Private Sub butTab1Testen_Click(sender As Object, e As System.EventArgs) Handles butTab1Testen.Click
         Call ReaderVersionDatenlesen()
     End Sub
 
