@@ -5,7 +5,7 @@ Module modLizenzAnzeige
         Dim strB As String
         ' Length 29 is five 5-character blocks plus 4 dashes, and 35 is six blocks plus 5. Any
         ' other length returns "", and Nothing throws.
-        Select Case strKey.ToString.Length
+        Select Case strKey.Length
             Case 29
                 strA = strKey.Substring(0, 5)
                 strB = strKey.Substring(24, 5)
