@@ -31,8 +31,8 @@ namespace Baustellensicherung
     public partial class PlanGenerationForm : DevComponents.DotNetBar.Office2007RibbonForm
     {
         #region RENBEDOR ribbon
-        // The designer code of the publisher ribbon (PlanGenerationForm.Designer.MapAndInfoRibbon.cs) names these
-        // controls and handlers with the RENBEDOR prefix; they are the FSV ones.
+        // The designer code of the publisher ribbon (PlanGenerationForm.Designer.MapAndInfoRibbon.cs)
+        // names these controls and handlers with the RENBEDOR prefix; they are the FSV ones.
         private RibbonBar ribbonBarRENBEDOR => ribbonBarFSV;
         private ButtonItem btnRENBEDORSendProblem => btnFSVSendProblem;
         private ButtonItem btnRENBEDORServicebereichAbo => btnFSVServicebereichAbo;
