@@ -6,6 +6,7 @@ using System.Diagnostics;
 using System.Drawing;
 using System.IO;
 using System.Linq;
+using System.Runtime.Serialization;
 using System.Runtime.Serialization.Formatters.Binary;
 using System.Windows.Forms;
 using DevComponents.DotNetBar;
@@ -102,6 +103,7 @@ namespace Baustellensicherung
                 {
                     stream = File.Open(strStartUpFile, FileMode.Open);
                     BinaryFormatter formatter = new BinaryFormatter();
+                    formatter.Binder = new PlanFileBinder();
                     baustellenSettings = (ConstructionSettings)formatter.Deserialize(stream);
 
                     SetInput();
@@ -559,6 +561,35 @@ namespace Baustellensicherung
 
         private void btnPlanSaveBase64String_Click(object sender, EventArgs e)
         {
+        }
+
+        private sealed class PlanFileBinder : SerializationBinder
+        {
+            private static readonly Type[] allowedGenerics = { typeof(List<>), typeof(Dictionary<,>), typeof(KeyValuePair<,>) };
+
+            public override Type BindToType(string assemblyName, string typeName)
+            {
+                Type type = Type.GetType(typeName + ", " + assemblyName, false);
+                if (type == null || !IsAllowed(type))
+                    throw new SerializationException("Unzulässiger Typ in Datei: " + typeName);
+                return type;
+            }
+
+            private static bool IsAllowed(Type type)
+            {
+                if (type.IsArray) return IsAllowed(type.GetElementType());
+                if (type.IsGenericType)
+                {
+                    Type def = type.GetGenericTypeDefinition();
+                    bool defAllowed = allowedGenerics.Contains(def) ||
+                        (def.Assembly == typeof(object).Assembly && def.Namespace == "System.Collections.Generic" && def.Name.EndsWith("EqualityComparer`1"));
+                    return defAllowed && type.GetGenericArguments().All(IsAllowed);
+                }
+                if (type.IsPrimitive || type.IsEnum || type == typeof(string) || type == typeof(decimal) ||
+                    type == typeof(DateTime) || type == typeof(TimeSpan) || type == typeof(Guid) || type == typeof(GMap.NET.PointLatLng)) return true;
+                if (type.Assembly == typeof(Color).Assembly) return type.IsValueType;
+                return type.Assembly == typeof(ConstructionSettings).Assembly || type.Assembly == typeof(SydeLio.ABSSettings).Assembly;
+            }
         }
 
         private string ImageToBase64(Bitmap bmp)
