@@ -8,7 +8,8 @@ Public Module EmbeddedAssemblyResolverModule
             ' Rebuilt on every access, so it includes assemblies loaded since the last call; keys
             ' are full names with version and culture.
             Return AppDomain.CurrentDomain.GetAssemblies.
-                ToDictionary(Function(assembly) assembly.FullName)
+                GroupBy(Function(assembly) assembly.FullName).
+                ToDictionary(Function(group) group.Key, Function(group) group.First)
         End Get
     End Property
 
@@ -19,6 +20,10 @@ Public Module EmbeddedAssemblyResolverModule
         If AppDomainAssemblies.ContainsKey(args.Name) Then Return AppDomainAssemblies(args.Name)
 
         Dim PartialSearch As String() = args.Name.Split(",")
+        Dim LoadedMatch As Assembly = AppDomainAssemblies.Values.FirstOrDefault(
+            Function(a) Not a.IsDynamic AndAlso String.IsNullOrEmpty(a.Location) AndAlso
+                        a.GetName().Name = PartialSearch.First.Trim())
+        If LoadedMatch IsNot Nothing Then Return LoadedMatch
         Dim SearchPattern As String = $"{Assembly.GetExecutingAssembly.FullName.Split(",").First}.{PartialSearch.First}.dll"
         Return LoadEmbeddedAssembly(CurrentAssembly:=Assembly.GetExecutingAssembly,
                               EmbeddedAssemblyName:=SearchPattern)
