@@ -101,7 +101,7 @@ Public Class RENBEDORService
         ' takes the default-proxy branch below.
         If strSYSProxyServer <> "" Then
             If InStr(LCase(strSYSProxyServer), "https://") = 0 Then
-                strSYSProxyServer = Replace(strSYSProxyServer, "http://", "")
+                strSYSProxyServer = Replace(strSYSProxyServer, "http://", "", 1, -1, Microsoft.VisualBasic.CompareMethod.Text)
                 strSYSProxyServer = "http://" & strSYSProxyServer
             End If
             Dim VSNETWebProxy As system.Net.WebProxy
