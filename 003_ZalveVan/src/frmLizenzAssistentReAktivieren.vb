@@ -560,8 +560,8 @@ Public Class frmLizenzAssistentReAktivieren
             aktConnection.Close()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "RENBEDOR Lizenz")
-            aktDataAdapter.Dispose()
-            aktCommand.Dispose()
+            If aktDataAdapter IsNot Nothing Then aktDataAdapter.Dispose()
+            If aktCommand IsNot Nothing Then aktCommand.Dispose()
             aktConnection.Close()
             aktConnection.Dispose()
             Exit Function
@@ -601,8 +601,8 @@ Public Class frmLizenzAssistentReAktivieren
             ' Set even when no row matched, so Weiter then reports "ReAktiviert".
             bolLizenzGeschrieben = True
         Catch ex As Exception
-            aktCommandBuilder.Dispose()
-            aktDataAdapter.Dispose()
+            If aktCommandBuilder IsNot Nothing Then aktCommandBuilder.Dispose()
+            If aktDataAdapter IsNot Nothing Then aktDataAdapter.Dispose()
             aktConnection.Close()
             aktConnection.Dispose()
             MsgBox(ex.Message, MsgBoxStyle.Critical, "RENBEDOR Lizenz")
