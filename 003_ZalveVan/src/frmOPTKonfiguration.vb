@@ -179,6 +179,10 @@ Public Class frmOPTKonfiguration
            cmdData.Dispose()
        Catch exc As Exception
            MsgBox(exc.Message, MsgBoxStyle.Critical)
+           conData.Close()
+           conData.Dispose()
+           ProxyDatenlesen()
+           Exit Function
        Finally
            adpData.Dispose()
            cmdData.Dispose()
@@ -237,6 +241,10 @@ Public Class frmOPTKonfiguration
            adpData.Dispose()
        Catch exc As Exception
            MsgBox(exc.Message, MsgBoxStyle.Critical)
+           conData.Close()
+           conData.Dispose()
+           ProxyDatenlesen()
+           Exit Function
        Finally
        End Try
 
