@@ -25,7 +25,7 @@ Module modExtractDBFile
                         fs.Close()
                         fs.Dispose()
 
-                        'Set File permission auf Vollzugriff für authentifizierte Benutzer
+                        'Set File permission auf Ändern-Berechtigung für authentifizierte Benutzer
                         If File.Exists(strFN) = True Then
                             Call SetAccountRights(strFN)
                         End If

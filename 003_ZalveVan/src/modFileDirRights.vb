@@ -37,10 +37,10 @@ Module modFileDirRights
   Public Function SetAccountRights(ByVal strPath As String) As Boolean
     SetAccountRights = False    ' Vorbesetzung
     Try
-      Dim acl As FileSecurity = File.GetAccessControl(strPath, AccessControlSections.Access) ' Alle Berechtigungen setzen!!
+      Dim acl As FileSecurity = File.GetAccessControl(strPath, AccessControlSections.Access) ' Ändern-Berechtigung setzen!!
       Dim everyoneSID As New SecurityIdentifier("S-1-1-0")  ' Jeder
       Dim nt As NTAccount = CType(everyoneSID.Translate(GetType(NTAccount)), NTAccount)
-      Dim accessRule As FileSystemAccessRule = New FileSystemAccessRule(nt, FileSystemRights.FullControl, AccessControlType.Allow)
+      Dim accessRule As FileSystemAccessRule = New FileSystemAccessRule(nt, FileSystemRights.Modify, AccessControlType.Allow)
       acl.AddAccessRule(accessRule)
       File.SetAccessControl(strPath, acl)
       SetAccountRights = True   ' Kontrollvariable entsprechend verändern (nur bei Erfolg setzen!!!)

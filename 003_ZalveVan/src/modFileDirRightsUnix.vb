@@ -3,7 +3,7 @@ Imports Mono.Unix.Native
 ''' <summary>
 ''' Rights for hosts without Windows access control lists (Mono on Unix, where GetAccessControl
 ''' throws PlatformNotSupportedException): the system itself is asked what the current user may
-''' do with a path, and "full access for everyone" becomes the permission bits.
+''' do with a path, and "change access for everyone" becomes the permission bits.
 ''' </summary>
 Module modFileDirRightsUnix
   ' Paths here are joined with "\", which Unix system calls do not read as a separator.
@@ -11,7 +11,7 @@ Module modFileDirRightsUnix
     Return strPath.Replace("\"c, "/"c)
   End Function
 
-  ' * Vollzugriff für alle: rwx for folders, rw for files
+  ' * Ändern-Berechtigung für alle: rwx for folders, rw for files
   Public Function SetUnixAccountRights(ByVal strPath As String) As Boolean
     Dim strUnixPath As String = UnixPath(strPath)
     Dim aktRechte As FilePermissions = If(IO.Directory.Exists(strUnixPath), FilePermissions.ACCESSPERMS, FilePermissions.DEFFILEMODE)
