@@ -317,6 +317,7 @@ namespace Baustellensicherung
             {
                 stream = File.Open(filename, FileMode.Open);
                 BinaryFormatter bformatter = new BinaryFormatter();
+                bformatter.Binder = new PlanFileBinder();
                 baustellenSettings = (Utilities.ConstructionSettings)bformatter.Deserialize(stream);
 
                 SetInput();
