@@ -142,6 +142,30 @@ Public Class LizenzTests
     End Sub
 
     <Fact>
+    Public Sub Onlinetest_geht_ueber_Proxy_mit_grossgeschriebenem_Schema()
+        Vorbereiten()
+        Dim strMeldung As String = ""
+
+        Ausfuehren(Sub()
+                       Using frm As New frmZalveVanTesten
+                           frm.ShowDialog()
+                       End Using
+                   End Sub,
+                   Bei("frmZalveVanTesten", Sub(frm) Klick(frm, "butTab1Proxy")),
+                   Bei("frmOPTKonfiguration", Sub(frm)
+                                                  Feld(frm, "txtSYSProxyServer").Text = "HTTP://127.0.0.1:" & umgebung.Server.Port
+                                                  Klick(frm, "butSchreiben")
+                                              End Sub),
+                   Bei("frmZalveVanTesten", Sub(frm)
+                                                Klick(frm, "butTab1Testen")
+                                                strMeldung = Feld(frm, "txtMeldung").Text
+                                                frm.Close()
+                                            End Sub))
+
+        Assert.Contains(LicenseServer.Server.CheckReaderVersionRefusal, strMeldung)
+    End Sub
+
+    <Fact>
     Public Sub Onlinetest_meldet_Verbindung_nicht_hergestellt()
         Dim strMeldung As String = ""
 
