@@ -548,8 +548,8 @@ endLizenzDatenlesen:
 
         Catch exErr
             MsgBox(exErr.Message, MsgBoxStyle.Critical)
-            myDataadapter.Dispose()
-            mySQLCmd.Dispose()
+            If myDataadapter IsNot Nothing Then myDataadapter.Dispose()
+            If mySQLCmd IsNot Nothing Then mySQLCmd.Dispose()
             myConnWrite.Close()
             myConnWrite.Dispose()
             GoTo endLizenzDatenSchreiben
@@ -606,8 +606,8 @@ endLizenzDatenlesen:
             myConnWrite.Close()
 
         Catch exErr
-            mySqlCB.Dispose()
-            myDataadapter.Dispose()
+            If mySqlCB IsNot Nothing Then mySqlCB.Dispose()
+            If myDataadapter IsNot Nothing Then myDataadapter.Dispose()
             myConnWrite.Close()
             myConnWrite.Dispose()
 
@@ -673,8 +673,8 @@ endLizenzDatenSchreiben:
 
         Catch exErr
             MsgBox(exErr.Message, MsgBoxStyle.Critical)
-            myDataadapter.Dispose()
-            mySQLCmd.Dispose()
+            If myDataadapter IsNot Nothing Then myDataadapter.Dispose()
+            If mySQLCmd IsNot Nothing Then mySQLCmd.Dispose()
             myConnWrite.Close()
             myConnWrite.Dispose()
             GoTo endLizenzLoeschen
@@ -705,8 +705,8 @@ endLizenzDatenSchreiben:
             myConnWrite.Close()
 
         Catch exErr
-            mySqlCB.Dispose()
-            myDataadapter.Dispose()
+            If mySqlCB IsNot Nothing Then mySqlCB.Dispose()
+            If myDataadapter IsNot Nothing Then myDataadapter.Dispose()
             myConnWrite.Close()
             myConnWrite.Dispose()
 
