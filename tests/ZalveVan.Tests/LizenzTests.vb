@@ -142,46 +142,35 @@ Public Class LizenzTests
     End Sub
 
     <Fact>
-    Public Sub Onlinetest_geht_ueber_Proxy_mit_grossgeschriebenem_Schema()
+    Public Sub Onlinetest_meldet_Verbindung_nicht_hergestellt()
         Vorbereiten()
         Dim strMeldung As String = ""
+        Dim strMeldungProxy As String = ""
 
         Ausfuehren(Sub()
                        Using frm As New frmZalveVanTesten
                            frm.ShowDialog()
                        End Using
                    End Sub,
-                   Bei("frmZalveVanTesten", Sub(frm) Klick(frm, "butTab1Proxy")),
+                   Bei("frmZalveVanTesten", Sub(frm)
+                                                Klick(frm, "butTab1Testen")
+                                                strMeldung = Feld(frm, "txtMeldung").Text
+                                                Klick(frm, "butTab1Proxy")
+                                            End Sub),
                    Bei("frmOPTKonfiguration", Sub(frm)
+                                                  ' a proxy entered with an upper-case scheme
                                                   Feld(frm, "txtSYSProxyServer").Text = "HTTP://127.0.0.1:" & umgebung.Server.Port
                                                   Klick(frm, "butSchreiben")
                                               End Sub),
                    Bei("frmZalveVanTesten", Sub(frm)
                                                 Klick(frm, "butTab1Testen")
-                                                strMeldung = Feld(frm, "txtMeldung").Text
-                                                frm.Close()
-                                            End Sub))
-
-        Assert.Contains(LicenseServer.Server.CheckReaderVersionRefusal, strMeldung)
-    End Sub
-
-    <Fact>
-    Public Sub Onlinetest_meldet_Verbindung_nicht_hergestellt()
-        Dim strMeldung As String = ""
-
-        Ausfuehren(Sub()
-                       Using frm As New frmZalveVanTesten
-                           frm.ShowDialog()
-                       End Using
-                   End Sub,
-                   Bei("frmZalveVanTesten", Sub(frm)
-                                                Klick(frm, "butTab1Testen")
-                                                strMeldung = Feld(frm, "txtMeldung").Text
+                                                strMeldungProxy = Feld(frm, "txtMeldung").Text
                                                 frm.Close()
                                             End Sub))
 
         Assert.Contains("Die Verbindung mit dem RENBEDOR-Service konnte NICHT hergestellt werden.", strMeldung)
         Assert.Contains(LicenseServer.Server.CheckReaderVersionRefusal, strMeldung)
+        Assert.Contains(LicenseServer.Server.CheckReaderVersionRefusal, strMeldungProxy)
     End Sub
 
     <Fact>
