@@ -109,42 +109,51 @@ Module modFileDirRights
       Dim dAccessRule As FileSystemAccessRule
       Dim dir As New System.IO.DirectoryInfo(strPath)
       dSecurity = dir.GetAccessControl
-      dACLs = dSecurity.GetAccessRules(True, True, System.Type.GetType("System.Security.Principal.NTAccount"))
+      dACLs = dSecurity.GetAccessRules(True, True, System.Type.GetType("System.Security.Principal.SecurityIdentifier"))
+      ' Nur Regeln für den aktuellen Benutzer und seine Gruppen zählen; in der Reihenfolge der Liste
+      ' nimmt eine Verweigerung ihre Rechte allen späteren Zulassungen
+      Dim aktIdentity As WindowsIdentity = WindowsIdentity.GetCurrent()
+      Dim aktSIDs As New List(Of IdentityReference)(aktIdentity.Groups)
+      aktSIDs.Add(aktIdentity.User)
+      Dim deniedRights As FileSystemRights = 0
       For Each dAccessRule In dACLs
+        If Not aktSIDs.Contains(dAccessRule.IdentityReference) Then Continue For
+        If dAccessRule.AccessControlType = AccessControlType.Deny Then deniedRights = deniedRights Or dAccessRule.FileSystemRights
+        Dim aktRights As FileSystemRights = dAccessRule.FileSystemRights And Not deniedRights
         ' Full control
-        If (dAccessRule.FileSystemRights And FileSystemRights.FullControl) = FileSystemRights.FullControl _
+        If (aktRights And FileSystemRights.FullControl) = FileSystemRights.FullControl _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolFullControl = True
         End If
         ' Modify
-        If (dAccessRule.FileSystemRights And FileSystemRights.Modify) = FileSystemRights.Modify _
+        If (aktRights And FileSystemRights.Modify) = FileSystemRights.Modify _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolModify = True
         End If
         ' Read and Execute 
-        If (dAccessRule.FileSystemRights And FileSystemRights.ReadAndExecute) = FileSystemRights.ReadAndExecute _
+        If (aktRights And FileSystemRights.ReadAndExecute) = FileSystemRights.ReadAndExecute _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolReadAndExecute = True
         End If
 
         ' Ordnerinhalt anzeigen -> ReadData!
-        If (dAccessRule.FileSystemRights And FileSystemRights.ReadData) = FileSystemRights.ReadData _
+        If (aktRights And FileSystemRights.ReadData) = FileSystemRights.ReadData _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolListDirectory = True
         End If
 
         ' Read
-        If (dAccessRule.FileSystemRights And FileSystemRights.Read) = FileSystemRights.Read _
+        If (aktRights And FileSystemRights.Read) = FileSystemRights.Read _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolRead = True
         End If
         ' Write
-        If (dAccessRule.FileSystemRights And FileSystemRights.Write) = FileSystemRights.Write _
+        If (aktRights And FileSystemRights.Write) = FileSystemRights.Write _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolWrite = True
         End If
         ' Traverse Folder -> Ordner durchsuchen/Dateien ausführen -> ExecuteFile!
-        If (dAccessRule.FileSystemRights And FileSystemRights.ExecuteFile) = FileSystemRights.ExecuteFile _
+        If (aktRights And FileSystemRights.ExecuteFile) = FileSystemRights.ExecuteFile _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolTraverse = True
         End If
@@ -152,77 +161,77 @@ Module modFileDirRights
         ' Restliche Berechtigungen!
 
         ' Read Atributes
-        If (dAccessRule.FileSystemRights And FileSystemRights.ReadAttributes) = FileSystemRights.ReadAttributes _
+        If (aktRights And FileSystemRights.ReadAttributes) = FileSystemRights.ReadAttributes _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolReadAttributes = True
         End If
         ' Read Extended Atributes
-        If (dAccessRule.FileSystemRights And FileSystemRights.ReadExtendedAttributes) = FileSystemRights.ReadExtendedAttributes _
+        If (aktRights And FileSystemRights.ReadExtendedAttributes) = FileSystemRights.ReadExtendedAttributes _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolReadExtendedAttributes = True
         End If
         ' Read Data -> Ordnerinhalt auflisten (s.o.)
-        If (dAccessRule.FileSystemRights And FileSystemRights.ReadData) = FileSystemRights.ReadData _
+        If (aktRights And FileSystemRights.ReadData) = FileSystemRights.ReadData _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolReadData = True
         End If
         ' Write Data
-        If (dAccessRule.FileSystemRights And FileSystemRights.WriteData) = FileSystemRights.WriteData _
+        If (aktRights And FileSystemRights.WriteData) = FileSystemRights.WriteData _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolWriteData = True
         End If
         ' Create Files -> WriteData
-        If (dAccessRule.FileSystemRights And FileSystemRights.WriteData) = FileSystemRights.WriteData _
+        If (aktRights And FileSystemRights.WriteData) = FileSystemRights.WriteData _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolCreateFiles = True
         End If
         ' Append Data
-        If (dAccessRule.FileSystemRights And FileSystemRights.AppendData) = FileSystemRights.AppendData _
+        If (aktRights And FileSystemRights.AppendData) = FileSystemRights.AppendData _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolAppendData = True
         End If
         ' Ausführen von Anwendungsdateien -> ExecuteFile
-        If (dAccessRule.FileSystemRights And FileSystemRights.ExecuteFile) = FileSystemRights.ExecuteFile _
+        If (aktRights And FileSystemRights.ExecuteFile) = FileSystemRights.ExecuteFile _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolExecuteFile = True
         End If
         ' Ordner erstellen -> AppendData
-        If (dAccessRule.FileSystemRights And FileSystemRights.AppendData) = FileSystemRights.AppendData _
+        If (aktRights And FileSystemRights.AppendData) = FileSystemRights.AppendData _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolCreateDirectories = True
         End If
         ' Write Atributes
-        If (dAccessRule.FileSystemRights And FileSystemRights.WriteAttributes) = FileSystemRights.WriteAttributes _
+        If (aktRights And FileSystemRights.WriteAttributes) = FileSystemRights.WriteAttributes _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolWriteAttributes = True
         End If
         ' Write Extended Atributes
-        If (dAccessRule.FileSystemRights And FileSystemRights.WriteExtendedAttributes) = FileSystemRights.WriteExtendedAttributes _
+        If (aktRights And FileSystemRights.WriteExtendedAttributes) = FileSystemRights.WriteExtendedAttributes _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolWriteExtendedAttributes = True
         End If
         ' Unterordner und Dateien löschen
-        If (dAccessRule.FileSystemRights And FileSystemRights.DeleteSubdirectoriesAndFiles) = FileSystemRights.DeleteSubdirectoriesAndFiles _
+        If (aktRights And FileSystemRights.DeleteSubdirectoriesAndFiles) = FileSystemRights.DeleteSubdirectoriesAndFiles _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolDeleteSubdirectoriesAndFiles = True
         End If
         ' Delete 
-        If (dAccessRule.FileSystemRights And FileSystemRights.Delete) = FileSystemRights.Delete _
+        If (aktRights And FileSystemRights.Delete) = FileSystemRights.Delete _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolDelete = True
         End If
         ' Read Permissions 
-        If (dAccessRule.FileSystemRights And FileSystemRights.ReadPermissions) = FileSystemRights.ReadPermissions _
+        If (aktRights And FileSystemRights.ReadPermissions) = FileSystemRights.ReadPermissions _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolReadPermissions = True
         End If
         ' Change Permissions 
-        If (dAccessRule.FileSystemRights And FileSystemRights.ChangePermissions) = FileSystemRights.ChangePermissions _
+        If (aktRights And FileSystemRights.ChangePermissions) = FileSystemRights.ChangePermissions _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolChangePermissions = True
         End If
         ' Take Ownership 
-        If (dAccessRule.FileSystemRights And FileSystemRights.TakeOwnership) = FileSystemRights.TakeOwnership _
+        If (aktRights And FileSystemRights.TakeOwnership) = FileSystemRights.TakeOwnership _
           AndAlso dAccessRule.AccessControlType = AccessControlType.Allow Then
           CheckAccountRights.bolTakeOwnership = True
         End If
